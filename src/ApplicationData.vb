@@ -1212,7 +1212,7 @@ Public Class ApplicationData
 
             Dim taLanguage As New TellanoDataSetTableAdapters.ApplicationLanguageTableAdapter
 
-            taLanguage.Insert(MsgId, TextLanguage, strText)
+            taLanguage.Insert(TextLanguage, strText, MsgId)
 
             ' Returns the highest row index of ApplicationLanguage after the insert, which is the
             ' row count minus one: 12 rows give 11.

@@ -63,7 +63,7 @@ Partial Public Class MainForm
         Dim rwc As Integer
         NotifyIcon1.Visible = True
         AddHandler ExitApplication, AddressOf ExitMe
-        AddHandler NotifyIcon1.DoubleClick, AddressOf NotifyIcon1_MouseClick
+        AddHandler NotifyIcon1.MouseDoubleClick, AddressOf NotifyIcon1_MouseClick
 
         ' Lets connection strings that use |DataDirectory| resolve to the start folder. It has to
         ' be set before the first database access below.

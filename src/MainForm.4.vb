@@ -504,7 +504,7 @@ Partial Public Class MainForm
         End Try
     End Sub
 
-    Private Sub RibbonControl1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RibbonControl1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles RibbonControl1.DoubleClick
         Try
             If Not RibbonControl1.Minimized Then
                 RibbonControl1.Minimized = True
@@ -518,7 +518,7 @@ Partial Public Class MainForm
 
         End Try
     End Sub
-    Private Sub RibbonControl2_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RibbonControl2_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles RibbonControl2.DoubleClick
         Try
             If Not RibbonControl2.Minimized Then
                 RibbonControl2.Minimized = True

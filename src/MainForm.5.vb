@@ -288,7 +288,7 @@ Partial Public Class MainForm
         End Try
     End Sub
 
-    Private Sub richEditControl1_CustomMarkDraw(ByVal sender As Object, ByVal e As DevExpress.XtraRichEdit.RichEditCustomMarkDrawEventArgs)
+    Private Sub richEditControl1_CustomMarkDraw(ByVal sender As Object, ByVal e As DevExpress.XtraRichEdit.RichEditCustomMarkDrawEventArgs) Handles SqlScript.CustomMarkDraw
 
         ' Loop over all custom mark visual information elements.
         ' Each element contains information about the visually displayed custom mark, which enables you to modify certain 

@@ -7,7 +7,7 @@ Public Class MyConsoleWindow
     Private Function SubmitCommand(ByRef Command As String) As Process
         Try
             Dim xProcess = New Process
-            xProcess.StartInfo.ErrorDialogParentHandle = LogOutput.Text
+            xProcess.StartInfo.ErrorDialogParentHandle = LogOutput.Handle
         Catch ex As Exception
 
         End Try

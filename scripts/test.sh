@@ -1,0 +1,19 @@
+#!/usr/bin/env bash
+# Builds the solution and runs the xunit tests under Mono inside a virtual display.
+set -uo pipefail
+cd "$(dirname "$0")/.."
+export MONO_IOMAP=all
+dotnet build DataManagerOne.sln -nologo -v q || exit 1
+runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472)/xunit.console.exe
+out=$(mktemp)
+xvfb-run -a mono "$runner" tests/DataManagerOne.Tests/bin/Debug/DataManagerOne.Tests.dll -noshadow -parallel none 2>&1 | tee "$out"
+rc=${PIPESTATUS[0]}
+# Closing line in the plain form: "N passed, N failed, N skipped".
+line=$(grep -E "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+, Skipped: [0-9]+" "$out" | tail -1)
+if [ -n "$line" ]; then
+  t=$(sed -E 's/.*Total: ([0-9]+).*/\1/' <<<"$line"); e=$(sed -E 's/.*Errors: ([0-9]+).*/\1/' <<<"$line")
+  f=$(sed -E 's/.*Failed: ([0-9]+).*/\1/' <<<"$line"); s=$(sed -E 's/.*Skipped: ([0-9]+).*/\1/' <<<"$line")
+  echo "$((t - f - s)) passed, $((f + e)) failed, $s skipped"
+fi
+rm -f "$out"
+exit $rc
