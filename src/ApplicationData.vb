@@ -919,7 +919,7 @@ Public Class ApplicationData
 
 
         dv.RowFilter = strFilter
-        Dim i As Integer = 0
+        Dim i As Integer = 1
 
         For Each objLogRecord In dv
             If MaxRecords > -1 And i <= MaxRecords Then
@@ -927,7 +927,9 @@ Public Class ApplicationData
             ElseIf MaxRecords > -1 And i > MaxRecords Then
                 Exit For
             End If
+            i = i + 1
         Next
+        If MaxRecords > -1 Then dv.RowFilter = strFilter & " AND Id IN (0" & String.Concat(PackageList.Cast(Of DataRowView).Select(Function(r) "," & r("Id"))) & ")"
 
 
         Return dv

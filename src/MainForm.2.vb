@@ -344,7 +344,7 @@ Partial Public Class MainForm
                     Case "SQLSERVER"
                         _ConnectionType = DataTabControl.DbMode.IsSqlClient
 
-                    Case "Oracle"
+                    Case "ORACLE"
                         _ConnectionType = DataTabControl.DbMode.IsOracle
                     Case "OLEDB"
                         _ConnectionType = DataTabControl.DbMode.IsOleDb

@@ -489,7 +489,7 @@ Partial Public Class MainForm
 
                         _ConnectionType = DataTabControl.DbMode.IsSqlClient
 
-                    Case Is = "Oracle"
+                    Case Is = "ORACLE"
 
                         _ConnectionType = DataTabControl.DbMode.IsOracle
 

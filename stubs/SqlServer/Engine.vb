@@ -42,7 +42,7 @@ Namespace Global.SqlServerStandIn
             Close()
             _con = New SqliteConnection("Data Source=" & f & ";Version=3")
             _con.Open()
-            Run("PRAGMA busy_timeout=30000") : Run("PRAGMA journal_mode=WAL")
+            Run("PRAGMA busy_timeout=10000")
             Db = Path.GetFileNameWithoutExtension(f)
         End Sub
 
@@ -62,7 +62,7 @@ Namespace Global.SqlServerStandIn
             If File.Exists(_srv.DbFile(name)) Then Throw New SqlErr(1801, "Database '" & name & "' already exists. Choose a different database name.")
             Using c As New SqliteConnection("Data Source=" & _srv.DbFile(name) & ";Version=3")
                 c.Open()
-                Using cmd = c.CreateCommand() : cmd.CommandText = "PRAGMA user_version=1" : cmd.ExecuteNonQuery() : End Using
+                Using cmd = c.CreateCommand() : cmd.CommandText = "PRAGMA journal_mode=WAL" : cmd.ExecuteNonQuery() : End Using
             End Using
         End Sub
 
@@ -153,7 +153,8 @@ Namespace Global.SqlServerStandIn
                     If k2.StartsWith("@") Then Throw New SqlErr(50000, "Variables are not supported by the stand-in.")
                 Case "USE"
                     If _tx > 0 Then Throw New SqlErr(226, "USE statement not allowed within multi-statement transaction.")
-                    Open(st(1).Name) : W.EnvStr(1, Db, LoginDb)
+                    Dim was = Db
+                    Open(st(1).Name) : W.EnvStr(1, Db, was)
                     W.ErrTok(5701, "Changed database context to '" & Db & "'.", 0)
                 Case "BEGIN"
                     If k2 <> "TRAN" AndAlso k2 <> "TRANSACTION" Then Throw New SqlErr(156, "Incorrect syntax near the keyword 'BEGIN'.")
@@ -220,17 +221,25 @@ Namespace Global.SqlServerStandIn
                     Case 7 : If _tx > 1 Then _tx = 1
                         CommitTx()
                     Case 8
-                        Dim n = r.UStr(r.U8())
+                        Dim n = TmName(r)
                         If n <> "" Then RollbackTo(n) Else RollbackTx()
-                    Case 9 : SaveTx(r.UStr(r.U8()))
+                    Case 9 : SaveTx(TmName(r))
                     Case Else : Throw New SqlErr(50000, "Unsupported transaction manager request.")
                 End Select
                 W.Done(&HFD, 0, 0, 0)
             Catch ex As Exception
                 Dim e = ToSqlErr(ex)
+                If e.Number = 50000 Then Console.Error.WriteLine("stand-in: " & ex.ToString())
                 W.ErrTok(e.Number, e.Message, 16) : W.Done(&HFD, 2, 0, 0)
             End Try
         End Sub
+
+        ''' <summary>Savepoint name of a TM request; Mono's SqlClient gives its length in bytes, the spec in characters.</summary>
+        Private Shared Function TmName(r As Rd) As String
+            Dim n = r.U8()
+            If n * 2 > r.D.Length - r.P Then n \= 2
+            Return r.UStr(n)
+        End Function
 
         ' ---------------------------------------------------------------- statements
         Private Sub Query(st As List(Of Tok), prm As Dictionary(Of String, Object))
@@ -241,12 +250,7 @@ Namespace Global.SqlServerStandIn
             Dim isSelect = k = "SELECT" OrElse k = "WITH" OrElse k = "("
             If _fmtOnly AndAlso Not isSelect Then DoneMore() : Return
             For Each c In cats : FillCatalog(c(0), c(1)) : Next
-            Using cmd As New SqliteCommand(sql, _con)
-                If prm IsNot Nothing Then
-                    For Each p In prm
-                        If sql.IndexOf(p.Key, StringComparison.OrdinalIgnoreCase) >= 0 Then cmd.Parameters.Add(New SqliteParameter(p.Key, p.Value))
-                    Next
-                End If
+            Using cmd = MakeCmd(sql, prm)
                 Using r = cmd.ExecuteReader(If(_fmtOnly, CommandBehavior.SchemaOnly, CommandBehavior.Default))
                     If r.FieldCount > 0 Then
                         Dim cols = Describe(r), rows As New List(Of Object())
@@ -263,6 +267,16 @@ Namespace Global.SqlServerStandIn
                                 rows.Add(v)
                             Loop
                         End If
+                        If _fmtOnly AndAlso cols.Any(Function(c) c.Kind = "?"c) Then
+                            ' schema-only read of expressions: type them from a first row, as SQL Server would know them
+                            Using c2 = MakeCmd(sql, prm), r2 = c2.ExecuteReader()
+                                If r2.Read() Then
+                                    Dim v(r2.FieldCount - 1) As Object
+                                    For i = 0 To v.Length - 1 : v(i) = r2.GetValue(i) : Next
+                                    Infer(cols, New List(Of Object()) From {v})
+                                End If
+                            End Using
+                        End If
                         Infer(cols, rows)
                         WriteRows(cols, rows)
                         DoneMore(rows.Count, &HC1)
@@ -275,8 +289,19 @@ Namespace Global.SqlServerStandIn
             End Using
         End Sub
 
+        Private Function MakeCmd(sql As String, prm As Dictionary(Of String, Object)) As SqliteCommand
+            Dim cmd As New SqliteCommand(sql, _con)
+            If prm IsNot Nothing Then
+                For Each p In prm
+                    If sql.IndexOf(p.Key, StringComparison.OrdinalIgnoreCase) >= 0 Then cmd.Parameters.Add(New SqliteParameter(p.Key, p.Value))
+                Next
+            End If
+            Return cmd
+        End Function
+
         Private Function Describe(r As SqliteDataReader) As List(Of Col)
             Dim cols As New List(Of Col), sch As DataTable = Nothing
+            _decl.Clear()
             Try : sch = r.GetSchemaTable() : Catch : End Try
             For i = 0 To r.FieldCount - 1
                 Dim c As New Col With {.Name = r.GetName(i)}
@@ -290,7 +315,7 @@ Namespace Global.SqlServerStandIn
                         c.Key = True.Equals(Cell(row, "IsKey"))
                         c.Nullable = Not False.Equals(Cell(row, "AllowDBNull"))
                         c.Identity = True.Equals(Cell(row, "IsAutoIncrement"))
-                        decl = If(TryCast(Cell(row, "DataTypeName"), String), "")
+                        decl = DeclType(If(TryCast(Cell(row, "BaseCatalogName"), String), "main"), c.BaseTable, c.BaseCol)
                     End If
                 End If
                 If decl = "" AndAlso c.BaseTable IsNot Nothing Then
@@ -300,6 +325,20 @@ Namespace Global.SqlServerStandIn
                 cols.Add(c)
             Next
             Return cols
+        End Function
+
+        Private ReadOnly _decl As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+        ''' <summary>Declared type (with length, precision, scale) of a table column.</summary>
+        Private Function DeclType(schema As String, table As String, col As String) As String
+            Dim key = schema & "." & table & "." & col, r As String = Nothing
+            If _decl.TryGetValue(key, r) Then Return r
+            Using cmd As New SqliteCommand("SELECT name, type FROM pragma_table_info(@t, @s)", _con)
+                cmd.Parameters.Add(New SqliteParameter("@t", table)) : cmd.Parameters.Add(New SqliteParameter("@s", schema))
+                Using rd = cmd.ExecuteReader()
+                    Do While rd.Read() : _decl(schema & "." & table & "." & rd.GetString(0)) = If(rd.IsDBNull(1), "", rd.GetString(1)) : Loop
+                End Using
+            End Using
+            Return If(_decl.TryGetValue(key, r), r, "")
         End Function
 
         Private Shared Function Cell(row As DataRow, name As String) As Object
@@ -345,7 +384,7 @@ Namespace Global.SqlServerStandIn
         Private Shared Sub Infer(cols As List(Of Col), rows As List(Of Object()))
             For i = 0 To cols.Count - 1
                 If cols(i).Kind <> "?"c Then Continue For
-                Dim t = "nvarchar(4000)", bigger = False
+                Dim t = "", bigger = False
                 For Each r In rows
                     Dim v = r(i)
                     If TypeOf v Is Long OrElse TypeOf v Is Integer Then
@@ -356,23 +395,36 @@ Namespace Global.SqlServerStandIn
                     ElseIf TypeOf v Is Byte() Then : t = "varbinary(max)"
                     ElseIf TypeOf v Is DateTime Then : t = "datetime"
                     ElseIf TypeOf v Is Boolean Then : t = "bit"
+                    ElseIf TypeOf v Is String AndAlso t <> "nvarchar(4000)" AndAlso Regex.IsMatch(CStr(v), "^\d{4}-\d\d-\d\d \d\d:\d\d:\d\d\.\d{3}$") Then
+                        t = "datetime"
                     ElseIf TypeOf v Is String Then
                         t = If(CStr(v).Length > 4000, "nvarchar(max)", "nvarchar(4000)") : If t.EndsWith("(max)") Then Exit For
                     Else : Continue For
                     End If
                     If t.StartsWith("nvarchar") = False AndAlso t <> "int" Then Exit For
                 Next
-                SetType(cols(i), t)
+                SetType(cols(i), If(t = "", "nvarchar(4000)", t))
             Next
         End Sub
 
         ' ---------------------------------------------------------------- TDS result sets
         Private Sub WriteRows(cols As List(Of Col), rows As List(Of Object()))
+            For i = 0 To cols.Count - 1
+                If Not cols(i).Nullable AndAlso rows.Any(Function(r) r(i) Is Nothing OrElse IsDBNull(r(i))) Then cols(i).Nullable = True
+            Next
             W.U8(&H81) : W.U16(cols.Count)
             For Each c In cols
                 W.I32(0)
-                Dim fl = If(c.Nullable, 1, 0) Or If(c.Identity, &H10, 0) Or If(c.BaseTable IsNot Nothing AndAlso Not c.Identity, 4, 0)
+                Dim fl = If(c.Nullable, 1, 0) Or If(c.Identity, &H10, 0) Or If(c.BaseTable IsNot Nothing AndAlso Not c.Identity, &HC, 0)
                 W.U16(fl)
+                ' NOT NULL int, bit, float and datetime go as SQL Server sends them: fixed-length types
+                Select Case If(c.Nullable, " "c, c.Kind)
+                    Case "i"c : W.U8(If(c.Size = 1, &H30, If(c.Size = 2, &H34, If(c.Size = 4, &H38, &H7F))))
+                    Case "b"c : W.U8(&H32)
+                    Case "f"c : W.U8(If(c.Size = 4, &H3B, &H3E))
+                    Case "t"c : W.U8(&H3D)
+                End Select
+                If c.Nullable OrElse "ibft".IndexOf(c.Kind) < 0 Then
                 Select Case c.Kind
                     Case "i"c : W.U8(&H26) : W.U8(c.Size)
                     Case "b"c : W.U8(&H68) : W.U8(1)
@@ -383,6 +435,7 @@ Namespace Global.SqlServerStandIn
                     Case "x"c : W.U8(&HA5) : W.U16(If(c.Size < 0, &HFFFF, c.Size))
                     Case Else : W.U8(&HE7) : W.U16(If(c.Size < 0, &HFFFF, c.Size * 2)) : W.Raw(Tw.Collation)
                 End Select
+                End If
                 W.BStr(c.Name)
             Next
             If _browse Then
@@ -422,10 +475,11 @@ Namespace Global.SqlServerStandIn
                 End Select
                 Return
             End If
+            Dim fixedLen = Not c.Nullable AndAlso "ibft".IndexOf(c.Kind) >= 0
             Select Case c.Kind
                 Case "i"c
                     Dim n = Convert.ToInt64(v, Inv)
-                    W.U8(c.Size)
+                    If Not fixedLen Then W.U8(c.Size)
                     Select Case c.Size
                         Case 1 : W.U8(CInt(n))
                         Case 2 : W.U16(CInt(n))
@@ -434,10 +488,12 @@ Namespace Global.SqlServerStandIn
                     End Select
                 Case "b"c
                     Dim s = v.ToString()
-                    W.U8(1) : W.U8(If(s = "0" OrElse s.Equals("false", StringComparison.OrdinalIgnoreCase) OrElse s = "", 0, 1))
+                    If Not fixedLen Then W.U8(1)
+                    W.U8(If(s = "0" OrElse s.Equals("false", StringComparison.OrdinalIgnoreCase) OrElse s = "", 0, 1))
                 Case "f"c
                     Dim f = Convert.ToDouble(v, Inv)
-                    If c.Size = 4 Then W.U8(4) : W.B.Write(CSng(f)) Else W.U8(8) : W.B.Write(f)
+                    If Not fixedLen Then W.U8(c.Size)
+                    If c.Size = 4 Then W.B.Write(CSng(f)) Else W.B.Write(f)
                 Case "d"c
                     Dim sd = SqlTypes.SqlDecimal.ConvertToPrecScale(New SqlTypes.SqlDecimal(Convert.ToDecimal(v, Inv)), 38, c.Scale)
                     W.U8(17) : W.U8(If(sd.IsPositive, 1, 0))
@@ -446,7 +502,8 @@ Namespace Global.SqlServerStandIn
                     Dim d = ToDate(v), days = (d.Date - New DateTime(1900, 1, 1)).Days
                     Dim t = CLng(Math.Round(d.TimeOfDay.Ticks / TimeSpan.TicksPerMillisecond * 0.3))
                     If t >= 25920000 Then days += 1 : t = 0
-                    W.U8(8) : W.I32(days) : W.I32(CInt(t))
+                    If Not fixedLen Then W.U8(8)
+                    W.I32(days) : W.I32(CInt(t))
                 Case "o"c
                     Dim o = If(TypeOf v Is DateTimeOffset, CType(v, DateTimeOffset), If(TypeOf v Is DateTime, New DateTimeOffset(CDate(v)), DateTimeOffset.Parse(CStr(v), Inv)))
                     Dim u = o.UtcDateTime, tt = u.TimeOfDay.Ticks, dd = CLng((u.Date - DateTime.MinValue).Days)

@@ -56,12 +56,12 @@ Namespace Global.SqlServerStandIn
             If File.Exists(f) Then Return
             Dim e As New Engine(Me)
             Try
-                e.CreateDb(db) : e.Open(db)
+                e.CreateDb(db) : e.Open(db) : e.Run("BEGIN")
                 For Each b In Regex.Split(File.ReadAllText(scriptPath), "^\s*GO\s*;?\s*$", RegexOptions.Multiline Or RegexOptions.IgnoreCase)
                     e.Batch(b, Nothing, False) : e.W.Take()
                     If e.LastError IsNot Nothing Then Throw New InvalidOperationException("Init " & db & ": " & e.LastError)
                 Next
-                e.Close()
+                e.Run("COMMIT") : e.Close()
             Catch
                 e.Close() : Engine.DeleteDb(f) : Throw
             End Try
@@ -332,10 +332,10 @@ Namespace Global.SqlServerStandIn
                         If body Is Nothing Then Return
                         ms.Write(body, 0, body.Length)
                     Loop Until (status And 1) = 1
-                    If Trace Then Console.Error.WriteLine("stand-in: request type " & type & ", " & ms.Length & " bytes")
+                    If Trace Then Console.Error.WriteLine("stand-in: request type " & type & ", " & ms.Length & " bytes: " & BitConverter.ToString(ms.ToArray(), 0, CInt(Math.Min(ms.Length, 200))))
                     Handle(type, first, ms.ToArray())
                 Loop
-            Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is ObjectDisposedException OrElse TypeOf ex Is SocketException
+            Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is ObjectDisposedException OrElse TypeOf ex Is SocketException OrElse TypeOf ex Is ThreadAbortException
             Catch ex As Exception
                 Console.Error.WriteLine("stand-in session ended: " & ex.ToString())
             Finally
@@ -401,7 +401,7 @@ Namespace Global.SqlServerStandIn
                 w.ErrTok(4060, "Cannot open database """ & db & """ requested by the login. The login failed.", 11)
                 w.Done(&HFD, 2, 0, 0) : Return
             End Try
-            If size >= 512 AndAlso size <= 32767 AndAlso Environment.GetEnvironmentVariable("STANDIN_PKT") IsNot Nothing Then _pkt = size
+            If size >= 512 AndAlso size <= 32767 Then _pkt = size
             w.EnvStr(1, _e.Db, "master")
             w.EnvBin(7, Tw.Collation, New Byte() {})
             Dim la As New Tw

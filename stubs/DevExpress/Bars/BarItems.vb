@@ -83,24 +83,18 @@ Namespace DevExpress.XtraBars
             Me.Key = key
         End Sub
         Public ReadOnly Property Key As Keys
-        Public Overrides Function ToString() As String
-            Return New KeysConverter().ConvertToString(Key)
-        End Function
     End Class
 
-    ''' <summary>Appearances of an item in its states (Normal, Hovered, Pressed, Disabled).</summary>
+    ''' <summary>Appearances of an item in its states.</summary>
     Public Class BarItemAppearances
-        Public ReadOnly Property Normal As New DevExpress.Utils.AppearanceObject
         Public ReadOnly Property Hovered As New DevExpress.Utils.AppearanceObject
-        Public ReadOnly Property Pressed As New DevExpress.Utils.AppearanceObject
-        Public ReadOnly Property Disabled As New DevExpress.Utils.AppearanceObject
     End Class
 
     ''' <summary>Base of every bar and ribbon command: caption, glyphs, state and the click events.</summary>
     <DesignTimeVisible(False), ToolboxItem(False)>
     Public Class BarItem
         Inherits Component
-        Private _caption As String = "", _description As String = "", _hint As String = ""
+        Private _caption As String = "", _description As String = ""
         Private _glyph, _largeGlyph, _glyphDisabled As Image
         Private _enabled As Boolean = True
         Private _visibility As BarItemVisibility = BarItemVisibility.Always
@@ -117,7 +111,6 @@ Namespace DevExpress.XtraBars
         Public Property Tag As Object
         Public Property ItemShortcut As BarShortcut
         Public Property Alignment As BarItemLinkAlignment
-        Public Property Manager As BarManager
         Public ReadOnly Property ItemAppearance As New BarItemAppearances
 
         Public Property Caption As String
@@ -134,14 +127,6 @@ Namespace DevExpress.XtraBars
             End Get
             Set(value As String)
                 _description = If(value, "") : OnChanged()
-            End Set
-        End Property
-        Public Property Hint As String
-            Get
-                Return _hint
-            End Get
-            Set(value As String)
-                _hint = If(value, "") : OnChanged()
             End Set
         End Property
         Public Property Glyph As Image
@@ -221,9 +206,6 @@ Namespace DevExpress.XtraBars
         Public Sub PerformClick()
             OnClick(Nothing)
         End Sub
-        Public Sub PerformClick(link As BarItemLink)
-            OnClick(link)
-        End Sub
 
         ''' <summary>Click of a link: derived items add their own work (toggling Down, showing the editor...).</summary>
         Protected Overridable Sub OnClick(link As BarItemLink)
@@ -238,20 +220,19 @@ Namespace DevExpress.XtraBars
         Friend Sub DoubleClickFromView(link As BarItemLink)
             If Enabled Then OnDoubleClick(link)
         End Sub
+        Friend ReadOnly Property HasDoubleClickHandlers As Boolean
+            Get
+                Return ItemDoubleClickEvent IsNot Nothing
+            End Get
+        End Property
     End Class
 
     ''' <summary>Common part of push buttons: Down state, button style and check groups.</summary>
     Public Class BarBaseButtonItem
         Inherits BarItem
         Private _down As Boolean
-        Public Event DownChanged As ItemClickEventHandler
         Public Property ButtonStyle As BarButtonStyle
-        Public Property GroupIndex As Integer
-        Public Property AllowAllUp As Boolean
         Public Property ActAsDropDown As Boolean
-        Public Property DropDownEnabled As Boolean = True
-        ''' <summary>Menu shown by the drop-down part of the button.</summary>
-        Public Property DropDownControl As PopupMenu
         Public Property Down As Boolean
             Get
                 Return _down
@@ -259,34 +240,23 @@ Namespace DevExpress.XtraBars
             Set(value As Boolean)
                 If _down = value Then Return
                 _down = value
-                OnDownChanged()
                 OnChanged()
             End Set
         End Property
-        Protected Overridable Sub OnDownChanged()
-            RaiseEvent DownChanged(Me, New ItemClickEventArgs(Me, Nothing))
-        End Sub
+        ''' <summary>A check button toggles Down before ItemClick is raised.</summary>
         Protected Overrides Sub OnClick(link As BarItemLink)
-            If ButtonStyle = BarButtonStyle.Check OrElse ButtonStyle = BarButtonStyle.CheckDropDown OrElse GroupIndex <> 0 Then
-                If Not (Down AndAlso GroupIndex <> 0 AndAlso Not AllowAllUp) Then Down = Not Down
-            End If
+            If ButtonStyle = BarButtonStyle.Check OrElse ButtonStyle = BarButtonStyle.CheckDropDown Then Down = Not Down
             MyBase.OnClick(link)
         End Sub
     End Class
 
     Public Class BarButtonItem
         Inherits BarBaseButtonItem
-        Public Sub New()
-        End Sub
-        Public Sub New(manager As BarManager, caption As String)
-            Me.Manager = manager : Me.Caption = caption
-        End Sub
     End Class
 
     ''' <summary>A toggle button: Checked is its Down state.</summary>
     Public Class BarCheckItem
         Inherits BarBaseButtonItem
-        Public Event CheckedChanged As ItemClickEventHandler
         Public Sub New()
             ButtonStyle = BarButtonStyle.Check
         End Sub
@@ -298,10 +268,6 @@ Namespace DevExpress.XtraBars
                 Down = value
             End Set
         End Property
-        Protected Overrides Sub OnDownChanged()
-            MyBase.OnDownChanged()
-            RaiseEvent CheckedChanged(Me, New ItemClickEventArgs(Me, Nothing))
-        End Sub
     End Class
 
     ''' <summary>Text shown in a bar or the status bar.</summary>
@@ -332,7 +298,7 @@ Namespace DevExpress.XtraBars
             End Set
         End Property
         ''' <summary>Picks entry <paramref name="index"/> as a click in the list does.</summary>
-        Public Sub PerformListItemClick(index As Integer)
+        Friend Sub PerformListItemClick(index As Integer)
             If index < 0 OrElse index >= Strings.Count Then Throw New ArgumentOutOfRangeException(NameOf(index))
             ItemIndex = index
             RaiseEvent ListItemClick(Me, New ListItemClickEventArgs(Me, index))
@@ -383,8 +349,6 @@ Namespace DevExpress.XtraBars
         Private _edit As RepositoryItem
         Public Event EditValueChanged As EventHandler
         Public Event ShowingEditor As ItemCancelEventHandler
-        Public Property EditWidth As Integer = 100
-        Public Property EditHeight As Integer
         Public Property Edit As RepositoryItem
             Get
                 Return _edit
@@ -432,12 +396,6 @@ Namespace DevExpress.XtraBars
         Public ReadOnly Property LinksPersistInfo As LinksInfo
         Public Property MenuCaption As String = ""
         Public Property ShowMenuCaption As Boolean
-        Public Function AddItem(item As BarItem) As BarItemLink
-            Return ItemLinks.Add(item)
-        End Function
-        Public Sub AddItems(items As BarItem())
-            ItemLinks.AddRange(items)
-        End Sub
     End Class
 
     Public Class BarSubItem
@@ -460,11 +418,6 @@ Namespace DevExpress.XtraBars
         End Sub
         Public ReadOnly Property Item As BarItem
         Public Property BeginGroup As Boolean
-        Public ReadOnly Property Caption As String
-            Get
-                Return Item.Caption
-            End Get
-        End Property
     End Class
 
     Public Class BarItemLinkCollection
@@ -483,23 +436,12 @@ Namespace DevExpress.XtraBars
             Next
             RaiseEvent CollectionChanged(Me, EventArgs.Empty)
         End Sub
-        Public Function Insert(index As Integer, item As BarItem, Optional beginGroup As Boolean = False) As BarItemLink
+        Private Function Insert(index As Integer, item As BarItem, beginGroup As Boolean) As BarItemLink
             Dim l As New BarItemLink(item, beginGroup)
             _links.Insert(index, l)
             RaiseEvent CollectionChanged(Me, EventArgs.Empty)
             Return l
         End Function
-        Public Sub Remove(link As BarItemLink)
-            If _links.Remove(link) Then RaiseEvent CollectionChanged(Me, EventArgs.Empty)
-        End Sub
-        Public Sub RemoveAt(index As Integer)
-            _links.RemoveAt(index)
-            RaiseEvent CollectionChanged(Me, EventArgs.Empty)
-        End Sub
-        Public Sub Clear()
-            _links.Clear()
-            RaiseEvent CollectionChanged(Me, EventArgs.Empty)
-        End Sub
         Public ReadOnly Property Count As Integer
             Get
                 Return _links.Count
@@ -523,11 +465,7 @@ Namespace DevExpress.XtraBars
         Public Sub New(item As BarItem)
             Me.Item = item
         End Sub
-        Public Sub New(item As BarItem, beginGroup As Boolean)
-            Me.Item = item : Me.BeginGroup = beginGroup
-        End Sub
         Public ReadOnly Property Item As BarItem
-        Public Property BeginGroup As Boolean
     End Class
 
     Public Class LinksInfo
@@ -543,7 +481,7 @@ Namespace DevExpress.XtraBars
         End Sub
         Protected Overrides Sub InsertItem(index As Integer, item As LinkPersistInfo)
             MyBase.InsertItem(index, item)
-            _links.Add(item.Item, item.BeginGroup)
+            _links.Add(item.Item)
         End Sub
     End Class
 

@@ -15,13 +15,9 @@ Namespace DevExpress.XtraBars
             _LinksPersistInfo = New LinksInfo(_ItemLinks)
             AddHandler _ItemLinks.CollectionChanged, Sub() Manager?.LayoutBars()
         End Sub
-        Public Sub New(manager As BarManager)
-            Me.New()
-            Me.Manager = manager
-        End Sub
         Public ReadOnly Property ItemLinks As BarItemLinkCollection
         Public ReadOnly Property LinksPersistInfo As LinksInfo
-        Public Property Manager As BarManager
+        Friend Property Manager As BarManager
         Public Property BarName As String = ""
         Public Property Text As String = ""
         Public Property DockCol As Integer
@@ -29,7 +25,6 @@ Namespace DevExpress.XtraBars
         Public Property DockStyle As BarDockStyle = BarDockStyle.Top
         Public Property Offset As Integer
         Public Property FloatLocation As Point
-        Public Property Visible As Boolean = True
     End Class
 
     ''' <summary>The area at one side of the form that holds the docked bars.</summary>
@@ -40,7 +35,6 @@ Namespace DevExpress.XtraBars
         Public Sub New()
             Controls.Add(Flow)
         End Sub
-        Public Property Manager As BarManager
         ''' <summary>Height (top/bottom) or width (left/right) follows the bars it holds.</summary>
         Friend Sub FitToBars()
             If Flow.Controls.Count = 0 Then
@@ -71,7 +65,6 @@ Namespace DevExpress.XtraBars
         End Sub
         Protected Overrides Sub InsertItem(index As Integer, item As BarDockControl)
             MyBase.InsertItem(index, item)
-            item.Manager = _owner
             _owner.LayoutBars()
         End Sub
     End Class
@@ -143,7 +136,7 @@ Namespace DevExpress.XtraBars
                     c.Dispose()
                 Next
                 Dim side = d.Dock
-                Dim shown = Bars.Where(Function(b) b.Visible AndAlso SideOf(b.DockStyle) = side).OrderBy(Function(b) b.DockRow).ThenBy(Function(b) b.DockCol).ToList()
+                Dim shown = Bars.Where(Function(b) SideOf(b.DockStyle) = side).OrderBy(Function(b) b.DockRow).ThenBy(Function(b) b.DockCol).ToList()
                 For i = 0 To shown.Count - 1
                     Dim v = BarView(shown(i))
                     d.Flow.Controls.Add(v)
@@ -181,8 +174,6 @@ Namespace DevExpress.XtraBars
         Inherits Component
         Implements ISupportInitialize
         Private _shown As ContextMenuStrip
-        Public Event Popup As EventHandler
-        Public Event CloseUp As EventHandler
         Public Sub New()
             _ItemLinks = New BarItemLinkCollection()
             _LinksPersistInfo = New LinksInfo(_ItemLinks)
@@ -194,41 +185,18 @@ Namespace DevExpress.XtraBars
         Public ReadOnly Property ItemLinks As BarItemLinkCollection
         Public ReadOnly Property LinksPersistInfo As LinksInfo
         Public Property Name As String = ""
-        Public Property Manager As BarManager
         Public Property Ribbon As DevExpress.XtraBars.Ribbon.RibbonControl
-        Public Property MenuCaption As String = ""
-        Public Property ShowCaption As Boolean
-        Public ReadOnly Property Visible As Boolean
-            Get
-                Return _shown IsNot Nothing AndAlso _shown.Visible
-            End Get
-        End Property
-        Public Sub AddItem(item As BarItem)
-            ItemLinks.Add(item)
-        End Sub
-        Public Sub AddItems(items As BarItem())
-            ItemLinks.AddRange(items)
-        End Sub
         ''' <summary>Shows the menu at a screen point.</summary>
         Public Sub ShowPopup(screenPoint As Point)
-            HidePopup()
+            _shown?.Close()
             Dim m As New ContextMenuStrip()
-            If ShowCaption AndAlso MenuCaption <> "" Then
-                m.Items.Add(New ToolStripLabel(MenuCaption) With {.Font = New Font(m.Font, FontStyle.Bold)})
-                m.Items.Add(New ToolStripSeparator())
-            End If
             FillMenu(m.Items, ItemLinks)
             AddHandler m.Closed, Sub()
-                                     RaiseEvent CloseUp(Me, EventArgs.Empty)
                                      If _shown Is m Then _shown = Nothing
+                                     m.BeginInvoke(New Action(AddressOf m.Dispose))
                                  End Sub
             _shown = m
-            RaiseEvent Popup(Me, EventArgs.Empty)
             m.Show(screenPoint)
-        End Sub
-        Public Sub HidePopup()
-            If _shown IsNot Nothing Then _shown.Close()
-            _shown = Nothing
         End Sub
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub

@@ -19,7 +19,7 @@ Namespace DevExpress.XtraBars
             Return inRibbon AndAlso (item.RibbonStyle And RibbonItemStyles.Large) <> 0 AndAlso (item.RibbonStyle <> RibbonItemStyles.All OrElse item.LargeGlyph IsNot Nothing)
         End Function
 
-        ''' <summary>Control that shows one link; Nothing for items without a view.</summary>
+        ''' <summary>Control that shows one link.</summary>
         Friend Function CreateView(link As BarItemLink, inRibbon As Boolean) As Control
             Dim item = link.Item
             If TypeOf item Is BarStaticItem Then Return New StaticView(link)
@@ -35,8 +35,10 @@ Namespace DevExpress.XtraBars
                 If Not l.Item.IsShown Then Continue For
                 If l.BeginGroup AndAlso Not first Then target.Add(New ToolStripSeparator())
                 first = False
-                If TypeOf l.Item Is BarButtonGroup Then
-                    FillMenu(target, CType(l.Item, BarButtonGroup).ItemLinks)
+                Dim bg = TryCast(l.Item, BarButtonGroup)
+                If bg IsNot Nothing AndAlso bg.MenuCaption = "" AndAlso bg.Caption = "" Then
+                    ' A button group without a caption shows its buttons in place.
+                    FillMenu(target, bg.ItemLinks)
                 Else
                     target.Add(MenuEntry(l))
                 End If
@@ -46,14 +48,14 @@ Namespace DevExpress.XtraBars
         Friend Function MenuEntry(link As BarItemLink) As ToolStripItem
             Dim item = link.Item
             If TypeOf item Is BarStaticItem Then Return New ToolStripLabel(item.Caption)
-            Dim mi As New ToolStripMenuItem(item.Caption, Scaled(If(item.Glyph, item.LargeGlyph), 16)) With {.Enabled = item.Enabled, .ToolTipText = item.Description}
+            Dim text = item.Caption
+            If TypeOf item Is BarCustomContainerItem AndAlso CType(item, BarCustomContainerItem).MenuCaption <> "" Then text = CType(item, BarCustomContainerItem).MenuCaption
+            Dim mi As New ToolStripMenuItem(text, Scaled(If(item.Glyph, item.LargeGlyph), 16)) With {.Enabled = item.Enabled, .ToolTipText = item.Description}
             If TypeOf item Is BarBaseButtonItem Then mi.Checked = CType(item, BarBaseButtonItem).Down
             If TypeOf item Is BarCustomContainerItem Then
                 FillMenu(mi.DropDownItems, CType(item, BarCustomContainerItem).ItemLinks)
             ElseIf TypeOf item Is BarListItem Then
                 FillList(mi.DropDownItems, CType(item, BarListItem))
-            ElseIf TypeOf item Is RibbonGalleryBarItem Then
-                FillGallery(mi.DropDownItems, CType(item, RibbonGalleryBarItem))
             Else
                 AddHandler mi.Click, Sub() item.ClickFromView(link)
             End If
@@ -74,20 +76,7 @@ Namespace DevExpress.XtraBars
             Next
         End Sub
 
-        ''' <summary>The gallery items, group by group; a click raises the gallery's ItemClick.</summary>
-        Friend Sub FillGallery(target As ToolStripItemCollection, gi As RibbonGalleryBarItem)
-            For Each g In gi.Gallery.Groups
-                If g.Caption <> "" Then target.Add(New ToolStripLabel(g.Caption) With {.Font = New Font(SystemFonts.MenuFont, FontStyle.Bold)})
-                For Each i In g.Items
-                    Dim it = i
-                    Dim mi As New ToolStripMenuItem(i.Caption, Scaled(i.Image, 16)) With {.Checked = i.Checked, .ToolTipText = i.Description}
-                    AddHandler mi.Click, Sub() If gi.Enabled Then gi.Gallery.PerformItemClick(it)
-                    target.Add(mi)
-                Next
-            Next
-        End Sub
-
-        ''' <summary>Shows the menu entries of <paramref name="links"/> below <paramref name="c"/>.</summary>
+        ''' <summary>Shows a menu filled by <paramref name="fill"/> below <paramref name="c"/>.</summary>
         Friend Sub DropMenu(c As Control, fill As Action(Of ToolStripItemCollection))
             Dim m As New ContextMenuStrip()
             fill(m.Items)
@@ -113,8 +102,7 @@ Namespace DevExpress.XtraBars
         Friend Sub ApplyCommon(v As Control, item As BarItem)
             v.Enabled = item.Enabled
             v.Visible = item.IsShown
-            Dim tip = If(item.Description <> "", item.Description, item.Hint)
-            If tip <> "" Then Tips.SetToolTip(v, tip)
+            If item.Description <> "" Then Tips.SetToolTip(v, item.Description)
         End Sub
     End Module
 
@@ -124,6 +112,13 @@ Namespace DevExpress.XtraBars
         Implements ILinkView
         Private ReadOnly _large As Boolean
         Public ReadOnly Property Link As BarItemLink Implements ILinkView.Link
+        ''' <summary>Image only (inside a button group) when the item has a glyph.</summary>
+        Friend Property Compact As Boolean
+        Friend ReadOnly Property Large As Boolean
+            Get
+                Return _large
+            End Get
+        End Property
         Public Sub New(link As BarItemLink, large As Boolean)
             Me.Link = link : _large = large
             Appearance = Appearance.Button
@@ -146,12 +141,12 @@ Namespace DevExpress.XtraBars
         Public Sub UpdateView() Implements ILinkView.UpdateView
             Dim item = Link.Item
             Dim caption = item.Caption
-            If TypeOf item Is BarListItem OrElse TypeOf item Is BarCustomContainerItem OrElse TypeOf item Is RibbonGalleryBarItem Then caption &= " ▾"
+            If TypeOf item Is BarListItem OrElse TypeOf item Is BarCustomContainerItem Then caption &= " ▾"
             Dim showText = Not (item.RibbonStyle = RibbonItemStyles.SmallWithoutText) OrElse Image Is Nothing
             Dim img = If(_large, If(item.LargeGlyph, item.Glyph), If(item.Glyph, item.LargeGlyph))
             If Not item.Enabled AndAlso item.GlyphDisabled IsNot Nothing Then img = item.GlyphDisabled
             Image = Scaled(img, If(_large, 32, 16))
-            Text = If(item.RibbonStyle = RibbonItemStyles.SmallWithoutText AndAlso Image IsNot Nothing, "", caption)
+            Text = If((Compact OrElse item.RibbonStyle = RibbonItemStyles.SmallWithoutText) AndAlso Image IsNot Nothing, "", caption)
             If TypeOf item Is BarBaseButtonItem Then Checked = CType(item, BarBaseButtonItem).Down
             BackColor = If(Checked, FlatAppearance.CheckedBackColor, Color.Empty)
             ApplyCommon(Me, item)
@@ -170,28 +165,49 @@ Namespace DevExpress.XtraBars
             MyBase.OnFontChanged(e)
             FitSize()
         End Sub
+        Private _dropTimer As Timer
+        Private _afterDouble As Boolean
         Protected Overrides Sub OnClick(e As EventArgs)
             MyBase.OnClick(e)
             Dim item = Link.Item
+            ' The second click of a double-click only raises ItemDoubleClick.
+            If _afterDouble Then _afterDouble = False : Return
             If Not item.Enabled Then Return
+            Dim drops = TypeOf item Is BarListItem OrElse TypeOf item Is BarCustomContainerItem
+            If drops AndAlso item.HasDoubleClickHandlers Then
+                ' The list opens once a double-click (ItemDoubleClick) can no longer follow.
+                If _dropTimer Is Nothing Then
+                    _dropTimer = New Timer With {.Interval = SystemInformation.DoubleClickTime}
+                    AddHandler _dropTimer.Tick, Sub()
+                                                    _dropTimer.Stop()
+                                                    OpenDrop()
+                                                End Sub
+                End If
+                _dropTimer.Start()
+            Else
+                OpenDrop()
+            End If
+        End Sub
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing AndAlso _dropTimer IsNot Nothing Then _dropTimer.Dispose()
+            MyBase.Dispose(disposing)
+        End Sub
+        Private Sub OpenDrop()
+            Dim item = Link.Item
             If TypeOf item Is BarListItem Then
                 DropMenu(Me, Sub(items) FillList(items, CType(item, BarListItem)))
             ElseIf TypeOf item Is BarCustomContainerItem Then
                 DropMenu(Me, Sub(items) FillMenu(items, CType(item, BarCustomContainerItem).ItemLinks))
-            ElseIf TypeOf item Is RibbonGalleryBarItem Then
-                DropMenu(Me, Sub(items) FillGallery(items, CType(item, RibbonGalleryBarItem)))
-            ElseIf TypeOf item Is BarBaseButtonItem AndAlso CType(item, BarBaseButtonItem).ActAsDropDown AndAlso CType(item, BarBaseButtonItem).DropDownControl IsNot Nothing Then
-                CType(item, BarBaseButtonItem).DropDownControl.ShowPopup(PointToScreen(New Point(0, Height)))
             Else
                 item.ClickFromView(Link)
             End If
         End Sub
         Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
             MyBase.OnMouseDown(e)
-            If e.Button = MouseButtons.Left AndAlso e.Clicks = 2 Then Link.Item.DoubleClickFromView(Link)
-            If e.Button = MouseButtons.Right AndAlso TypeOf Link.Item Is BarBaseButtonItem Then
-                Dim dd = CType(Link.Item, BarBaseButtonItem).DropDownControl
-                If dd IsNot Nothing Then dd.ShowPopup(PointToScreen(e.Location))
+            If e.Button = MouseButtons.Left AndAlso e.Clicks = 2 Then
+                _dropTimer?.Stop()
+                _afterDouble = True
+                Link.Item.DoubleClickFromView(Link)
             End If
         End Sub
     End Class
@@ -248,6 +264,10 @@ Namespace DevExpress.XtraBars
                 Next
                 For Each l In g.ItemLinks
                     Dim v = CreateView(l, False)
+                    If TypeOf v Is ButtonView Then
+                        CType(v, ButtonView).Compact = True
+                        CType(v, ILinkView).UpdateView()
+                    End If
                     If v IsNot Nothing Then Controls.Add(v)
                 Next
             End If
@@ -287,7 +307,7 @@ Namespace DevExpress.XtraBars
             _made = True
             _edit = Item.Edit
             If _editor IsNot Nothing Then _editor.Dispose()
-            Dim w = Math.Max(Item.EditWidth, 60)
+            Const w = 100
             If TypeOf _edit Is RepositoryItemCheckEdit Then
                 Dim cb As New CheckBox With {.AutoSize = True, .Margin = New Padding(2, 4, 2, 0)}
                 AddHandler cb.CheckedChanged, Sub() If Not _updating Then Item.EditValue = cb.Checked

@@ -91,7 +91,6 @@ Namespace DevExpress.XtraBars.Ribbon
     Public Class RibbonPageGroup
         Inherits Component
         Private _text As String = ""
-        Private _visible As Boolean = True
         Friend Event TextChanged As EventHandler
         Public Sub New()
             _ItemLinks = New BarItemLinkCollection()
@@ -103,12 +102,9 @@ Namespace DevExpress.XtraBars.Ribbon
         End Sub
         Public ReadOnly Property ItemLinks As BarItemLinkCollection
         Public Property Name As String = ""
-        Public Property Tag As Object
         Public Property Glyph As Image
-        Public Property ShowCaptionButton As Boolean = True
-        Public Property AllowTextClipping As Boolean = True
         ''' <summary>The page that holds the group.</summary>
-        Public Property Page As RibbonPage
+        Friend Property Page As RibbonPage
         Public Property Text As String
             Get
                 Return _text
@@ -116,14 +112,6 @@ Namespace DevExpress.XtraBars.Ribbon
             Set(value As String)
                 _text = If(value, "")
                 RaiseEvent TextChanged(Me, EventArgs.Empty)
-            End Set
-        End Property
-        Public Property Visible As Boolean
-            Get
-                Return _visible
-            End Get
-            Set(value As Boolean)
-                _visible = value : Page?.Changed(True)
             End Set
         End Property
     End Class
@@ -146,7 +134,6 @@ Namespace DevExpress.XtraBars.Ribbon
     Public Class RibbonPage
         Inherits Component
         Private _text As String = ""
-        Private _visible As Boolean = True
         Private _image As Image
         Public Sub New()
             _Groups = New RibbonPageGroupCollection(Me)
@@ -159,8 +146,7 @@ Namespace DevExpress.XtraBars.Ribbon
         Public ReadOnly Property Groups As RibbonPageGroupCollection
         Public ReadOnly Property Appearance As New DevExpress.Utils.AppearanceObject
         Public Property Name As String = ""
-        Public Property Tag As Object
-        Public Property Ribbon As RibbonControl
+        Friend Property Ribbon As RibbonControl
         Public Property Text As String
             Get
                 Return _text
@@ -175,14 +161,6 @@ Namespace DevExpress.XtraBars.Ribbon
             End Get
             Set(value As Image)
                 _image = value : Changed(False)
-            End Set
-        End Property
-        Public Property Visible As Boolean
-            Get
-                Return _visible
-            End Get
-            Set(value As Boolean)
-                _visible = value : Changed(True)
             End Set
         End Property
         ''' <summary>Tells the ribbon to redraw the tab or (structure) to rebuild the page.</summary>
@@ -210,9 +188,8 @@ Namespace DevExpress.XtraBars.Ribbon
         End Sub
         Public ReadOnly Property Pages As RibbonPageCollection
         Public Property Name As String = ""
-        Public Property Text As String = ""
-        Public Property Color As Color
-        Public Property Ribbon As RibbonControl
+        Friend Property Ribbon As RibbonControl
+        ''' <summary>The category's pages are shown as tabs only while it is visible.</summary>
         Public Property Visible As Boolean
             Get
                 Return _visible
@@ -234,7 +211,7 @@ Namespace DevExpress.XtraBars.Ribbon
         Inherits Control
         Implements ISupportInitialize, DevExpress.Utils.Menu.IDXMenuManager
         Friend Const ExpandedHeight As Integer = 122, MinimizedHeight As Integer = 24
-        Private ReadOnly _tabs As New TabControl With {.Dock = DockStyle.Fill, .DrawMode = TabDrawMode.OwnerDrawFixed}
+        Private ReadOnly _tabs As New TabControl With {.Dock = DockStyle.Fill, .DrawMode = TabDrawMode.OwnerDrawFixed, .ItemSize = New Size(0, 20)}
         Private _initializing, _dirty, _posted, _minimized, _building As Boolean
         Private ReadOnly _menus As New Dictionary(Of Control, PopupMenu)
         Private _hookedForm As Form
@@ -296,7 +273,7 @@ Namespace DevExpress.XtraBars.Ribbon
         End Property
 
         ''' <summary>The page whose tab is selected.</summary>
-        Public ReadOnly Property SelectedPage As RibbonPage
+        Private ReadOnly Property SelectedPage As RibbonPage
             Get
                 Return If(_tabs.SelectedTab Is Nothing, Nothing, CType(_tabs.SelectedTab.Tag, RibbonPage))
             End Get
@@ -309,11 +286,6 @@ Namespace DevExpress.XtraBars.Ribbon
             _menus(control) = menu
             If Not hooked Then HookMenu(control, control)
         End Sub
-        Public Function GetPopupContextMenu(control As Control) As PopupMenu
-            Dim m As PopupMenu = Nothing
-            _menus.TryGetValue(control, m)
-            Return m
-        End Function
         Private Sub HookMenu(owner As Control, c As Control)
             AddHandler c.MouseUp, Sub(s, e)
                                       Dim m As PopupMenu = Nothing
@@ -364,6 +336,7 @@ Namespace DevExpress.XtraBars.Ribbon
         Protected Overrides Sub OnHandleCreated(e As EventArgs)
             MyBase.OnHandleCreated(e)
             If _dirty Then Rebuild()
+            HookForm()
         End Sub
 
         Protected Overrides Sub OnParentChanged(e As EventArgs)
@@ -374,10 +347,7 @@ Namespace DevExpress.XtraBars.Ribbon
         ''' <summary>Item shortcuts (ItemShortcut) act on the form that holds the ribbon.</summary>
         Private Sub HookForm()
             Dim f = FindForm()
-            If f Is Nothing OrElse f Is _hookedForm Then
-                If f Is Nothing AndAlso Parent IsNot Nothing Then AddHandler Parent.ParentChanged, Sub() HookForm()
-                Return
-            End If
+            If f Is Nothing OrElse f Is _hookedForm Then Return
             _hookedForm = f
             f.KeyPreview = True
             AddHandler f.KeyDown, Sub(s, e) If BarShortcuts.Run(Items, e.KeyData) Then e.Handled = True
@@ -385,9 +355,9 @@ Namespace DevExpress.XtraBars.Ribbon
 
         ''' <summary>Pages shown as tabs: the visible pages, then those of visible categories.</summary>
         Private Function ShownPages() As List(Of RibbonPage)
-            Dim l = Pages.Where(Function(p) p.Visible).ToList()
+            Dim l = Pages.ToList()
             For Each c In PageCategories
-                If c.Visible Then l.AddRange(c.Pages.Where(Function(p) p.Visible))
+                If c.Visible Then l.AddRange(c.Pages)
             Next
             Return l
         End Function
@@ -421,9 +391,9 @@ Namespace DevExpress.XtraBars.Ribbon
         End Function
 
         Private Function BuildPageContent(p As RibbonPage) As Control
-            Dim flow As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .WrapContents = False, .AutoScroll = True, .Padding = New Padding(0), .BackColor = SystemColors.Window}
+            Dim flow As New PageFlow With {.Dock = DockStyle.Fill, .WrapContents = False, .AutoScroll = True, .Padding = New Padding(0), .BackColor = SystemColors.Window}
             For Each g In p.Groups
-                If g.Visible Then flow.Controls.Add(New GroupPanel(g))
+                flow.Controls.Add(New GroupPanel(g))
             Next
             Return flow
         End Function
@@ -463,6 +433,19 @@ Namespace DevExpress.XtraBars.Ribbon
         End Sub
     End Class
 
+    ''' <summary>The groups of a page side by side, as high as the page.</summary>
+    Friend Class PageFlow
+        Inherits FlowLayoutPanel
+        Protected Overrides Sub OnLayout(e As LayoutEventArgs)
+            Dim wide = Controls.Cast(Of Control).Sum(Function(c) c.Width + c.Margin.Horizontal) > Width
+            Dim h = Height - If(wide, SystemInformation.HorizontalScrollBarHeight, 0)
+            For Each c As Control In Controls
+                c.Height = Math.Max(40, h - c.Margin.Vertical)
+            Next
+            MyBase.OnLayout(e)
+        End Sub
+    End Class
+
     ''' <summary>One page group: large links take a column each, small ones stack three to a column.</summary>
     Friend Class GroupPanel
         Inherits Panel
@@ -494,6 +477,8 @@ Namespace DevExpress.XtraBars.Ribbon
                 If c Is _caption Then Continue For
                 Dim v = TryCast(c, ILinkView)
                 If v IsNot Nothing AndAlso Not v.Link.Item.IsShown Then Continue For
+                Dim bv = TryCast(c, ButtonView)
+                If bv IsNot Nothing AndAlso bv.Large Then c.Height = area
                 If c.Height > area \ 2 Then
                     If y > top Then x += colW + 2 : colW = 0
                     c.Location = New Point(x, top)
@@ -560,55 +545,21 @@ Namespace DevExpress.XtraBars.Ribbon
         Public Property SubMenuHoverColor As Color
     End Class
 
-    ''' <summary>One entry of a gallery.</summary>
-    Public Class GalleryItem
-        Public Sub New()
-        End Sub
-        Public Sub New(image As Image, caption As String, description As String)
-            Me.Image = image : Me.Caption = caption : Me.Description = description
-        End Sub
-        Public Property Caption As String = ""
-        Public Property Description As String = ""
-        Public Property Image As Image
-        Public Property Tag As Object
-        Public Property Value As Object
-        Public Property Checked As Boolean
-    End Class
-
     Public Class GalleryItemGroup
-        Public Property Caption As String = ""
-        Public ReadOnly Property Items As New NotifyList(Of GalleryItem)(Sub(i)
-                                                                            End Sub, Sub(i)
-                                                                                     End Sub)
     End Class
-
-    Public Class GalleryItemClickEventArgs
-        Inherits EventArgs
-        Public Sub New(gallery As RibbonGallery, item As GalleryItem)
-            Me.Gallery = gallery : Me.Item = item
-        End Sub
-        Public ReadOnly Property Gallery As RibbonGallery
-        Public ReadOnly Property Item As GalleryItem
-    End Class
-    Public Delegate Sub GalleryItemClickEventHandler(sender As Object, e As GalleryItemClickEventArgs)
 
     ''' <summary>The items of a gallery bar item, in groups.</summary>
     Public Class RibbonGallery
-        Public Event ItemClick As GalleryItemClickEventHandler
         Public Property ColumnCount As Integer
         Public Property ImageSize As Size
         Public ReadOnly Property Groups As New NotifyList(Of GalleryItemGroup)(Sub(g)
                                                                                   End Sub, Sub(g)
                                                                                            End Sub)
-        ''' <summary>Picks <paramref name="item"/> as a click in the gallery does.</summary>
-        Public Sub PerformItemClick(item As GalleryItem)
-            RaiseEvent ItemClick(Me, New GalleryItemClickEventArgs(Me, item))
-        End Sub
     End Class
 End Namespace
 
 Namespace DevExpress.XtraBars
-    ''' <summary>Gallery in a ribbon group: a drop-down of its gallery items.</summary>
+    ''' <summary>Gallery in a ribbon group, shown as a button (ItemClick).</summary>
     Public Class RibbonGalleryBarItem
         Inherits BarItem
         Public ReadOnly Property Gallery As New DevExpress.XtraBars.Ribbon.RibbonGallery

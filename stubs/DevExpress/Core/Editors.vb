@@ -3,7 +3,6 @@
 ' the WinForms TextBox, CheckBox, Button, Label, SplitContainer and BindingNavigator.
 Imports System.ComponentModel
 Imports DevExpress.LookAndFeel
-Imports DevExpress.Utils
 Imports DevExpress.XtraEditors.Controls
 Imports DevExpress.XtraEditors.Repository
 
@@ -20,7 +19,7 @@ Namespace DevExpress.XtraEditors
         TextAndVisual = 3
     End Enum
 
-    ''' <summary>Shared look of the editors that point at it (LookAndFeel, Appearance).</summary>
+    ''' <summary>Shared look (LookAndFeel) of the editors that point at it.</summary>
     Public Class StyleController
         Inherits Component
         Implements ISupportInitialize
@@ -36,27 +35,13 @@ Namespace DevExpress.XtraEditors
         End Sub
     End Class
 
-    ''' <summary>Single-line text editor on a TextBox; EditValue is the text.</summary>
+    ''' <summary>Single-line text editor on a TextBox.</summary>
     Public Class TextEdit
         Inherits TextBox
-        Public Event EditValueChanged As EventHandler
         Public Sub New()
             Properties = New RepositoryItemTextEdit
         End Sub
         Public ReadOnly Property Properties As RepositoryItemTextEdit
-        Public Property StyleController As StyleController
-        Public Property EditValue As Object
-            Get
-                Return Text
-            End Get
-            Set(value As Object)
-                Text = If(value Is Nothing OrElse IsDBNull(value), "", value.ToString())
-            End Set
-        End Property
-        Protected Overrides Sub OnTextChanged(e As EventArgs)
-            MyBase.OnTextChanged(e)
-            RaiseEvent EditValueChanged(Me, e)
-        End Sub
     End Class
 
     ''' <summary>Check box; Properties.Caption is its text.</summary>
@@ -145,6 +130,15 @@ Namespace DevExpress.XtraEditors
             Panel1?.ApplyMin() : Panel2?.ApplyMin()
             ApplyPosition()
         End Sub
+        ' Form auto-scaling scales the position and the minimum sizes with the controls.
+        Protected Overrides Sub ScaleControl(factor As SizeF, specified As BoundsSpecified)
+            Dim k = If(Horizontal, factor.Width, factor.Height)
+            If (specified And BoundsSpecified.Location) <> 0 Then ' once per pass (Mono scales location and size apart)
+                If _pos > 0 Then _pos = CInt(_pos * k)
+                Panel1.Scale(k) : Panel2.Scale(k)
+            End If
+            MyBase.ScaleControl(factor, specified)
+        End Sub
         ' A splitter dragged by the user sets the new position.
         Private Sub Moved(sender As Object, e As SplitterEventArgs) Handles Me.SplitterMoved
             If Not _init AndAlso Not _busy AndAlso _pos >= 0 Then _pos = If(_fixed = SplitFixedPanel.Panel2, Extent() - SplitterDistance - SplitterWidth, SplitterDistance)
@@ -175,6 +169,9 @@ Namespace DevExpress.XtraEditors
                 _min = value : ApplyMin()
             End Set
         End Property
+        Friend Shadows Sub Scale(k As Single)
+            _min = CInt(_min * k)
+        End Sub
         Friend Sub ApplyMin()
             Try
                 If _n = 1 Then _owner.Panel1MinSize = _min Else _owner.Panel2MinSize = _min

@@ -1,7 +1,6 @@
 ' Stand-in for DevExpress XtraEditors list boxes (ListBoxControl, ImageListBoxControl, CheckedListBoxControl with
 ' ListBoxDrawItemEventArgs, ImageListBoxItem, CheckedListBoxItem, ItemCheckEventArgs) on an owner-drawn WinForms ListBox.
 Imports System.ComponentModel
-Imports DevExpress.LookAndFeel
 Imports DevExpress.Utils
 Imports DevExpress.XtraEditors.Controls
 

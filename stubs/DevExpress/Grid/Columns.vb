@@ -7,21 +7,12 @@ Namespace DevExpress.XtraGrid.Columns
     Public Class OptionsColumn
         Friend Col As GridColumn
         Private _ReadOnly As Boolean
-        Private _AllowEdit As Boolean = True
         Public Property [ReadOnly] As Boolean
             Get
                 Return _ReadOnly
             End Get
             Set(value As Boolean)
                 _ReadOnly = value : Col.Changed()
-            End Set
-        End Property
-        Public Property AllowEdit As Boolean
-            Get
-                Return _AllowEdit
-            End Get
-            Set(value As Boolean)
-                _AllowEdit = value : Col.Changed()
             End Set
         End Property
     End Class
@@ -90,12 +81,9 @@ Namespace DevExpress.XtraGrid.Columns
         End Property
         Friend ReadOnly Property IsReadOnly As Boolean
             Get
-                Return OptionsColumn.ReadOnly OrElse Not OptionsColumn.AllowEdit
+                Return OptionsColumn.ReadOnly
             End Get
         End Property
-        Public Overrides Function ToString() As String
-            Return Caption
-        End Function
     End Class
 
     Public Class GridColumnCollection
@@ -104,12 +92,6 @@ Namespace DevExpress.XtraGrid.Columns
         Friend Sub New(view As DevExpress.XtraGrid.Views.Base.ColumnView)
             _View = view
         End Sub
-        ''' <summary>The column bound to the given field, or Nothing.</summary>
-        Default Public Overloads ReadOnly Property Item(fieldName As String) As GridColumn
-            Get
-                Return Me.FirstOrDefault(Function(c) String.Equals(c.FieldName, fieldName, StringComparison.OrdinalIgnoreCase))
-            End Get
-        End Property
         Public Sub AddRange(columns As GridColumn())
             For Each c In columns
                 Add(c)

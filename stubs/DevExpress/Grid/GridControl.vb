@@ -41,7 +41,6 @@ Namespace DevExpress.XtraGrid
     ''' <summary>Holds a grid filling its client area (made by GridControl.CreateSplitContainer).</summary>
     Public Class GridSplitContainer
         Inherits Panel
-        Public Property Grid As GridControl
     End Class
 
     Public Class GridControl
@@ -301,7 +300,7 @@ Namespace DevExpress.XtraGrid
 
         ''' <summary>Puts the grid into a GridSplitContainer that takes the grid's place in its parent.</summary>
         Public Function CreateSplitContainer() As GridSplitContainer
-            Dim sc As New GridSplitContainer With {.Grid = Me, .Dock = Dock, .Bounds = Bounds, .Name = Name & "_Split"}
+            Dim sc As New GridSplitContainer With {.Dock = Dock, .Bounds = Bounds, .Name = Name & "_Split"}
             Dim p = Parent
             If p IsNot Nothing Then
                 Dim i = p.Controls.GetChildIndex(Me)

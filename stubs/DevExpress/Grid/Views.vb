@@ -139,12 +139,10 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         ''' <summary>The rows as the view sees them (the BindingContext's list when there is one).</summary>
         Friend Function DataList() As IList
-            If Source Is Nothing Then Return New ArrayList
+            Dim cm = Manager()
+            If cm IsNot Nothing Then Return cm.List
             Try
-                Dim ctx = If(GridControl Is Nothing, Nothing, GridControl.BindingContext)
-                Dim cm = If(ctx Is Nothing, Nothing, TryCast(ctx(Source, Member), CurrencyManager))
-                If cm IsNot Nothing Then Return cm.List
-                Return ListBindingHelper.GetList(Source, Member)
+                Return If(Source Is Nothing, New ArrayList, ListBindingHelper.GetList(Source, Member))
             Catch
                 Return New ArrayList
             End Try
@@ -155,7 +153,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return If(l Is Nothing OrElse rowHandle < 0 OrElse rowHandle >= l.Count, Nothing, l(rowHandle))
         End Function
 
-        Public ReadOnly Property RowCount As Integer
+        Friend ReadOnly Property RowCount As Integer
             Get
                 Dim l = DataList()
                 Return If(l Is Nothing, 0, l.Count)
@@ -202,7 +200,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                 If cm IsNot Nothing AndAlso value >= 0 AndAlso value < cm.Count Then cm.Position = value
             End Set
         End Property
-        Public Overridable ReadOnly Property FocusedColumn As GridColumn
+        Friend Overridable ReadOnly Property FocusedColumn As GridColumn
             Get
                 Return ShownColumns().FirstOrDefault()
             End Get
@@ -218,12 +216,23 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private _Panel As Panel
         Private _Table As TableLayoutPanel
         Protected CardWidthValue As Integer = 400
+        Private _Posting As Boolean
 
         Friend Overrides Function DisplayControl() As Control
             If _Panel Is Nothing Then
                 _Panel = New Panel With {.Dock = DockStyle.Fill, .AutoScroll = True}
                 _Table = New TableLayoutPanel With {.ColumnCount = 2, .AutoSize = True, .Location = New Point(6, 6), .CellBorderStyle = TableLayoutPanelCellBorderStyle.Single}
                 _Panel.Controls.Add(_Table)
+                ' Mono activates a binding only when its control finds a BindingContext; when the card
+                ' was bound before it was placed (or shown), bind it again once it is.
+                Dim recheck As EventHandler = Sub(s, e)
+                                                  If Source IsNot Nothing AndAlso _Panel.BindingContext IsNot Nothing AndAlso
+                                                     _Table.Controls.Cast(Of Control).Any(Function(c) c.DataBindings.Count > 0 AndAlso c.DataBindings(0).BindingManagerBase Is Nothing) Then Bind(Source, Member)
+                                              End Sub
+                AddHandler _Panel.ParentChanged, recheck
+                AddHandler _Panel.BindingContextChanged, recheck
+                AddHandler _Panel.VisibleChanged, recheck
+                AddHandler _Panel.HandleCreated, recheck
             End If
             Return _Panel
         End Function
@@ -256,17 +265,24 @@ Namespace DevExpress.XtraGrid.Views.Base
                     ed = New TextBox With {.ReadOnly = col.IsReadOnly}
                 End If
                 ed.Width = Math.Max(80, CardWidthValue - 140)
-                Dim b = ed.DataBindings.Add("Text", source, If(Me.Member = "", col.FieldName, Me.Member & "." & col.FieldName), True, DataSourceUpdateMode.OnValidation, "")
-                Dim c0 = col
-                AddHandler b.BindingComplete, Sub(s, e)
-                                                  If e.BindingCompleteContext = BindingCompleteContext.DataSourceUpdate AndAlso e.BindingCompleteState = BindingCompleteState.Success Then
-                                                      OnCellValueChanged(FocusedRowHandle, c0, GetRowCellValue(FocusedRowHandle, c0))
-                                                  End If
-                                              End Sub
                 _Table.RowCount = row + 1
                 _Table.Controls.Add(lbl, 0, row)
                 _Table.Controls.Add(ed, 1, row)
                 row += 1
+                Dim b = ed.DataBindings.Add("Text", source, If(Me.Member = "", col.FieldName, Me.Member & "." & col.FieldName), True, If(col.IsReadOnly, DataSourceUpdateMode.Never, DataSourceUpdateMode.OnValidation), "")
+                Dim c0 = col
+                AddHandler b.BindingComplete, Sub(s, e)
+                                                  If e.BindingCompleteContext = BindingCompleteContext.DataSourceUpdate AndAlso e.BindingCompleteState = BindingCompleteState.Success AndAlso Not _Posting Then
+                                                      ' The edited value is posted to the row at once (so a later Update sees it).
+                                                      _Posting = True
+                                                      Try
+                                                          Manager()?.EndCurrentEdit()
+                                                      Finally
+                                                          _Posting = False
+                                                      End Try
+                                                      OnCellValueChanged(FocusedRowHandle, c0, GetRowCellValue(FocusedRowHandle, c0))
+                                                  End If
+                                              End Sub
             Next
             _Table.ResumeLayout()
         End Sub
@@ -412,7 +428,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 End If
             End Set
         End Property
-        Public Overrides ReadOnly Property FocusedColumn As GridColumn
+        Friend Overrides ReadOnly Property FocusedColumn As GridColumn
             Get
                 If Dgv IsNot Nothing AndAlso Dgv.CurrentCell IsNot Nothing Then Return ColumnOf(Dgv.CurrentCell.ColumnIndex)
                 Return MyBase.FocusedColumn
@@ -455,11 +471,6 @@ Namespace DevExpress.XtraGrid.Views.Card
 
     Public Class CardView
         Inherits DevExpress.XtraGrid.Views.Base.CardViewBase
-        Public Sub New()
-        End Sub
-        Public Sub New(ownerGrid As GridControl)
-            GridControl = ownerGrid
-        End Sub
         Public Property BorderStyle As DevExpress.XtraEditors.Controls.BorderStyles
         Public Property CardWidth As Integer
             Get
@@ -494,11 +505,6 @@ Namespace DevExpress.XtraGrid.Views.Layout
 
     Public Class LayoutView
         Inherits DevExpress.XtraGrid.Views.Base.CardViewBase
-        Public Sub New()
-        End Sub
-        Public Sub New(ownerGrid As GridControl)
-            GridControl = ownerGrid
-        End Sub
         Public Property TemplateCard As LayoutViewCard
     End Class
 

@@ -540,7 +540,12 @@ Namespace DevExpress.XtraRichEdit.API.Native
             For Each i In Images.Where(Function(x) x.Pos.Pos >= b(0) AndAlso (x.Pos.Pos < b(1) OrElse b(1) = Length)).ToList()
                 Images.Remove(i) : Tracked.Remove(i.Pos)
             Next
-            _tables.List.RemoveAll(Function(t) t.Cells(0, 0)._range.S.Pos >= b(0) AndAlso t.Range.E.Pos <= b(1) + 1)
+            For Each t In _tables.List.Where(Function(x) x.Cells(0, 0)._range.S.Pos >= b(0) AndAlso x.Range.E.Pos <= b(1) + 1).ToList()
+                _tables.List.Remove(t)
+                For Each c In t.Cells
+                    Untrack(c._range.S, c._range.E)
+                Next
+            Next
             If b(1) > b(0) Then Edit(b(0), b(1) - b(0), "") Else RaiseEvent ContentChanged(Me, EventArgs.Empty)
         End Sub
 
@@ -556,7 +561,7 @@ Namespace DevExpress.XtraRichEdit.API.Native
             Using tmp As New RichTextBox()
                 If If(rtfText, "").TrimStart().StartsWith("{\rtf") Then tmp.Rtf = rtfText Else tmp.Text = If(rtfText, "")
                 Dim t = tmp.Text
-                If tmp.Rtf IsNot Nothing AndAlso rtfText.TrimStart().StartsWith("{\rtf") AndAlso t.EndsWith(vbLf) Then t = t.Substring(0, t.Length - 1)
+                If rtfText.TrimStart().StartsWith("{\rtf") AndAlso t.EndsWith(vbLf) Then t = t.Substring(0, t.Length - 1)
                 Edit(s, 0, t)
                 CopyRuns(tmp, t.Length, s)
                 Return New DocumentRange(New DocumentPosition(s), New DocumentPosition(s + t.Length))

@@ -122,14 +122,15 @@ Namespace DevExpress.XtraRichEdit
                 Return r.Substring(0, i) & "{\*\dmodoc " & model & "}" & r.Substring(i)
             End Get
             Set(value As String)
+                Dim isRtf = If(value, "").TrimStart().StartsWith("{\rtf")
                 _doc.Busy += 1
                 Try
                     _doc.ClearModel()
-                    If If(value, "").TrimStart().StartsWith("{\rtf") Then Rtf = value Else MyBase.Text = If(value, "")
+                    If isRtf Then Rtf = value Else MyBase.Text = If(value, "").Replace(vbCrLf, vbLf)
                 Finally
                     _doc.Busy -= 1
                 End Try
-                _doc.LoadModel(value)
+                If isRtf Then _doc.LoadModel(value) Else _doc.SyncText()
                 Me.Select(0, 0)
                 RaiseEvent DocumentLoaded(Me, EventArgs.Empty)
             End Set

@@ -14,28 +14,28 @@ Namespace DevExpress.XtraRichEdit.UI
         End Function
     End Module
 
-    ''' <summary>Links the command items of a ribbon or bar manager to a RichEditControl.</summary>
-    Public Class RichEditCommandBarButtonItem : Inherits BarButtonItem
+    ''' <summary>Bases of the command items: the caption comes from the class name.</summary>
+    Public Class UiButtonItem : Inherits BarButtonItem
         Public Sub New()
             Caption = UiText.Caption(Me)
         End Sub
     End Class
-    Public Class RichEditCommandBarCheckItem : Inherits BarCheckItem
+    Public Class UiCheckItem : Inherits BarCheckItem
         Public Sub New()
             Caption = UiText.Caption(Me)
         End Sub
     End Class
-    Public Class RichEditCommandBarSubItem : Inherits BarSubItem
+    Public Class UiSubItem : Inherits BarSubItem
         Public Sub New()
             Caption = UiText.Caption(Me)
         End Sub
     End Class
-    Public Class RichEditCommandBarEditItem : Inherits BarEditItem
+    Public Class UiEditItem : Inherits BarEditItem
         Public Sub New()
             Caption = UiText.Caption(Me)
         End Sub
     End Class
-    Public Class RichEditCommandGalleryBarItem : Inherits RibbonGalleryBarItem
+    Public Class UiGalleryItem : Inherits RibbonGalleryBarItem
         Public Sub New()
             Caption = UiText.Caption(Me)
         End Sub
@@ -44,218 +44,223 @@ Namespace DevExpress.XtraRichEdit.UI
     ''' <summary>Links the command items of a ribbon or bar manager to a RichEditControl.</summary>
     Public Class RichEditBarController
         Inherits System.ComponentModel.Component
+        Implements System.ComponentModel.ISupportInitialize
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
         Public Property Control As RichEditControl
         Public ReadOnly Property BarItems As New List(Of BarItem)
     End Class
 
-    Public Class AddSpacingAfterParagraphItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class AddSpacingBeforeParagraphItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class ChangeFloatingObjectFillColorItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class ChangeFloatingObjectOutlineColorItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class ChangeFontBackColorItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class ChangeFontColorItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class ChangePageColorItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class ChangeParagraphBackColorItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class ChangeRangeEditingPermissionsItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class ChangeSectionPaperKindItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class ChangeTableBorderColorItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class ChangeTableCellsShadingItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class CheckSpellingItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class ClearFormattingItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class ClosePageHeaderFooterItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class CopyItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class CutItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class DecreaseIndentItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class DeleteTableColumnsItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class DeleteTableItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class DeleteTableRowsItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class EditPageFooterItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class EditPageHeaderItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class FileNewItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class FileOpenItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class FileSaveAsItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class FileSaveItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class FindItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class FloatingObjectBringForwardItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class FloatingObjectBringInFrontOfTextItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class FloatingObjectBringToFrontItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class FloatingObjectSendBackwardItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class FloatingObjectSendBehindTextItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class FloatingObjectSendToBackItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class FontSizeDecreaseItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class FontSizeIncreaseItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class GoToNextHeaderFooterItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class GoToPageFooterItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class GoToPageHeaderItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class GoToPreviousHeaderFooterItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class IncreaseIndentItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class InsertBookmarkItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class InsertColumnBreakItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class InsertEquationsCaptionItems : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class InsertFiguresCaptionItems : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class InsertFloatingPictureItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class InsertHyperlinkItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class InsertMergeFieldItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class InsertPageBreakItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class InsertPageCountItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class InsertPageNumberItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class InsertPictureItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class InsertSectionBreakEvenPageItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class InsertSectionBreakNextPageItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class InsertSectionBreakOddPageItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class InsertSymbolItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class InsertTableColumnToLeftItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class InsertTableColumnToRightItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class InsertTableItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class InsertTableOfContentsItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class InsertTableOfEquationsItems : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class InsertTableOfFiguresItems : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class InsertTableOfTablesItems : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class InsertTableRowAboveItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class InsertTableRowBelowItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class InsertTablesCaptionItems : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class InsertTextBoxItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class MakeTextLowerCaseItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class MakeTextUpperCaseItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class MergeTableCellsItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class PasteItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class PasteSpecialItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class PrintPreviewItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class ProtectDocumentItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class RedoItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class RemoveSpacingAfterParagraphItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class RemoveSpacingBeforeParagraphItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class ReplaceItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class ResetTableCellsAllBordersItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SelectTableCellItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SelectTableColumnItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SelectTableItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SelectTableRowItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SetDoubleParagraphSpacingItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SetFloatingObjectBehindTextWrapTypeItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SetFloatingObjectBottomCenterAlignmentItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SetFloatingObjectBottomLeftAlignmentItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SetFloatingObjectBottomRightAlignmentItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SetFloatingObjectInFrontOfTextWrapTypeItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SetFloatingObjectMiddleCenterAlignmentItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SetFloatingObjectMiddleLeftAlignmentItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SetFloatingObjectMiddleRightAlignmentItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SetFloatingObjectSquareTextWrapTypeItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SetFloatingObjectThroughTextWrapTypeItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SetFloatingObjectTightTextWrapTypeItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SetFloatingObjectTopAndBottomTextWrapTypeItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SetFloatingObjectTopCenterAlignmentItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SetFloatingObjectTopLeftAlignmentItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SetFloatingObjectTopRightAlignmentItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SetLandscapePageOrientationItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SetModerateSectionPageMarginsItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SetNarrowSectionPageMarginsItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SetNormalSectionPageMarginsItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SetPortraitPageOrientationItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SetSectionLineNumberingContinuousItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SetSectionLineNumberingNoneItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SetSectionLineNumberingRestartNewPageItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SetSectionLineNumberingRestartNewSectionItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SetSectionOneColumnItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SetSectionThreeColumnsItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SetSectionTwoColumnsItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SetSesquialteralParagraphSpacingItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SetSingleParagraphSpacingItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SetWideSectionPageMarginsItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class ShowAllFieldCodesItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class ShowAllFieldResultsItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class ShowColumnsSetupFormItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class ShowDeleteTableCellsFormItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class ShowEditStyleFormItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class ShowFontFormItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class ShowLineNumberingFormItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class ShowLineSpacingFormItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class ShowPageMarginsSetupFormItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class ShowParagraphFormItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class ShowSplitTableCellsForm : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class ShowTableOptionsFormItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class ShowTablePropertiesFormItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SplitTableItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class UndoItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class UnprotectDocumentItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class UpdateTableOfContentsItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class ZoomInItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class ZoomOutItem : Inherits RichEditCommandBarButtonItem : End Class
-    Public Class SwitchToDraftViewItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class SwitchToPrintLayoutViewItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class SwitchToSimpleViewItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleBulletedListItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleDifferentFirstPageItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleDifferentOddAndEvenPagesItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleFontBoldItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleFontDoubleStrikeoutItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleFontDoubleUnderlineItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleFontItalicItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleFontStrikeoutItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleFontSubscriptItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleFontSuperscriptItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleFontUnderlineItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleLinkToPreviousItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleMultiLevelListItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleNumberingListItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleParagraphAlignmentCenterItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleParagraphAlignmentJustifyItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleParagraphAlignmentLeftItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleParagraphAlignmentRightItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleParagraphSuppressLineNumbersItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleShowHorizontalRulerItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleShowTableGridLinesItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleShowVerticalRulerItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleShowWhitespaceItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleTableAutoFitContentsItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleTableAutoFitWindowItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleTableCellsAllBordersItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleTableCellsBottomBorderItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleTableCellsBottomCenterAlignmentItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleTableCellsBottomLeftAlignmentItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleTableCellsBottomRightAlignmentItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleTableCellsInsideBorderItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleTableCellsInsideHorizontalBorderItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleTableCellsInsideVerticalBorderItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleTableCellsLeftBorderItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleTableCellsMiddleCenterAlignmentItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleTableCellsMiddleLeftAlignmentItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleTableCellsMiddleRightAlignmentItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleTableCellsOutsideBorderItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleTableCellsRightBorderItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleTableCellsTopBorderItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleTableCellsTopCenterAlignmentItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleTableCellsTopLeftAlignmentItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleTableCellsTopRightAlignmentItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleTableFixedColumnWidthItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleTextCaseItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class ToggleViewMergedDataItem : Inherits RichEditCommandBarCheckItem : End Class
-    Public Class AddParagraphsToTableOfContentItem : Inherits RichEditCommandBarSubItem : End Class
-    Public Class ChangeFloatingObjectAlignmentItem : Inherits RichEditCommandBarSubItem : End Class
-    Public Class ChangeFloatingObjectTextWrapTypeItem : Inherits RichEditCommandBarSubItem : End Class
-    Public Class ChangeParagraphLineSpacingItem : Inherits RichEditCommandBarSubItem : End Class
-    Public Class ChangeSectionColumnsItem : Inherits RichEditCommandBarSubItem : End Class
-    Public Class ChangeSectionLineNumberingItem : Inherits RichEditCommandBarSubItem : End Class
-    Public Class ChangeSectionPageMarginsItem : Inherits RichEditCommandBarSubItem : End Class
-    Public Class ChangeSectionPageOrientationItem : Inherits RichEditCommandBarSubItem : End Class
-    Public Class ChangeTableBordersItem : Inherits RichEditCommandBarSubItem : End Class
-    Public Class ChangeTextCaseItem : Inherits RichEditCommandBarSubItem : End Class
-    Public Class DeleteTableElementsItem : Inherits RichEditCommandBarSubItem : End Class
-    Public Class FloatingObjectBringForwardSubItem : Inherits RichEditCommandBarSubItem : End Class
-    Public Class FloatingObjectSendBackwardSubItem : Inherits RichEditCommandBarSubItem : End Class
-    Public Class InsertBreakItem : Inherits RichEditCommandBarSubItem : End Class
-    Public Class InsertCaptionPlaceholderItem : Inherits RichEditCommandBarSubItem : End Class
-    Public Class InsertTableOfFiguresPlaceholderItem : Inherits RichEditCommandBarSubItem : End Class
-    Public Class SelectTableElementsItem : Inherits RichEditCommandBarSubItem : End Class
-    Public Class ToggleTableAutoFitItem : Inherits RichEditCommandBarSubItem : End Class
-    Public Class ChangeFloatingObjectOutlineWeightItem : Inherits RichEditCommandBarEditItem : End Class
-    Public Class ChangeFontNameItem : Inherits RichEditCommandBarEditItem : End Class
-    Public Class ChangeFontSizeItem : Inherits RichEditCommandBarEditItem : End Class
-    Public Class ChangeStyleItem : Inherits RichEditCommandBarEditItem : End Class
-    Public Class ChangeTableBorderLineStyleItem : Inherits RichEditCommandBarEditItem : End Class
-    Public Class ChangeTableBorderLineWeightItem : Inherits RichEditCommandBarEditItem : End Class
-    Public Class GalleryChangeStyleItem : Inherits RichEditCommandGalleryBarItem : End Class
-    Public Class SetParagraphHeadingLevelItem : Inherits RichEditCommandBarButtonItem
+    Public Class AddSpacingAfterParagraphItem : Inherits UiButtonItem : End Class
+    Public Class AddSpacingBeforeParagraphItem : Inherits UiButtonItem : End Class
+    Public Class ChangeFloatingObjectFillColorItem : Inherits UiButtonItem : End Class
+    Public Class ChangeFloatingObjectOutlineColorItem : Inherits UiButtonItem : End Class
+    Public Class ChangeFontBackColorItem : Inherits UiButtonItem : End Class
+    Public Class ChangeFontColorItem : Inherits UiButtonItem : End Class
+    Public Class ChangePageColorItem : Inherits UiButtonItem : End Class
+    Public Class ChangeParagraphBackColorItem : Inherits UiButtonItem : End Class
+    Public Class ChangeRangeEditingPermissionsItem : Inherits UiButtonItem : End Class
+    Public Class ChangeSectionPaperKindItem : Inherits UiButtonItem : End Class
+    Public Class ChangeTableBorderColorItem : Inherits UiButtonItem : End Class
+    Public Class ChangeTableCellsShadingItem : Inherits UiButtonItem : End Class
+    Public Class CheckSpellingItem : Inherits UiButtonItem : End Class
+    Public Class ClearFormattingItem : Inherits UiButtonItem : End Class
+    Public Class ClosePageHeaderFooterItem : Inherits UiButtonItem : End Class
+    Public Class CopyItem : Inherits UiButtonItem : End Class
+    Public Class CutItem : Inherits UiButtonItem : End Class
+    Public Class DecreaseIndentItem : Inherits UiButtonItem : End Class
+    Public Class DeleteTableColumnsItem : Inherits UiButtonItem : End Class
+    Public Class DeleteTableItem : Inherits UiButtonItem : End Class
+    Public Class DeleteTableRowsItem : Inherits UiButtonItem : End Class
+    Public Class EditPageFooterItem : Inherits UiButtonItem : End Class
+    Public Class EditPageHeaderItem : Inherits UiButtonItem : End Class
+    Public Class FileNewItem : Inherits UiButtonItem : End Class
+    Public Class FileOpenItem : Inherits UiButtonItem : End Class
+    Public Class FileSaveAsItem : Inherits UiButtonItem : End Class
+    Public Class FileSaveItem : Inherits UiButtonItem : End Class
+    Public Class FindItem : Inherits UiButtonItem : End Class
+    Public Class FloatingObjectBringForwardItem : Inherits UiButtonItem : End Class
+    Public Class FloatingObjectBringInFrontOfTextItem : Inherits UiButtonItem : End Class
+    Public Class FloatingObjectBringToFrontItem : Inherits UiButtonItem : End Class
+    Public Class FloatingObjectSendBackwardItem : Inherits UiButtonItem : End Class
+    Public Class FloatingObjectSendBehindTextItem : Inherits UiButtonItem : End Class
+    Public Class FloatingObjectSendToBackItem : Inherits UiButtonItem : End Class
+    Public Class FontSizeDecreaseItem : Inherits UiButtonItem : End Class
+    Public Class FontSizeIncreaseItem : Inherits UiButtonItem : End Class
+    Public Class GoToNextHeaderFooterItem : Inherits UiButtonItem : End Class
+    Public Class GoToPageFooterItem : Inherits UiButtonItem : End Class
+    Public Class GoToPageHeaderItem : Inherits UiButtonItem : End Class
+    Public Class GoToPreviousHeaderFooterItem : Inherits UiButtonItem : End Class
+    Public Class IncreaseIndentItem : Inherits UiButtonItem : End Class
+    Public Class InsertBookmarkItem : Inherits UiButtonItem : End Class
+    Public Class InsertColumnBreakItem : Inherits UiButtonItem : End Class
+    Public Class InsertEquationsCaptionItems : Inherits UiButtonItem : End Class
+    Public Class InsertFiguresCaptionItems : Inherits UiButtonItem : End Class
+    Public Class InsertFloatingPictureItem : Inherits UiButtonItem : End Class
+    Public Class InsertHyperlinkItem : Inherits UiButtonItem : End Class
+    Public Class InsertMergeFieldItem : Inherits UiButtonItem : End Class
+    Public Class InsertPageBreakItem : Inherits UiButtonItem : End Class
+    Public Class InsertPageCountItem : Inherits UiButtonItem : End Class
+    Public Class InsertPageNumberItem : Inherits UiButtonItem : End Class
+    Public Class InsertPictureItem : Inherits UiButtonItem : End Class
+    Public Class InsertSectionBreakEvenPageItem : Inherits UiButtonItem : End Class
+    Public Class InsertSectionBreakNextPageItem : Inherits UiButtonItem : End Class
+    Public Class InsertSectionBreakOddPageItem : Inherits UiButtonItem : End Class
+    Public Class InsertSymbolItem : Inherits UiButtonItem : End Class
+    Public Class InsertTableColumnToLeftItem : Inherits UiButtonItem : End Class
+    Public Class InsertTableColumnToRightItem : Inherits UiButtonItem : End Class
+    Public Class InsertTableItem : Inherits UiButtonItem : End Class
+    Public Class InsertTableOfContentsItem : Inherits UiButtonItem : End Class
+    Public Class InsertTableOfEquationsItems : Inherits UiButtonItem : End Class
+    Public Class InsertTableOfFiguresItems : Inherits UiButtonItem : End Class
+    Public Class InsertTableOfTablesItems : Inherits UiButtonItem : End Class
+    Public Class InsertTableRowAboveItem : Inherits UiButtonItem : End Class
+    Public Class InsertTableRowBelowItem : Inherits UiButtonItem : End Class
+    Public Class InsertTablesCaptionItems : Inherits UiButtonItem : End Class
+    Public Class InsertTextBoxItem : Inherits UiButtonItem : End Class
+    Public Class MakeTextLowerCaseItem : Inherits UiButtonItem : End Class
+    Public Class MakeTextUpperCaseItem : Inherits UiButtonItem : End Class
+    Public Class MergeTableCellsItem : Inherits UiButtonItem : End Class
+    Public Class PasteItem : Inherits UiButtonItem : End Class
+    Public Class PasteSpecialItem : Inherits UiButtonItem : End Class
+    Public Class PrintPreviewItem : Inherits UiButtonItem : End Class
+    Public Class ProtectDocumentItem : Inherits UiButtonItem : End Class
+    Public Class RedoItem : Inherits UiButtonItem : End Class
+    Public Class RemoveSpacingAfterParagraphItem : Inherits UiButtonItem : End Class
+    Public Class RemoveSpacingBeforeParagraphItem : Inherits UiButtonItem : End Class
+    Public Class ReplaceItem : Inherits UiButtonItem : End Class
+    Public Class ResetTableCellsAllBordersItem : Inherits UiButtonItem : End Class
+    Public Class SelectTableCellItem : Inherits UiButtonItem : End Class
+    Public Class SelectTableColumnItem : Inherits UiButtonItem : End Class
+    Public Class SelectTableItem : Inherits UiButtonItem : End Class
+    Public Class SelectTableRowItem : Inherits UiButtonItem : End Class
+    Public Class SetDoubleParagraphSpacingItem : Inherits UiButtonItem : End Class
+    Public Class SetFloatingObjectBehindTextWrapTypeItem : Inherits UiButtonItem : End Class
+    Public Class SetFloatingObjectBottomCenterAlignmentItem : Inherits UiButtonItem : End Class
+    Public Class SetFloatingObjectBottomLeftAlignmentItem : Inherits UiButtonItem : End Class
+    Public Class SetFloatingObjectBottomRightAlignmentItem : Inherits UiButtonItem : End Class
+    Public Class SetFloatingObjectInFrontOfTextWrapTypeItem : Inherits UiButtonItem : End Class
+    Public Class SetFloatingObjectMiddleCenterAlignmentItem : Inherits UiButtonItem : End Class
+    Public Class SetFloatingObjectMiddleLeftAlignmentItem : Inherits UiButtonItem : End Class
+    Public Class SetFloatingObjectMiddleRightAlignmentItem : Inherits UiButtonItem : End Class
+    Public Class SetFloatingObjectSquareTextWrapTypeItem : Inherits UiButtonItem : End Class
+    Public Class SetFloatingObjectThroughTextWrapTypeItem : Inherits UiButtonItem : End Class
+    Public Class SetFloatingObjectTightTextWrapTypeItem : Inherits UiButtonItem : End Class
+    Public Class SetFloatingObjectTopAndBottomTextWrapTypeItem : Inherits UiButtonItem : End Class
+    Public Class SetFloatingObjectTopCenterAlignmentItem : Inherits UiButtonItem : End Class
+    Public Class SetFloatingObjectTopLeftAlignmentItem : Inherits UiButtonItem : End Class
+    Public Class SetFloatingObjectTopRightAlignmentItem : Inherits UiButtonItem : End Class
+    Public Class SetLandscapePageOrientationItem : Inherits UiButtonItem : End Class
+    Public Class SetModerateSectionPageMarginsItem : Inherits UiButtonItem : End Class
+    Public Class SetNarrowSectionPageMarginsItem : Inherits UiButtonItem : End Class
+    Public Class SetNormalSectionPageMarginsItem : Inherits UiButtonItem : End Class
+    Public Class SetPortraitPageOrientationItem : Inherits UiButtonItem : End Class
+    Public Class SetSectionLineNumberingContinuousItem : Inherits UiButtonItem : End Class
+    Public Class SetSectionLineNumberingNoneItem : Inherits UiButtonItem : End Class
+    Public Class SetSectionLineNumberingRestartNewPageItem : Inherits UiButtonItem : End Class
+    Public Class SetSectionLineNumberingRestartNewSectionItem : Inherits UiButtonItem : End Class
+    Public Class SetSectionOneColumnItem : Inherits UiButtonItem : End Class
+    Public Class SetSectionThreeColumnsItem : Inherits UiButtonItem : End Class
+    Public Class SetSectionTwoColumnsItem : Inherits UiButtonItem : End Class
+    Public Class SetSesquialteralParagraphSpacingItem : Inherits UiButtonItem : End Class
+    Public Class SetSingleParagraphSpacingItem : Inherits UiButtonItem : End Class
+    Public Class SetWideSectionPageMarginsItem : Inherits UiButtonItem : End Class
+    Public Class ShowAllFieldCodesItem : Inherits UiButtonItem : End Class
+    Public Class ShowAllFieldResultsItem : Inherits UiButtonItem : End Class
+    Public Class ShowColumnsSetupFormItem : Inherits UiButtonItem : End Class
+    Public Class ShowDeleteTableCellsFormItem : Inherits UiButtonItem : End Class
+    Public Class ShowEditStyleFormItem : Inherits UiButtonItem : End Class
+    Public Class ShowFontFormItem : Inherits UiButtonItem : End Class
+    Public Class ShowLineNumberingFormItem : Inherits UiButtonItem : End Class
+    Public Class ShowLineSpacingFormItem : Inherits UiButtonItem : End Class
+    Public Class ShowPageMarginsSetupFormItem : Inherits UiButtonItem : End Class
+    Public Class ShowParagraphFormItem : Inherits UiButtonItem : End Class
+    Public Class ShowSplitTableCellsForm : Inherits UiButtonItem : End Class
+    Public Class ShowTableOptionsFormItem : Inherits UiButtonItem : End Class
+    Public Class ShowTablePropertiesFormItem : Inherits UiButtonItem : End Class
+    Public Class SplitTableItem : Inherits UiButtonItem : End Class
+    Public Class UndoItem : Inherits UiButtonItem : End Class
+    Public Class UnprotectDocumentItem : Inherits UiButtonItem : End Class
+    Public Class UpdateTableOfContentsItem : Inherits UiButtonItem : End Class
+    Public Class ZoomInItem : Inherits UiButtonItem : End Class
+    Public Class ZoomOutItem : Inherits UiButtonItem : End Class
+    Public Class SwitchToDraftViewItem : Inherits UiCheckItem : End Class
+    Public Class SwitchToPrintLayoutViewItem : Inherits UiCheckItem : End Class
+    Public Class SwitchToSimpleViewItem : Inherits UiCheckItem : End Class
+    Public Class ToggleBulletedListItem : Inherits UiCheckItem : End Class
+    Public Class ToggleDifferentFirstPageItem : Inherits UiCheckItem : End Class
+    Public Class ToggleDifferentOddAndEvenPagesItem : Inherits UiCheckItem : End Class
+    Public Class ToggleFontBoldItem : Inherits UiCheckItem : End Class
+    Public Class ToggleFontDoubleStrikeoutItem : Inherits UiCheckItem : End Class
+    Public Class ToggleFontDoubleUnderlineItem : Inherits UiCheckItem : End Class
+    Public Class ToggleFontItalicItem : Inherits UiCheckItem : End Class
+    Public Class ToggleFontStrikeoutItem : Inherits UiCheckItem : End Class
+    Public Class ToggleFontSubscriptItem : Inherits UiCheckItem : End Class
+    Public Class ToggleFontSuperscriptItem : Inherits UiCheckItem : End Class
+    Public Class ToggleFontUnderlineItem : Inherits UiCheckItem : End Class
+    Public Class ToggleLinkToPreviousItem : Inherits UiCheckItem : End Class
+    Public Class ToggleMultiLevelListItem : Inherits UiCheckItem : End Class
+    Public Class ToggleNumberingListItem : Inherits UiCheckItem : End Class
+    Public Class ToggleParagraphAlignmentCenterItem : Inherits UiCheckItem : End Class
+    Public Class ToggleParagraphAlignmentJustifyItem : Inherits UiCheckItem : End Class
+    Public Class ToggleParagraphAlignmentLeftItem : Inherits UiCheckItem : End Class
+    Public Class ToggleParagraphAlignmentRightItem : Inherits UiCheckItem : End Class
+    Public Class ToggleParagraphSuppressLineNumbersItem : Inherits UiCheckItem : End Class
+    Public Class ToggleShowHorizontalRulerItem : Inherits UiCheckItem : End Class
+    Public Class ToggleShowTableGridLinesItem : Inherits UiCheckItem : End Class
+    Public Class ToggleShowVerticalRulerItem : Inherits UiCheckItem : End Class
+    Public Class ToggleShowWhitespaceItem : Inherits UiCheckItem : End Class
+    Public Class ToggleTableAutoFitContentsItem : Inherits UiCheckItem : End Class
+    Public Class ToggleTableAutoFitWindowItem : Inherits UiCheckItem : End Class
+    Public Class ToggleTableCellsAllBordersItem : Inherits UiCheckItem : End Class
+    Public Class ToggleTableCellsBottomBorderItem : Inherits UiCheckItem : End Class
+    Public Class ToggleTableCellsBottomCenterAlignmentItem : Inherits UiCheckItem : End Class
+    Public Class ToggleTableCellsBottomLeftAlignmentItem : Inherits UiCheckItem : End Class
+    Public Class ToggleTableCellsBottomRightAlignmentItem : Inherits UiCheckItem : End Class
+    Public Class ToggleTableCellsInsideBorderItem : Inherits UiCheckItem : End Class
+    Public Class ToggleTableCellsInsideHorizontalBorderItem : Inherits UiCheckItem : End Class
+    Public Class ToggleTableCellsInsideVerticalBorderItem : Inherits UiCheckItem : End Class
+    Public Class ToggleTableCellsLeftBorderItem : Inherits UiCheckItem : End Class
+    Public Class ToggleTableCellsMiddleCenterAlignmentItem : Inherits UiCheckItem : End Class
+    Public Class ToggleTableCellsMiddleLeftAlignmentItem : Inherits UiCheckItem : End Class
+    Public Class ToggleTableCellsMiddleRightAlignmentItem : Inherits UiCheckItem : End Class
+    Public Class ToggleTableCellsOutsideBorderItem : Inherits UiCheckItem : End Class
+    Public Class ToggleTableCellsRightBorderItem : Inherits UiCheckItem : End Class
+    Public Class ToggleTableCellsTopBorderItem : Inherits UiCheckItem : End Class
+    Public Class ToggleTableCellsTopCenterAlignmentItem : Inherits UiCheckItem : End Class
+    Public Class ToggleTableCellsTopLeftAlignmentItem : Inherits UiCheckItem : End Class
+    Public Class ToggleTableCellsTopRightAlignmentItem : Inherits UiCheckItem : End Class
+    Public Class ToggleTableFixedColumnWidthItem : Inherits UiCheckItem : End Class
+    Public Class ToggleTextCaseItem : Inherits UiCheckItem : End Class
+    Public Class ToggleViewMergedDataItem : Inherits UiCheckItem : End Class
+    Public Class AddParagraphsToTableOfContentItem : Inherits UiSubItem : End Class
+    Public Class ChangeFloatingObjectAlignmentItem : Inherits UiSubItem : End Class
+    Public Class ChangeFloatingObjectTextWrapTypeItem : Inherits UiSubItem : End Class
+    Public Class ChangeParagraphLineSpacingItem : Inherits UiSubItem : End Class
+    Public Class ChangeSectionColumnsItem : Inherits UiSubItem : End Class
+    Public Class ChangeSectionLineNumberingItem : Inherits UiSubItem : End Class
+    Public Class ChangeSectionPageMarginsItem : Inherits UiSubItem : End Class
+    Public Class ChangeSectionPageOrientationItem : Inherits UiSubItem : End Class
+    Public Class ChangeTableBordersItem : Inherits UiSubItem : End Class
+    Public Class ChangeTextCaseItem : Inherits UiSubItem : End Class
+    Public Class DeleteTableElementsItem : Inherits UiSubItem : End Class
+    Public Class FloatingObjectBringForwardSubItem : Inherits UiSubItem : End Class
+    Public Class FloatingObjectSendBackwardSubItem : Inherits UiSubItem : End Class
+    Public Class InsertBreakItem : Inherits UiSubItem : End Class
+    Public Class InsertCaptionPlaceholderItem : Inherits UiSubItem : End Class
+    Public Class InsertTableOfFiguresPlaceholderItem : Inherits UiSubItem : End Class
+    Public Class SelectTableElementsItem : Inherits UiSubItem : End Class
+    Public Class ToggleTableAutoFitItem : Inherits UiSubItem : End Class
+    Public Class ChangeFloatingObjectOutlineWeightItem : Inherits UiEditItem : End Class
+    Public Class ChangeFontNameItem : Inherits UiEditItem : End Class
+    Public Class ChangeFontSizeItem : Inherits UiEditItem : End Class
+    Public Class ChangeStyleItem : Inherits UiEditItem : End Class
+    Public Class ChangeTableBorderLineStyleItem : Inherits UiEditItem : End Class
+    Public Class ChangeTableBorderLineWeightItem : Inherits UiEditItem : End Class
+    Public Class GalleryChangeStyleItem : Inherits UiGalleryItem : End Class
+    Public Class SetParagraphHeadingLevelItem : Inherits UiButtonItem
         Public Property OutlineLevel As Integer
     End Class
     Public Class ClipboardBar : Inherits Bar : Public Property Control As RichEditControl : End Class

@@ -1,0 +1,80 @@
+Imports System.Data.SqlClient
+Imports System.IO
+
+''' <summary>
+''' Hosts the SQL Server stand-in in-process on a free port of this machine and points the
+''' program's repository setting at a fresh "Tellano" database created from src/Tellano.sql.
+''' </summary>
+Public Module TestDatabase
+    Private _server As SqlServerStandIn.TdsServer
+    Private _folder As String
+
+    Public ReadOnly Property Schema As String
+        Get
+            Dim dir = Path.GetDirectoryName(GetType(TestDatabase).Assembly.Location)
+            While Not File.Exists(Path.Combine(dir, "src", "Tellano.sql"))
+                dir = Path.GetDirectoryName(dir)
+            End While
+            Return Path.Combine(dir, "src", "Tellano.sql")
+        End Get
+    End Property
+
+    ''' <summary>Creates a new database from the schema and makes it the program's repository.</summary>
+    Public Function Fresh() As String
+        If _server Is Nothing Then
+            _folder = Path.Combine(Path.GetTempPath(), "dmo-tests-" & Guid.NewGuid.ToString("N"))
+            Directory.CreateDirectory(_folder)
+            _server = New SqlServerStandIn.TdsServer(0, _folder)
+            _server.Start()
+        End If
+        Dim db = "Tellano" & Guid.NewGuid.ToString("N").Substring(0, 8)
+        _server.Init(db, Schema)
+        Dim cs = "Data Source=127.0.0.1," & _server.Port & ";Initial Catalog=" & db & ";User ID=sa;Password=sa;Encrypt=False"
+        DataManagerOne.My.MySettings.Default("TellanoConnectionString1") = cs
+        Return cs
+    End Function
+
+    Public Function Scalar(sql As String, ParamArray values() As Object) As Object
+        Using cn As New SqlConnection(DataManagerOne.My.MySettings.Default.TellanoConnectionString1), cmd As New SqlCommand(sql, cn)
+            For i = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            cn.Open()
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+End Module
+
+''' <summary>
+''' Answers the program's modal dialogs and message boxes while a test runs: each open modal form
+''' is handed to Answer, which may fill it in or set its DialogResult (left alone, a message box
+''' gets OK and a form is closed); each one's title and text are recorded in Seen.
+''' </summary>
+Public Class DialogAnswerer
+    Implements IDisposable
+    Public ReadOnly Seen As New List(Of String)
+    Public Answer As Func(Of Form, Boolean) = Function(f) True
+    Private WithEvents _timer As New Timer With {.Interval = 150}
+
+    Public Sub New()
+        _timer.Start()
+    End Sub
+
+    Private Sub Tick(sender As Object, e As EventArgs) Handles _timer.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not f.Modal OrElse f.Tag Is "answered" Then Continue For
+            Dim field = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Seen.Add(f.Text & "|" & If(field Is Nothing, f.GetType().Name, CStr(field.GetValue(f))))
+            If Answer(f) Then
+                f.Tag = "answered"
+                If f.DialogResult = DialogResult.None Then
+                    If f.GetType().Name = "MessageBoxForm" Then f.DialogResult = DialogResult.OK Else f.Close()
+                End If
+            End If
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        _timer.Stop()
+    End Sub
+End Class
