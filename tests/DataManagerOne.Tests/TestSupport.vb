@@ -65,11 +65,11 @@ Public Class DialogAnswerer
             If Not f.Modal OrElse f.Tag Is "answered" Then Continue For
             Dim field = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
             Seen.Add(f.Text & "|" & If(field Is Nothing, f.GetType().Name, CStr(field.GetValue(f))))
-            If Answer(f) Then
-                f.Tag = "answered"
-                If f.DialogResult = DialogResult.None Then
-                    If f.GetType().Name = "MessageBoxForm" Then f.DialogResult = DialogResult.OK Else f.Close()
-                End If
+            f.Tag = "answered"
+            If Not Answer(f) Then
+                f.Tag = Nothing
+            ElseIf f.Visible AndAlso f.DialogResult = DialogResult.None Then
+                If f.GetType().Name = "MessageBoxForm" Then f.DialogResult = DialogResult.OK Else f.Close()
             End If
         Next
     End Sub
@@ -78,3 +78,36 @@ Public Class DialogAnswerer
         _timer.Stop()
     End Sub
 End Class
+
+''' <summary>
+''' Starts the program's main window (the default instance, as My.Application does) on a fresh
+''' repository: Form1_Load runs, the licence manager is closed (it refuses) and the password check
+''' is answered with the user's password.
+''' </summary>
+Public Module TestProgram
+    Public Property Password As String = "password"
+
+    Public Function Start(Optional language As Integer = 1, Optional fresh As Boolean = True) As MainForm
+        If fresh Then TestDatabase.Fresh()
+        With DataManagerOne.My.MySettings.Default
+            .Language = language : .FirstStart = False : .StartMinimized = 0
+        End With
+        DataManagerOne.My.MyProject.Forms.MainForm = Nothing
+        Using answers As New DialogAnswerer
+            answers.Answer = AddressOf AnswerStart
+            Dim main = DataManagerOne.My.MyProject.Forms.MainForm
+            main.Show()
+            Application.DoEvents()
+            Return main
+        End Using
+    End Function
+
+    Public Function AnswerStart(f As Form) As Boolean
+        Dim check = TryCast(f, FormPasswordCheck)
+        If check IsNot Nothing Then
+            check.Password.Text = Password
+            check.CheckPassword.PerformClick()
+        End If
+        Return True
+    End Function
+End Module
