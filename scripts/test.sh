@@ -6,7 +6,9 @@ export MONO_IOMAP=all
 dotnet build DataManagerOne.sln -nologo -v q || exit 1
 runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472)/xunit.console.exe
 out=$(mktemp)
-xvfb-run -a mono "$runner" tests/DataManagerOne.Tests/bin/Debug/DataManagerOne.Tests.dll -noshadow -parallel none 2>&1 | tee "$out"
+# A window manager (openbox) on the virtual display: minimising a window needs one.
+xvfb-run -a -s "-screen 0 1600x1000x24" sh -c 'openbox >/dev/null 2>&1 & sleep 1; exec mono "$0" "$@"' \
+  "$runner" tests/DataManagerOne.Tests/bin/Debug/DataManagerOne.Tests.dll -noshadow -parallel none 2>&1 | tee "$out"
 rc=${PIPESTATUS[0]}
 # Closing line in the plain form: "N passed, N failed, N skipped".
 line=$(grep -E "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+, Skipped: [0-9]+" "$out" | tail -1)

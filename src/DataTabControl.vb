@@ -79,7 +79,7 @@ Public Class DataTabControl
     Private _Name As String
     Private _ex As Exception
     Private _SelectedViewType As ViewType
-    Private _ConnectionType As DbMode
+    Private _ConnectionType As DbMode = DbMode.IsOleDb
     Private _SelectedRow As New DataGridViewRow
     Private Event CellValueChanged As DevExpress.XtraGrid.Views.Base.CellValueChangedEventHandler
     ''' <summary>
@@ -181,11 +181,9 @@ Public Class DataTabControl
     End Property
 
     ''' <summary>
-    ''' Load sets the mode to OleDb, overwriting any ConnectionType assigned before the control was
-    ''' loaded, so ConnectionType must be set after Load.
+    ''' The mode is OleDb until ConnectionType is set; Load (the tab's first showing) keeps it.
     ''' </summary>
     Private Sub DataTabControl_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        Initialize()
     End Sub
     ''' <summary>
     ''' Sets the bookmark name as  a Label for the Tab Control on Definition TabPage

@@ -21,7 +21,7 @@ Module DatabaseModule
     Public OleConnection As SqlConnection = New SqlConnection(DatabaseConnectionString)
 
     Private NativeDBConn As New SqlConnection
-    Private OleDbConn As New OleDb.OleDbConnection
+    Private OleDbConn As OleDb.OleDbConnection
     Private MySqlNativeConn As New MySql.Data.MySqlClient.MySqlConnection
     Private OracleConn As New Oracle.DataAccess.Client.OracleConnection
 

@@ -131,7 +131,8 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Closing the window only sends it to the tray; the tray icon brings it back. Only the tray
+    ''' Closing the window only minimises it to the tray, without hiding it: the tray icon brings
+    ''' it back from the minimised state (NotifyIcon1_MouseClick). Only the tray
     ''' menu's Exit (which sets ExitApplicationNow first) ends the program. Application.Exit and
     ''' Windows shutting down are not held up.
     ''' </summary>
@@ -140,7 +141,6 @@ Partial Public Class MainForm
         e.Cancel = True
         Me.WindowState = FormWindowState.Minimized
         NotifyIcon1.Visible = True
-        Me.Hide()
     End Sub
 
 End Class

@@ -37,7 +37,7 @@ Partial Public Class MainForm
         ' A culture name starting with "de-" covers every German locale.
         If Mid(System.Threading.Thread.CurrentThread.CurrentCulture.Name, 1, 3) = "de-" And My.Settings.Language = -1 Then
             My.Settings.Language = 0
-        Else
+        ElseIf My.Settings.Language = -1 Then
             My.Settings.Language = 1
         End If
 
@@ -88,7 +88,7 @@ Partial Public Class MainForm
         ' Single quotes in the user name are doubled so the RowFilter literal stays well formed,
         ' for example a'b becomes 'a''b'.
         Dim myDataView As New DataView(TellanoDataTable, "Owner='" & CurrentUser.Replace("'", "''") & "'", "Id", DataViewRowState.CurrentRows)
-        rwc = TellanoDataTable.Rows.Count
+        rwc = myDataView.Count
 
         If rwc = 0 Then
             MsgBox(AppDb.GetText(MainLanguage, 5001))

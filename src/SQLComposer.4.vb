@@ -44,7 +44,7 @@ Partial Public Class SQLComposer
 
             ' All four connections are new locals and start out Closed. Only the one matching svr
             ' is opened, and that single connection serves every query in this method.
-            Dim SQLConn As New SqlClient.SqlConnection, OleConn As New OleDb.OleDbConnection, Myconn As New MySqlConnection, OracleConn As New OracleConnection()
+            Dim SQLConn As New SqlClient.SqlConnection, OleConn As OleDb.OleDbConnection = If(LCase(svr) = "oledb", New OleDb.OleDbConnection, Nothing), Myconn As New MySqlConnection, OracleConn As New OracleConnection()
             Dim connstring As String = ""
             Dim schemadt As New DataTable
             ' Shown while the connection is opened and the tree is filled.
@@ -57,7 +57,7 @@ Partial Public Class SQLComposer
                 MsgBox("Sie haben keine Datenbank ausgewählt!", MsgBoxStyle.Critical, "Datenbank Verbindung")
                 Exit Sub
             End If
-            If LCase(svr) = "oledb" And (Not OleConn.State = ConnectionState.Open) Then
+            If LCase(svr) = "oledb" AndAlso (Not OleConn.State = ConnectionState.Open) Then
                 If OleConn.State = ConnectionState.Closed Then
                     OleConn.ConnectionString = connstring
                     OleConn.Open()

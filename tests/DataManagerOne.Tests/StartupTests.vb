@@ -5,7 +5,11 @@ Public Class StartupTests
 
     <Fact>
     Public Sub FirstStartRegistersUserCreatesArchiveAndBuildsTheWindow()
-        Dim main = TestProgram.Start(1)
+        TestDatabase.Fresh()
+        TestDatabase.Scalar("INSERT INTO ConnectionSet (ConnectionName, Environment, ConnectionString, Status, ConnectionProvider) VALUES ('Dev db', 5, 'Data Source=a', 1, 'SQLSERVER'), ('Cit db', 4, 'Data Source=b', 1, 'SQLSERVER')")
+        Dim answers As New DialogAnswerer With {.Answer = AddressOf TestProgram.AnswerStart}
+        Dim main = TestProgram.Start(1, False, answers, firstStart:=True)
+        answers.Dispose()
         Dim db As New ApplicationData
         ' The user and the user's archive exist, and the archive is selected.
         Assert.Equal(1, CInt(TestDatabase.Scalar("SELECT COUNT(*) FROM UserSet WHERE UserName = @p0", Environment.UserName)))
@@ -16,7 +20,76 @@ Public Class StartupTests
         ' English captions from the text table.
         Assert.Equal(db.GetText(1, 1), main.btnAnwendung.Caption)
         Assert.Equal(db.GetText(1, 6), main.ExecuteSQL.Caption)
+        ' The first-start message, then the account form; the flag is stored.
+        Assert.Contains(answers.Seen, Function(s) s.Contains(db.GetText(1, 5004)))
+        Assert.Contains(answers.Seen, Function(s) s.EndsWith("|FormUserAccount"))
+        Assert.False(DataManagerOne.My.MySettings.Default.FirstStart)
+        ' The connections page: a group per environment with connections, and the database list.
+        Dim groups = main.RibbonControl1.Pages(1).Groups
+        Assert.Equal({"DEV", "CIT"}, Enumerable.Range(0, 2).Select(Function(i) groups(i).Text).ToArray())
+        Assert.Equal({"Dev db", "Cit db"}, main.BarLinkDatabases.Strings.Cast(Of String).ToArray())
         Assert.True(main.Visible)
+        Assert.True(main.NotifyIcon1.Visible)
+        main.ExitApplicationNow = True
         main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub StoredGermanIsKeptAndASecondUserGetsAnArchive()
+        Dim main = TestProgram.Start(1)
+        main.ExitApplicationNow = True
+        main.Close()
+        ' The archive now belongs to someone else: this user gets one of their own.
+        TestDatabase.Scalar("UPDATE Applications SET Owner = 'someone else'")
+        main = TestProgram.Start(0, False)
+        Assert.Equal(0, DataManagerOne.My.MySettings.Default.Language)
+        Assert.Equal(0, main.MainLanguage)
+        Assert.Equal(New ApplicationData().GetText(0, 6), main.ExecuteSQL.Caption)
+        Assert.Equal(2, CInt(TestDatabase.Scalar("SELECT COUNT(*) FROM Applications")))
+        Assert.Equal(CInt(TestDatabase.Scalar("SELECT Id FROM Applications WHERE Owner = @p0", Environment.UserName)), main.ApplicationId)
+        main.SetEnglish.PerformClick()
+        main.ExitApplicationNow = True
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub WrongPasswordEndsTheProgram()
+        TestProgram.Password = "wrong"
+        Try
+            Dim main = TestProgram.Start(1)
+            Assert.True(main.IsDisposed)
+            Assert.Equal(0, CInt(TestDatabase.Scalar("SELECT COUNT(*) FROM UserSet WHERE Password = 'wrong'")))
+        Finally
+            TestProgram.Password = "password"
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ClosingSendsTheWindowToTheTrayAndTheTrayBringsItBack()
+        Dim main = TestProgram.Start(1)
+        main.Close()
+        Assert.False(main.IsDisposed)
+        Assert.True(TestProgram.WaitFor(Function() main.WindowState = FormWindowState.Minimized))
+        Assert.True(main.NotifyIcon1.Visible)
+        main.GetType().GetMethod("NotifyIcon1_MouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {main.NotifyIcon1, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
+        Assert.True(TestProgram.WaitFor(Function() main.WindowState <> FormWindowState.Minimized))
+        Assert.True(main.Visible)
+        Assert.False(main.NotifyIcon1.Visible)
+        ' The tray menu's last entry ends the program.
+        Dim menu = main.QuickLaunchMenu
+        menu.Items(menu.Items.Count - 1).PerformClick()
+        Assert.True(main.ExitApplicationNow)
+        Assert.True(main.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub UnreachableRepositoryShowsItsMessage()
+        TestDatabase.Fresh()
+        Dim good = DataManagerOne.My.MySettings.Default.TellanoConnectionString1
+        Dim main = DataManagerOne.My.MyProject.Forms.MainForm
+        Assert.True(main.CheckDbConnection(good))
+        Assert.False(main.CheckDbConnection(good.Replace("Initial Catalog=", "Initial Catalog=Missing")))
+        Assert.False(main.CheckDbConnection("Data Source=127.0.0.1,1;Connect Timeout=2;Encrypt=False"))
+        DataManagerOne.My.MyProject.Forms.MainForm = Nothing
     End Sub
 End Class

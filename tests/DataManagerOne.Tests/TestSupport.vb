@@ -55,23 +55,31 @@ Public Class DialogAnswerer
     Public ReadOnly Seen As New List(Of String)
     Public Answer As Func(Of Form, Boolean) = Function(f) True
     Private WithEvents _timer As New Timer With {.Interval = 150}
+    Private ReadOnly _answered As New HashSet(Of Form)
 
     Public Sub New()
         _timer.Start()
     End Sub
 
     Private Sub Tick(sender As Object, e As EventArgs) Handles _timer.Tick
+        _answered.RemoveWhere(Function(f) Not f.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not f.Modal OrElse f.Tag Is "answered" Then Continue For
+            If Not f.Modal OrElse Not f.Visible OrElse Not _answered.Add(f) Then Continue For
             Dim field = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
             Seen.Add(f.Text & "|" & If(field Is Nothing, f.GetType().Name, CStr(field.GetValue(f))))
-            f.Tag = "answered"
-            If Not Answer(f) Then
-                f.Tag = Nothing
-            ElseIf f.Visible AndAlso f.DialogResult = DialogResult.None Then
-                If f.GetType().Name = "MessageBoxForm" Then f.DialogResult = DialogResult.OK Else f.Close()
-            End If
+            ' Answered after this tick, so that dialogs the answer opens get their own ticks.
+            f.BeginInvoke(Sub() Handle(f))
         Next
+    End Sub
+
+    Private Sub Handle(f As Form)
+        ' A dialog shown again keeps the result of its last showing.
+        Dim before = f.DialogResult
+        If Not Answer(f) Then
+            _answered.Remove(f)
+        ElseIf f.Visible AndAlso f.DialogResult = before Then
+            If f.GetType().Name = "MessageBoxForm" Then f.DialogResult = DialogResult.OK Else f.Close()
+        End If
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -87,19 +95,33 @@ End Class
 Public Module TestProgram
     Public Property Password As String = "password"
 
-    Public Function Start(Optional language As Integer = 1, Optional fresh As Boolean = True) As MainForm
+    Public Function Start(Optional language As Integer = 1, Optional fresh As Boolean = True, Optional answers As DialogAnswerer = Nothing, Optional firstStart As Boolean = False) As MainForm
         If fresh Then TestDatabase.Fresh()
         With DataManagerOne.My.MySettings.Default
-            .Language = language : .FirstStart = False : .StartMinimized = 0
+            .Language = language : .FirstStart = firstStart : .StartMinimized = 0
         End With
         DataManagerOne.My.MyProject.Forms.MainForm = Nothing
-        Using answers As New DialogAnswerer
-            answers.Answer = AddressOf AnswerStart
+        Using own As New DialogAnswerer
+            If answers Is Nothing Then answers = own : answers.Answer = AddressOf AnswerStart
             Dim main = DataManagerOne.My.MyProject.Forms.MainForm
-            main.Show()
+            Try
+                main.Show()
+            Catch ex As ObjectDisposedException When main.IsDisposed
+                ' The program ended during Form1_Load (Application.Exit).
+            End Try
             Application.DoEvents()
             Return main
         End Using
+    End Function
+
+    ''' <summary>Lets the window system catch up until the condition holds (at most 5 s).</summary>
+    Public Function WaitFor(condition As Func(Of Boolean)) As Boolean
+        Dim limit = Date.Now.AddSeconds(5)
+        While Not condition() AndAlso Date.Now < limit
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        End While
+        Return condition()
     End Function
 
     Public Function AnswerStart(f As Form) As Boolean

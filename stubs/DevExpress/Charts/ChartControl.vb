@@ -344,7 +344,7 @@ Namespace DevExpress.XtraCharts
         Protected Overrides Sub OnMouseMove(e As MouseEventArgs)
             MyBase.OnMouseMove(e)
             If _Cats.Count = 0 OrElse Not _Plot.Contains(e.Location) Then
-                If _TipIndex >= 0 Then _Tip.Hide(Me)
+                If _TipIndex >= 0 Then _Tip.SetToolTip(Me, Nothing)
                 _TipIndex = -1 : Return
             End If
             Dim i = Math.Min(_Cats.Count - 1, CInt(Math.Floor((e.X - _Plot.Left) / (_Plot.Width / _Cats.Count))))
@@ -352,11 +352,12 @@ Namespace DevExpress.XtraCharts
             _TipIndex = i
             Dim lines = _Drawn.Where(Function(d) d.Key.CrosshairEnabled <> DefaultBoolean.False).SelectMany(
                 Function(d) d.Value.Where(Function(p) p.Key = _Cats(i)).Select(Function(p) d.Key.Name & ": " & Fmt(p.Value))).ToList()
-            If lines.Count > 0 Then _Tip.Show(_Cats(i) & vbCrLf & String.Join(vbCrLf, lines), Me, e.X + 12, e.Y + 12) Else _Tip.Hide(Me)
+            ' Mono's ToolTip.Show(text, window, x, y) throws NullReferenceException; the hover tip is used instead.
+            _Tip.SetToolTip(Me, If(lines.Count > 0, _Cats(i) & vbCrLf & String.Join(vbCrLf, lines), Nothing))
         End Sub
         Protected Overrides Sub OnMouseLeave(e As EventArgs)
             MyBase.OnMouseLeave(e)
-            _Tip.Hide(Me) : _TipIndex = -1
+            _Tip.SetToolTip(Me, Nothing) : _TipIndex = -1
         End Sub
 #End Region
 

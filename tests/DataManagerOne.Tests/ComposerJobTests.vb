@@ -1,0 +1,145 @@
+Imports DataManagerOne
+Imports VariableFormDesigner.MoveYourControls
+
+''' <summary>
+''' The SQL composer (object tree from the catalogue, writing a statement, format and colours), variable
+''' forms asked for during a run, and quick-launch entries in the tray menu.
+''' </summary>
+Public Class ComposerJobTests
+    Private Shared _main As MainForm
+
+    Private Shared Function Main() As MainForm
+        If _main Is Nothing OrElse Not Object.ReferenceEquals(_main, DataManagerOne.My.MyProject.Forms.MainForm) Then _main = ConnectionJobTests.StartProgram()
+        Return _main
+    End Function
+
+    Private Shared ReadOnly Property Composer As SQLComposer
+        Get
+            Return DataManagerOne.My.MyProject.Forms.SQLComposer
+        End Get
+    End Property
+
+    ''' <summary>Opens the composer on the selected snippet as the ribbon button does and reloads its tree.</summary>
+    Private Shared Sub OpenComposer(m As MainForm)
+        m.btnOpenComposer.PerformClick()
+        Composer.ReloadTree.PerformClick()
+    End Sub
+
+    Private Shared Function Controls(Of T As Control)(c As Control) As IEnumerable(Of T)
+        Return c.Controls.OfType(Of T).Concat(c.Controls.Cast(Of Control).SelectMany(Function(x) Controls(Of T)(x)))
+    End Function
+
+    Private Shared Function Catalogue() As String
+        Return New Data.SqlClient.SqlConnectionStringBuilder(ConnectionJobTests.ShopCs).InitialCatalog
+    End Function
+
+    <Fact>
+    Public Sub ObjectTreeShowsTheSqlServerCatalogueAndCheckedColumnsBecomeASelect()
+        Dim m = Main()
+        ConnectionJobTests.NewScript(m, "Shop", "SELECT 1")
+        Using a As New DialogAnswerer
+            OpenComposer(m)
+            Dim db = Composer.SQLObjectTree.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = Catalogue())
+            Dim fruit = db.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Fruit")
+            Assert.Equal({"Id", "Name"}, fruit.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).OrderBy(Function(s) s).ToArray())
+            Assert.Contains("DataType=int", fruit.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).Concat(fruit.Nodes(1).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text)))
+            Composer.ComposerBox.Text = ""
+            Composer.ToggleCheckboxes.PerformClick()
+            For Each c As TreeNode In fruit.Nodes : c.Checked = True : Next
+            Composer.ItemCreateSelect.PerformClick()
+            Assert.Contains("SELECT Fruit.Id,Fruit.Name FROM " & Catalogue() & ".dbo.Fruit", Composer.ComposerBox.Text.Replace("Fruit.Name,Fruit.Id", "Fruit.Id,Fruit.Name"))
+            Composer.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ObjectTreeShowsTheOracleCatalogue()
+        Dim m = Main()
+        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "dmo-ora-" & Guid.NewGuid.ToString("N"))
+        IO.Directory.CreateDirectory(dir)
+        IO.File.WriteAllBytes(IO.Path.Combine(dir, "oratree.db"), {})
+        Environment.SetEnvironmentVariable("ORACLE_STANDIN_DATA", dir)
+        ConnectionJobTests.NewConnection(m, "OraTree", 1, "Data Source=oratree")
+        ConnectionJobTests.NewScript(m, "OraTree", "CREATE TABLE berry (id NUMBER, name VARCHAR2(20))")
+        ConnectionJobTests.Run(m)
+        Using a As New DialogAnswerer
+            OpenComposer(m)
+            Dim db = Composer.SQLObjectTree.Nodes.Cast(Of TreeNode).Single()
+            Assert.Equal("ORATREE", db.Text)
+            Dim berry = db.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "berry")
+            Assert.Equal({"id", "name"}, berry.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray())
+            Composer.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FormatLaysOutTheStatementAndColoursItsKeywords()
+        Dim m = Main()
+        ConnectionJobTests.NewScript(m, "Shop", "SELECT 1")
+        Using a As New DialogAnswerer
+            m.btnOpenComposer.PerformClick()
+            Composer.ComposerBox.Text = "select id, name from fruit where id = 1"
+            Composer.FormatSqlText.PerformClick()
+            Dim text = Composer.ComposerBox.Text
+            Assert.Matches("(?s)^SELECT id.*\n\s*,\s*name\s*\nFROM fruit\s*\nWHERE id = 1", text)
+            For Each word In {"SELECT", "FROM", "WHERE"}
+                Composer.ComposerBox.Select(text.IndexOf(word), word.Length)
+                Assert.Equal(Drawing.Color.Blue.ToArgb(), Composer.ComposerBox.SelectionColor.ToArgb())
+            Next
+            Composer.ComposerBox.Select(text.IndexOf("fruit"), 5)
+            Assert.NotEqual(Drawing.Color.Blue.ToArgb(), Composer.ComposerBox.SelectionColor.ToArgb())
+            Composer.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub VariableFormAsksForValuesDuringARunAndTheRunGoesOnWithThem()
+        Dim m = Main()
+        ConnectionJobTests.NewScript(m, "Shop", "SELECT Name FROM Fruit WHERE Id = @id")
+        m.AddVariableForm.PerformClick()
+        Dim designer = Application.OpenForms.OfType(Of Form1).Single()
+        Assert.Single(Controls(Of TextBox)(designer))
+        designer.Close()
+        Assert.Contains("@id", m.AppDb.GetFormBySnippetName(m.CurrentDocument.DokId, m.ScriptsOnForm.SelectedValue.ToString))
+        Dim tabs = m.XtraTabControl1.TabPages.Count
+        ConnectionJobTests.Run(m)
+        Assert.Equal(tabs, m.XtraTabControl1.TabPages.Count)
+        Dim ask = Application.OpenForms.OfType(Of Form1).Single()
+        Controls(Of TextBox)(ask).Single().Text = "2"
+        Using a As New DialogAnswerer
+            Controls(Of Button)(ask).Single(Function(b) b.Text = "Query").PerformClick()
+        End Using
+        Assert.Equal({"Pear"}, ConnectionJobTests.Column(ConnectionJobTests.Result(m).DataTable, "Name"))
+        Assert.Empty(Application.OpenForms.OfType(Of Form1))
+    End Sub
+
+    <Fact>
+    Public Sub QuickLaunchEntryInTheTrayMenuRunsTheSnippet()
+        Dim m = Main()
+        ConnectionJobTests.NewScript(m, "Shop", "SELECT Name FROM Fruit WHERE Id = @id")
+        Using a As New DialogAnswerer
+            a.Answer = Function(f)
+                           Dim box = Controls(Of TextBox)(f).FirstOrDefault()
+                           If box IsNot Nothing AndAlso f.GetType().Name <> "MessageBoxForm" Then
+                               box.Text = "Pears"
+                               Controls(Of Button)(f).First(Function(b) b.Text = "OK").PerformClick()
+                           End If
+                           Return True
+                       End Function
+            m.btnOpenComposer.PerformClick()
+            Composer.AddQuickLaunchApp.PerformClick()
+            Composer.Close()
+        End Using
+        Assert.Equal("Pears", CStr(TestDatabase.Scalar("SELECT MenuText FROM QuickApp WHERE DocumentId = @p0", m.CurrentDocument.DokId)))
+        Dim entry = m.QuickLaunchMenu.Items.Cast(Of ToolStripItem).First(Function(i) i.Text = "Pears")
+        entry.PerformClick()
+        Dim app = Application.OpenForms.OfType(Of Form1).Single()
+        Controls(Of TextBox)(app).Single().Text = "1"
+        Using a As New DialogAnswerer
+            Controls(Of Button)(app).Single(Function(b) b.Text = "Query").PerformClick()
+        End Using
+        Dim grid = Controls(Of DataGridView)(app).Single()
+        Assert.Equal("Apple", CStr(CType(grid.DataSource, DataTable).Rows(0)("Name")))
+        app.Close()
+    End Sub
+End Class
