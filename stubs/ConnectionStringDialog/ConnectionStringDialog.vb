@@ -85,25 +85,11 @@ Namespace Global.System.Data.Common.ConnectionStringDialog
                     If type = ConnectionType.OracleMsdaora Then e.SetDefault("Provider", "MSDAORA")
                     Return e
                 Case ConnectionType.MySql
-                    Return New MySQLCnnStrEditor()
+                    Return New ConnectionEditorBase("MySql.Data.MySqlClient.MySqlConnection, MySql.Data", "Server", "Port", "Database", "Uid", "Pwd", "SslMode")
                 Case Else
                     Return New ConnectionEditorBase("")
             End Select
         End Function
-    End Class
-
-    Public Class FireBirdCnnStrEditor
-        Inherits ConnectionEditorBase
-        Public Sub New()
-            MyBase.New("FirebirdSql.Data.FirebirdClient.FbConnection, FirebirdSql.Data.FirebirdClient", "DataSource", "Port", "Database", "User", "Password", "Charset")
-        End Sub
-    End Class
-
-    Public Class MySQLCnnStrEditor
-        Inherits ConnectionEditorBase
-        Public Sub New()
-            MyBase.New("MySql.Data.MySqlClient.MySqlConnection, MySql.Data", "Server", "Port", "Database", "Uid", "Pwd", "SslMode")
-        End Sub
     End Class
 
     ''' <summary>Shows a dialog that builds (and optionally tests) a connection string of ConnectionType.</summary>

@@ -81,7 +81,7 @@ Public Class ComposerJobTests
             Composer.ComposerBox.Text = "select id, name from fruit where id = 1"
             Composer.FormatSqlText.PerformClick()
             Dim text = Composer.ComposerBox.Text
-            Assert.Matches("(?s)^SELECT id.*\n\s*,\s*name\s*\nFROM fruit\s*\nWHERE id = 1", text)
+            Assert.Equal("SELECT id, name" & vbLf & "FROM fruit" & vbLf & "WHERE id = 1", text.Replace(vbCr, "").Trim())
             For Each word In {"SELECT", "FROM", "WHERE"}
                 Composer.ComposerBox.Select(text.IndexOf(word), word.Length)
                 Assert.Equal(Drawing.Color.Blue.ToArgb(), Composer.ComposerBox.SelectionColor.ToArgb())
@@ -98,14 +98,14 @@ Public Class ComposerJobTests
         ConnectionJobTests.NewScript(m, "Shop", "SELECT Name FROM Fruit WHERE Id = @id")
         m.AddVariableForm.PerformClick()
         Dim designer = Application.OpenForms.OfType(Of Form1).Single()
-        Assert.Single(Controls(Of TextBox)(designer))
+        Assert.Equal("@id", CStr(Controls(Of TextBox)(designer).Single(Function(t) TypeOf t.Parent.Tag Is String).Parent.Tag))
         designer.Close()
         Assert.Contains("@id", m.AppDb.GetFormBySnippetName(m.CurrentDocument.DokId, m.ScriptsOnForm.SelectedValue.ToString))
         Dim tabs = m.XtraTabControl1.TabPages.Count
-        ConnectionJobTests.Run(m)
-        Assert.Equal(tabs, m.XtraTabControl1.TabPages.Count)
+        Dim seen = ConnectionJobTests.Run(m)
+        Assert.True(tabs = m.XtraTabControl1.TabPages.Count, String.Join(" / ", seen))
         Dim ask = Application.OpenForms.OfType(Of Form1).Single()
-        Controls(Of TextBox)(ask).Single().Text = "2"
+        Controls(Of TextBox)(ask).Single(Function(t) TypeOf t.Parent.Tag Is String).Text = "2"
         Using a As New DialogAnswerer
             Controls(Of Button)(ask).Single(Function(b) b.Text = "Query").PerformClick()
         End Using
@@ -131,10 +131,11 @@ Public Class ComposerJobTests
             Composer.Close()
         End Using
         Assert.Equal("Pears", CStr(TestDatabase.Scalar("SELECT MenuText FROM QuickApp WHERE DocumentId = @p0", m.CurrentDocument.DokId)))
+        Assert.Equal(m.CurrentDocument.Database, CInt(TestDatabase.Scalar("SELECT ConnectionId FROM QuickApp WHERE DocumentId = @p0", m.CurrentDocument.DokId)))
         Dim entry = m.QuickLaunchMenu.Items.Cast(Of ToolStripItem).First(Function(i) i.Text = "Pears")
         entry.PerformClick()
         Dim app = Application.OpenForms.OfType(Of Form1).Single()
-        Controls(Of TextBox)(app).Single().Text = "1"
+        Controls(Of TextBox)(app).Single(Function(t) TypeOf t.Parent.Tag Is String).Text = "1"
         Using a As New DialogAnswerer
             Controls(Of Button)(app).Single(Function(b) b.Text = "Query").PerformClick()
         End Using

@@ -100,6 +100,10 @@ Public Module TestProgram
         With DataManagerOne.My.MySettings.Default
             .Language = language : .FirstStart = firstStart : .StartMinimized = 0
         End With
+        ' A new start begins without the forms that earlier tests left open.
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Dispose()
+        Next
         DataManagerOne.My.MyProject.Forms.MainForm = Nothing
         Using own As New DialogAnswerer
             If answers Is Nothing Then answers = own : answers.Answer = AddressOf AnswerStart
