@@ -95,6 +95,9 @@ Public Class ComposerJobTests
     <Fact>
     Public Sub VariableFormAsksForValuesDuringARunAndTheRunGoesOnWithThem()
         Dim m = Main()
+        ' File > New empties the editor in the real RichEdit; the stand-in's does not, so the earlier tests'
+        ' frames would stay and, inherited by this new version of "Script on Shop", run as extra snippets.
+        m.SqlScript.RtfText = ""
         ConnectionJobTests.NewScript(m, "Shop", "SELECT Name FROM Fruit WHERE Id = @id")
         m.AddVariableForm.PerformClick()
         Dim designer = Application.OpenForms.OfType(Of Form1).Single()
@@ -116,8 +119,16 @@ Public Class ComposerJobTests
     <Fact>
     Public Sub QuickLaunchEntryInTheTrayMenuRunsTheSnippet()
         Dim m = Main()
+        m.SqlScript.RtfText = "" ' what File > New does in the real editor (see above)
         ConnectionJobTests.NewScript(m, "Shop", "SELECT Name FROM Fruit WHERE Id = @id")
         Using a As New DialogAnswerer
+            ' A new document knows its connection only as Database; ConnectionId, which the entry stores,
+            ' is read back when the document is opened from the list, so the user opens it first.
+            Dim version = " Version: " & m.CurrentDocument.Version.ToString("000")
+            m.BarListItem1.ItemIndex = 0 : m.BarListItem1.PerformClick()
+            Dim list = Application.OpenForms.OfType(Of QuickListForm).Single()
+            list.QuickListBox.SelectedIndex = list.QuickListBox.Items.Cast(Of String).ToList().FindIndex(Function(x) x.Contains("Script on Shop") AndAlso x.EndsWith(version))
+            m.ScriptsOnForm.SelectedIndex = 0
             a.Answer = Function(f)
                            Dim box = Controls(Of TextBox)(f).FirstOrDefault()
                            If box IsNot Nothing AndAlso f.GetType().Name <> "MessageBoxForm" Then
