@@ -65,6 +65,19 @@ Public Class StartupTests
     End Sub
 
     <Fact>
+    Public Sub StopFileInTheStartFolderEndsTheProgramBeforeStartUp()
+        Dim stopFile = IO.Path.Combine(Application.StartupPath, "stop.txt")
+        IO.File.WriteAllText(stopFile, "")
+        Try
+            Dim main = TestProgram.Start(1)
+            Assert.True(main.IsDisposed)
+            Assert.Equal(0, CInt(TestDatabase.Scalar("SELECT COUNT(*) FROM Applications")))
+        Finally
+            IO.File.Delete(stopFile)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ClosingSendsTheWindowToTheTrayAndTheTrayBringsItBack()
         Dim main = TestProgram.Start(1)
         main.Close()
