@@ -564,6 +564,8 @@ Namespace DevExpress.XtraRichEdit.API.Native
                 If rtfText.TrimStart().StartsWith("{\rtf") AndAlso t.EndsWith(vbLf) Then t = t.Substring(0, t.Length - 1)
                 Edit(s, 0, t)
                 CopyRuns(tmp, t.Length, s)
+                ' A text box's view stayed where the text, still in the box's font, had wrapped.
+                If ParentShape IsNot Nothing Then Box.Select(0, 0) : Box.ScrollToCaret()
                 Return New DocumentRange(New DocumentPosition(s), New DocumentPosition(s + t.Length))
             End Using
         End Function
