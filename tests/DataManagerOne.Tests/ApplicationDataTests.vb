@@ -1,5 +1,3 @@
-Imports DataManagerOne
-Imports DataManagerOne.ApplicationData
 
 ''' <summary>The repository jobs of ApplicationData against a fresh stand-in database.</summary>
 Public Class ApplicationDataTests

@@ -1,5 +1,3 @@
-Imports DataManagerOne
-Imports DevExpress.Utils
 
 ''' <summary>
 ''' The chart page of a result tab (column lists, chart types, value labels), its template in

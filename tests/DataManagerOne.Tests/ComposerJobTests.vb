@@ -1,5 +1,3 @@
-Imports DataManagerOne
-Imports VariableFormDesigner.MoveYourControls
 
 ''' <summary>
 ''' The SQL composer (object tree from the catalogue, writing a statement, format and colours), variable

@@ -1,5 +1,3 @@
-Imports DataManagerOne
-Imports DevExpress.XtraBars
 
 ''' <summary>
 ''' Connections made in the program's own dialog for each provider here (SQL Server stand-in, Oracle

@@ -1,6 +1,3 @@
-Imports System.Data.SqlClient
-Imports DataManagerOne
-Imports DevExpress.XtraRichEdit.API.Native
 
 ''' <summary>The script document jobs: snippets and their areas, save and open, run into the boxes, PDF.</summary>
 Public Class DocumentJobTests
@@ -77,7 +74,7 @@ Public Class DocumentJobTests
     End Function
 
     Private Shared Function ShapeText(m As MainForm, name As String) As String
-        Dim s = m.SqlScript.Document.GetShapes(m.SqlScript.Document.Range).Cast(Of Shape).FirstOrDefault(Function(x) x.Name = name)
+        Dim s = m.SqlScript.Document.GetShapes(m.SqlScript.Document.Range).Cast(Of DevExpress.XtraRichEdit.API.Native.Shape).FirstOrDefault(Function(x) x.Name = name)
         Return If(s Is Nothing, Nothing, s.TextBox.Document.GetText(s.TextBox.Document.Range))
     End Function
 
@@ -352,7 +349,7 @@ Public Class DocumentJobTests
                 item.PerformClick()
             Next
             Assert.Equal(Enumerable.Repeat(Msg(5029) & "|" & Msg(5028), 4), answers.Seen)
-            Assert.Empty(m.SqlScript.Document.GetShapes(m.SqlScript.Document.Range).Cast(Of Shape))
+            Assert.Empty(m.SqlScript.Document.GetShapes(m.SqlScript.Document.Range).Cast(Of DevExpress.XtraRichEdit.API.Native.Shape))
             Assert.Empty(m.ScriptsOnForm.Items)
         End Using
     End Sub
@@ -370,7 +367,7 @@ Public Class DocumentJobTests
             m.AddResult.PerformClick()
             m.AddLog.PerformClick()
             m.AddChart.PerformClick()
-            Assert.Equal({name}, m.SqlScript.Document.GetShapes(m.SqlScript.Document.Range).Cast(Of Shape).Select(Function(s) s.Name).ToArray())
+            Assert.Equal({name}, m.SqlScript.Document.GetShapes(m.SqlScript.Document.Range).Cast(Of DevExpress.XtraRichEdit.API.Native.Shape).Select(Function(s) s.Name).ToArray())
         End Using
     End Sub
 

@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-Imports DataManagerOne
 
 ''' <summary>
 ''' Result tabs of snippets run against an SQLSERVER connection (a second database "Shop" on the

@@ -1,4 +1,3 @@
-Imports DataManagerOne
 
 ''' <summary>The start-up chain of the main window (Form1_Load) on the SQL Server stand-in.</summary>
 Public Class StartupTests

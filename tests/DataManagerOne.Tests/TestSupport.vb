@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-Imports System.IO
 
 ''' <summary>
 ''' Hosts the SQL Server stand-in in-process on a free port of this machine and points the

@@ -2,9 +2,6 @@
 ' BarEditItem, BarSubItem, BarButtonGroup, BarLinkContainerItem), their links and event arguments: plain
 ' components that keep their settings, raise their events when used or by PerformClick and tell the WinForms
 ' views (BarViews.vb) to redraw when a setting changes.
-Imports System.ComponentModel
-Imports System.Collections.ObjectModel
-Imports DevExpress.XtraEditors.Repository
 
 Namespace DevExpress.XtraBars
     Public Enum BarItemVisibility

@@ -1,9 +1,6 @@
 ' Stand-in for DevExpress XtraBars BarManager, Bar, BarDockControl and PopupMenu: the manager lays its bars out
 ' as rows of small buttons in the dock control of their side; popup menus are WinForms ContextMenuStrips built
 ' from their item links when shown.
-Imports System.ComponentModel
-Imports System.Collections.ObjectModel
-Imports DevExpress.XtraEditors.Repository
 
 Namespace DevExpress.XtraBars
     ''' <summary>A toolbar: a row of item links docked at a side of the form.</summary>

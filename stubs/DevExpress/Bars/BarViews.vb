@@ -1,8 +1,5 @@
 ' Stand-in for the DevExpress XtraBars painters: the WinForms controls and menu entries that show bar item links
 ' (buttons, list drop-downs, static text, hosted editors, button groups) in ribbons, bars, status bars and menus.
-Imports System.ComponentModel
-Imports DevExpress.XtraEditors.Repository
-Imports DevExpress.XtraBars.Ribbon
 
 Namespace DevExpress.XtraBars
     Friend Module BarViews

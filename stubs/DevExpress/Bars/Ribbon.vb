@@ -1,10 +1,6 @@
 ' Stand-in for DevExpress XtraBars.Ribbon (RibbonControl, RibbonPage, RibbonPageGroup, RibbonPageCategory,
 ' RibbonStatusBar, RadialMenu, galleries): a Control docked at the top holding a TabControl of pages; each page
 ' shows its groups side by side with the item links as buttons, list drop-downs and small editors.
-Imports System.ComponentModel
-Imports System.Collections.ObjectModel
-Imports DevExpress.XtraBars
-Imports DevExpress.XtraEditors.Repository
 
 Namespace DevExpress.Utils.Menu
     ''' <summary>Marks a bar manager or ribbon that editors use for their menus (MenuManager).</summary>

@@ -3,12 +3,6 @@
 ' funnel steps from the bound rows, value labels when asked, legend, titles, a crosshair tooltip),
 ' exports that drawing as an image, previews it as a printed page (PagePreview.vb) and saves/loads its
 ' settings (series, members, view types, labels, titles) as XML text.
-Imports System.ComponentModel
-Imports System.Drawing.Drawing2D
-Imports System.Drawing.Imaging
-Imports System.IO
-Imports System.Xml.Linq
-Imports DevExpress.Utils
 
 Namespace DevExpress.XtraCharts
 

@@ -1,6 +1,5 @@
 ' Stand-in for DevExpress XtraCharts Wizard.ChartWizard: a plain WinForms dialog that changes the chart's
 ' view type and, per series, the argument and value members (and whether labels are shown).
-Imports System.ComponentModel
 
 Namespace DevExpress.XtraCharts.Wizard
 

@@ -1,6 +1,5 @@
 ' Stand-in for DevExpress XtraCharts series and chart elements (Series, ViewType, ChartTitle, series labels,
 ' crosshair options): settings holders that ChartControl reads when it draws the bound rows.
-Imports System.ComponentModel
 
 Namespace DevExpress.XtraCharts
 

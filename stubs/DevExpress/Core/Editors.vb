@@ -1,10 +1,6 @@
 ' Stand-in for DevExpress XtraEditors (TextEdit, CheckEdit, SimpleButton, LabelControl,
 ' SplitContainerControl, DataNavigator, StyleController, Controls.Localizer): thin subclasses of
 ' the WinForms TextBox, CheckBox, Button, Label, SplitContainer and BindingNavigator.
-Imports System.ComponentModel
-Imports DevExpress.LookAndFeel
-Imports DevExpress.XtraEditors.Controls
-Imports DevExpress.XtraEditors.Repository
 
 Namespace DevExpress.XtraEditors
     Public Enum SplitFixedPanel

@@ -1,8 +1,5 @@
 ' Stand-in for DevExpress XtraEditors list boxes (ListBoxControl, ImageListBoxControl, CheckedListBoxControl with
 ' ListBoxDrawItemEventArgs, ImageListBoxItem, CheckedListBoxItem, ItemCheckEventArgs) on an owner-drawn WinForms ListBox.
-Imports System.ComponentModel
-Imports DevExpress.Utils
-Imports DevExpress.XtraEditors.Controls
 
 Namespace DevExpress.XtraEditors
     Public Delegate Sub ListBoxDrawItemEventHandler(sender As Object, e As ListBoxDrawItemEventArgs)
@@ -150,7 +147,7 @@ Namespace DevExpress.XtraEditors
     ''' after an item's CheckState changed, by the user or in code.</summary>
     Public Class CheckedListBoxControl
         Inherits ListBoxControl
-        Public Event ItemCheck As ItemCheckEventHandler
+        Public Event ItemCheck As Controls.ItemCheckEventHandler
         Public Sub New()
             Items = New CheckedListBoxItemCollection(Me)
         End Sub
@@ -165,7 +162,7 @@ Namespace DevExpress.XtraEditors
             Dim i = BaseItems.IndexOf(item)
             If i < 0 Then Return
             Invalidate(GetItemRectangle(i))
-            RaiseEvent ItemCheck(Me, New ItemCheckEventArgs(i, item.CheckState))
+            RaiseEvent ItemCheck(Me, New Controls.ItemCheckEventArgs(i, item.CheckState))
         End Sub
         Protected Overrides Function GlyphWidth() As Integer
             Return ItemHeight

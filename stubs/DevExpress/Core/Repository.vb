@@ -1,9 +1,6 @@
 ' Stand-in for DevExpress.XtraEditors.Repository (RepositoryItem and the item classes the designers create,
 ' RepositoryItemCollection, PersistentRepository) and the editor button/item types of XtraEditors.Controls:
 ' plain settings holders that bar items and grid columns hand to their WinForms editors.
-Imports System.ComponentModel
-Imports System.Collections.ObjectModel
-Imports DevExpress.XtraEditors.Controls
 
 Namespace DevExpress.XtraEditors.Repository
     ''' <summary>Editor settings shared by the controls that use it.</summary>

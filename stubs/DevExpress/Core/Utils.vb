@@ -1,7 +1,5 @@
 ' Stand-in for DevExpress.Utils and DevExpress.LookAndFeel (DefaultBoolean, AppearanceObject, ToolTipController,
 ' ImageCollection and its resx streamer, UserLookAndFeel): plain classes; hints are shown in a WinForms ToolTip.
-Imports System.ComponentModel
-Imports System.Runtime.Serialization
 
 Namespace DevExpress.Utils
     Public Enum DefaultBoolean

@@ -1,6 +1,4 @@
 ' Stand-in for DevExpress XtraTab (XtraTabControl, XtraTabPage, TabHeaderLocation) on WinForms TabControl/TabPage.
-Imports System.ComponentModel
-Imports DevExpress.LookAndFeel
 
 Namespace DevExpress.XtraTab
     Public Enum TabHeaderLocation

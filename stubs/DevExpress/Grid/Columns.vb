@@ -1,6 +1,5 @@
 ' Stand-in for DevExpress XtraGrid columns (GridColumn, its collection and OptionsColumn): a view's
 ' column list; each column names a field of the data source and says how the view shows it.
-Imports System.Collections.ObjectModel
 
 Namespace DevExpress.XtraGrid.Columns
 

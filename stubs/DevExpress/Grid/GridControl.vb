@@ -3,10 +3,6 @@
 ' on plain WinForms controls; child relations of the shown table appear as detail tabs below the rows.
 ' ExportToHtml writes an HTML table of the shown rows; ShowRibbonPrintPreview previews them as printed
 ' pages (see PagePreview.vb).
-Imports System.ComponentModel
-Imports System.IO
-Imports DevExpress.XtraGrid.Views.Base
-Imports DevExpress.XtraGrid.Views.Grid
 
 Namespace DevExpress.XtraGrid
 

@@ -2,7 +2,6 @@
 ' PrintPreviewDialog fails when no printer is installed, so the pages are drawn to A4 bitmaps and shown
 ' in a plain WinForms window; its Print button sends the same pages to the default printer when one exists.
 ' This file is compiled into DevExpress.Grid and (linked) into DevExpress.Charts.
-Imports System.Drawing.Printing
 
 Namespace DevExpress.StandIn
 

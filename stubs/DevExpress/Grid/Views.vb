@@ -2,8 +2,6 @@
 ' event arguments: a GridView shows the rows in a WinForms DataGridView and raises CellValueChanged,
 ' FocusedRowChanged and FocusedColumnChanged; card and layout views show the focused record as
 ' caption/editor pairs bound to the same data (same BindingContext, so they follow the grid's row).
-Imports System.ComponentModel
-Imports DevExpress.XtraGrid.Columns
 
 Namespace DevExpress.XtraGrid.Views.Base
 

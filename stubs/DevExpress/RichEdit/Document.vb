@@ -2,9 +2,6 @@
 ' CharacterProperties, Bookmarks, Shapes with text boxes, Tables, CustomMark): a document model kept over a
 ' WinForms RichTextBox. Positions are character indexes of the box; bookmarks, shape anchors, table cells,
 ' images and custom marks follow every edit (API edits exactly, user edits through a text diff).
-Imports System.IO
-Imports System.Text
-Imports System.Text.RegularExpressions
 
 Namespace DevExpress.XtraRichEdit.API.Native
 

@@ -1,7 +1,6 @@
 ' Stand-in for DevExpress XtraRichEdit repository items (Design.RepositoryItemRichEditFontSizeEdit/StyleEdit,
 ' Forms.Design.RepositoryItemBorderLineStyle/Weight, RepositoryItemFloatingObjectOutlineWeight) and
 ' Model.BorderInfo/BorderLineStyle: combo-box repository items of the XtraEditors stand-in bound to a RichEditControl.
-Imports DevExpress.XtraEditors.Repository
 
 Namespace DevExpress.XtraRichEdit.Design
     Public Class RepositoryItemRichEditFontSizeEdit : Inherits RepositoryItemComboBox

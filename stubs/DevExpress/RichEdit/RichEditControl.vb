@@ -2,9 +2,6 @@
 ' ExportToPdf, ShowPrintPreview): a WinForms RichTextBox carrying the API.Native document model. Text boxes are
 ' shown as framed boxes floating at the right edge beside their anchor line. RtfText keeps bookmarks and text
 ' boxes in a {\*\dmodoc ...} group that a RichTextBox skips; PDF is written with PDFsharp.
-Imports System.ComponentModel
-Imports System.Drawing.Printing
-Imports DevExpress.XtraRichEdit.API.Native
 
 Namespace DevExpress.XtraRichEdit
 

@@ -1,8 +1,6 @@
 ' Stand-in for DevExpress XtraRichEdit.UI (the RichEdit ribbon pages, page groups, categories, bars and command
 ' bar items, RichEditBarController): plain subclasses of the XtraBars/Ribbon stand-in types. Items get a caption
 ' made from their class name; they carry no editing command (the program's own handlers do the work).
-Imports DevExpress.XtraBars
-Imports DevExpress.XtraBars.Ribbon
 
 Namespace DevExpress.XtraRichEdit.UI
 
