@@ -301,6 +301,7 @@ Public Class ApplicationData
                     dba.ConnectionName = objRecord("ConnectionName").ToString
                     dba.ConnectionEnvironment = objRecord("Environment").ToString
                     dba.ConnString = objRecord("ConnectionString").ToString
+                    dba.ConnectionProvider = objRecord("ConnectionProvider").ToString
                     _UserConnections.Add(dba)
 
                 End If

@@ -346,10 +346,9 @@ Public Class CreateConnectionStringRecord
             Case Else
         End Select
 
-        ' The string recorded as tested is the one the connection object reports after Open. The
+        ' The string recorded as tested is the one that was opened, as entered and formatted. The
         ' box is updated to show it.
-        _ConnectionString = _CheckConnection.ConnectionString
-        _ConnectionProviderCheckedString = _CheckConnection.ConnectionString
+        _ConnectionProviderCheckedString = _ConnectionString
         boxConnectionString.Text = _ConnectionString
         SetAmpel(AmpelFarbe.Grün)
     End Sub

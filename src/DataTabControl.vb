@@ -519,8 +519,7 @@ Public Class DataTabControl
         ' ColIndex likewise assumes grid columns match table columns by position.
         Dim RowIndex As Integer = e.RowHandle
         Dim ColIndex As Integer = e.Column.AbsoluteIndex
-        ' Each edit refetches the full result into a new DataSet and writes back one cell. There
-        ' is no MySQL branch, so edits under IsMySql are not written.
+        ' Each edit refetches the full result into a new DataSet and writes back one cell.
         Dim DS As New DataSet
         Select Case _ConnectionType
             Case DbMode.IsSqlClient
@@ -577,6 +576,23 @@ Public Class DataTabControl
                     LogSqlExecution(_ConnectionType.ToString, oe.Message, 0)
                     MsgBox(oe.Message)
                 End Try
+            Case DbMode.IsMySql
+                Try
+                    If _ExecuteSqlList.Count = 1 And _CommandSqlList.Count = 0 Then
+                        _MySqlDataAdapter.Fill(DS)
+                        _MySqlDataAdapter.UpdateCommand = _MySqlDbCommandBuilder.GetUpdateCommand(True)
+                        DS.Tables(0).Rows(RowIndex)(ColIndex) = e.Value
+                        _MySqlDataAdapter.Update(DS.Tables(0))
+                    Else
+                        _MySqlDataAdapter.Fill(DS)
+                        _MySqlDataAdapter.UpdateCommand = _MySqlDbCommandBuilder.GetUpdateCommand(True)
+                        DS.Tables(0).Rows(RowIndex)(ColIndex) = e.Value
+                        _DataAdapterDictionary(0).Update(DS.Tables(0))
+                    End If
+                Catch oe As MySql.Data.MySqlClient.MySqlException
+                    LogSqlExecution(_ConnectionType.ToString, oe.Message, 0)
+                    MsgBox(oe.Message)
+                End Try
         End Select
     End Sub
     ''' <summary>
@@ -624,6 +640,7 @@ Public Class DataTabControl
                         Else
                             _SqlOleAdapter.Fill(_DataSet, SelectStr(1))
                         End If
+                        LogSqlExecution(_ConnectionType.ToString & "->" & "Query", SqlStatement, 1)
                         ' A builder is kept per statement so that adapter can later produce update
                         ' commands for its table.
                         _SqlOleBuilder = New OleDb.OleDbCommandBuilder(CType(_DataAdapterDictionary(ObjectId), OleDb.OleDbDataAdapter))
@@ -684,6 +701,7 @@ Public Class DataTabControl
                         ' Fill without a table name puts the result into the DataSet's first
                         ' table, which both grids bind to.
                         _SqlOleDbDataAdapter.Fill(_DataSet)
+                        LogSqlExecution(_ConnectionType.ToString & "->" & "Query", _ExecuteSql, 1)
 
                         GridControl1.DataSource = _DataSet.Tables(0)
                         GridControl2.DataSource = _DataSet.Tables(0)
@@ -719,6 +737,7 @@ Public Class DataTabControl
                         Else
                             _OracleAdapter.Fill(_DataSet, SelectStr(1))
                         End If
+                        LogSqlExecution(_ConnectionType.ToString & "->" & "Query", SqlStatement, 1)
                         _OracleBuilder = New Oracle.DataAccess.Client.OracleCommandBuilder(CType(_DataAdapterDictionary(ObjectId), Oracle.DataAccess.Client.OracleDataAdapter))
                         _CommandBuilderDictionary.Add(ObjectId, _OracleBuilder)
                         ObjectId = ObjectId + 1
@@ -758,6 +777,7 @@ Public Class DataTabControl
                         _OracleDataAdapter = CType(BindDataAdapter(_ExecuteSql), Oracle.DataAccess.Client.OracleDataAdapter)
                         _OracleCommandBuilder = New Oracle.DataAccess.Client.OracleCommandBuilder(_OracleDataAdapter)
                         _OracleDataAdapter.Fill(_DataSet)
+                        LogSqlExecution(_ConnectionType.ToString & "->" & "Query", _ExecuteSql, 1)
                         GridControl1.DataSource = _DataSet.Tables(0)
                         GridControl2.DataSource = _DataSet.Tables(0)
                         BindChart()
@@ -787,6 +807,7 @@ Public Class DataTabControl
                         Else
                             _SqlClientAdapter.Fill(_DataSet, SelectStr(1))
                         End If
+                        LogSqlExecution(_ConnectionType.ToString & "->" & "Query", SqlStatement, 1)
                         _SqlClientBuilder = New SqlClient.SqlCommandBuilder(CType(_DataAdapterDictionary(ObjectId), SqlClient.SqlDataAdapter))
                         _CommandBuilderDictionary.Add(ObjectId, _SqlClientBuilder)
                         ObjectId = ObjectId + 1
@@ -828,6 +849,7 @@ Public Class DataTabControl
                         _SqlClientDataAdapter = CType(BindDataAdapter(_ExecuteSql), SqlClient.SqlDataAdapter)
                         _SqlCommandBuilder = New SqlClient.SqlCommandBuilder(_SqlClientDataAdapter)
                         _SqlClientDataAdapter.Fill(_DataSet)
+                        LogSqlExecution(_ConnectionType.ToString & "->" & "Query", _ExecuteSql, 1)
                         GridControl1.DataSource = _DataSet.Tables(0)
                         GridControl2.DataSource = _DataSet.Tables(0)
                         BindChart()
@@ -860,6 +882,7 @@ Public Class DataTabControl
                         Else
                             _MySqlAdapter.Fill(_DataSet, SelectStr(1))
                         End If
+                        LogSqlExecution(_ConnectionType.ToString & "->" & "Query", SqlStatement, 1)
                         _MySqlBuilder = New MySql.Data.MySqlClient.MySqlCommandBuilder(CType(_DataAdapterDictionary(ObjectId), MySql.Data.MySqlClient.MySqlDataAdapter))
                         _CommandBuilderDictionary.Add(ObjectId, _MySqlBuilder)
                         ObjectId = ObjectId + 1
@@ -900,6 +923,7 @@ Public Class DataTabControl
                         _MySqlDataAdapter = CType(BindDataAdapter(_ExecuteSql), MySql.Data.MySqlClient.MySqlDataAdapter)
                         _MySqlDbCommandBuilder = New MySql.Data.MySqlClient.MySqlCommandBuilder(_MySqlDataAdapter)
                         _MySqlDataAdapter.Fill(_DataSet)
+                        LogSqlExecution(_ConnectionType.ToString & "->" & "Query", _ExecuteSql, 1)
                         GridControl1.DataSource = _DataSet.Tables(0)
                         GridControl2.DataSource = _DataSet.Tables(0)
 
@@ -1233,9 +1257,6 @@ Public Class DataTabControl
                     LogSqlExecution(_ConnectionType.ToString, exp.Message, 0)
                     NoErrors = False
                 End Try
-                ' Both branches return inside Try, so this line runs only after an exception was
-                ' caught. The function then returns Nothing, and the caller's Fill fails on it.
-                LogSqlExecution(_ConnectionType.ToString & "->" & "Query", sql, 1)
             Case (1)
                 Try
                     Dim _SqlOleCommand As Oracle.DataAccess.Client.OracleCommand
@@ -1260,7 +1281,6 @@ Public Class DataTabControl
                     LogSqlExecution(_ConnectionType.ToString, exp.Message, 0)
                     NoErrors = False
                 End Try
-                LogSqlExecution(_ConnectionType.ToString & "->" & "Query", sql, 1)
 
             Case (2)
                 Try
@@ -1285,7 +1305,6 @@ Public Class DataTabControl
                     LogSqlExecution(_ConnectionType.ToString, exp.Message, 0)
                     NoErrors = False
                 End Try
-                LogSqlExecution(_ConnectionType.ToString & "->" & "Query", sql, 1)
             Case (3)
                 Try
                     Dim _MySqlCommand As MySql.Data.MySqlClient.MySqlCommand
@@ -1311,7 +1330,6 @@ Public Class DataTabControl
                     LogSqlExecution(_ConnectionType.ToString, exp.Message, 0)
                     NoErrors = False
                 End Try
-                LogSqlExecution(_ConnectionType.ToString & "->" & "Query", sql, 1)
         End Select
     End Function
 
@@ -1774,18 +1792,13 @@ Public Class DataTabControl
             ' DataSet.Clear removes rows only; the tables and relations stay in _DataSet.
             _DataSet.Clear()
             _ExecuteSqlList.Clear()
-            ' Assigning the field instead of the ExecuteSql property skips BuildSqlList.
-            ' _ExecuteSqlList therefore stays empty and DoUpdate takes the single-statement
-            ' branch.
-            _ExecuteSql = SqlScriptText.Text
-            ' No code is passed, so IsSuccess defaults to 0, this entry counts as an error and
-            ' NoErrors becomes False. DoUpdate clears SqlErrorList but does not reset NoErrors.
-            LogSqlExecution(_ConnectionType.ToString, _ExecuteSql)
+            ExecuteSql = SqlScriptText.Text
+            LogSqlExecution(_ConnectionType.ToString, _ExecuteSql, 1)
             DoUpdate()
             _SnippetName = SnippetName1.Text.ToString
             ' Needs a shape named "Table_" plus the snippet name in the main form's script
             ' document.
-            MainForm.FillTextBoxTable(_ResultTable, MainForm.SqlScript.Document.GetShapes(MainForm.SqlScript.Document.Range)("Table_" & _SnippetName), Nothing)
+            MainForm.FillTextBoxTable(_ResultTable, MainForm.SqlScript.Document.GetShapes(MainForm.SqlScript.Document.Range)("Table_" & _SnippetName), GridControl1)
         Catch exp As Exception
             LogSqlExecution(_ConnectionType.ToString, exp.Message)
         End Try

@@ -134,10 +134,13 @@ Partial Public Class MainForm
     ''' Closing the window only minimises it to the tray, without hiding it: the tray icon brings
     ''' it back from the minimised state (NotifyIcon1_MouseClick). Only the tray
     ''' menu's Exit (which sets ExitApplicationNow first) ends the program. Application.Exit and
-    ''' Windows shutting down are not held up.
+    ''' Windows shutting down are not held up; the tray icon is removed before the program ends.
     ''' </summary>
     Private Sub MainForm_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-        If ExitApplicationNow Or e.CloseReason <> CloseReason.UserClosing Then Exit Sub
+        If ExitApplicationNow Or e.CloseReason <> CloseReason.UserClosing Then
+            NotifyIcon1.Visible = False
+            Exit Sub
+        End If
         e.Cancel = True
         Me.WindowState = FormWindowState.Minimized
         NotifyIcon1.Visible = True

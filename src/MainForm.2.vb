@@ -158,10 +158,10 @@ Partial Public Class MainForm
 
         SQLComposer.ReloadQuickApps()
 
-        ' Any non-zero value starts hidden. The tray icon shown earlier then becomes the only way
-        ' back, by double-clicking it. The balloon shows for 3000 ms.
+        ' Any non-zero value starts minimised. The tray icon shown earlier brings the window back.
+        ' The balloon shows for 3000 ms.
         If My.Settings.StartMinimized <> 0 Then
-            Me.Hide()
+            Me.WindowState = FormWindowState.Minimized
             NotifyIcon1.ShowBalloonTip(3000, "Hi " & Environment.UserName, AppDb.GetText(MainLanguage, 5006), ToolTipIcon.None)
         End If
 
@@ -249,12 +249,13 @@ Partial Public Class MainForm
             End If
         Next
         RibbonControl1.Refresh()
-        ' The database drop-down is rebuilt from ConnectionList, with the updated record's name
-        ' used in place of the listed one.
+        ' The database drop-down is rebuilt from ConnectionList, in which the updated record
+        ' replaces the listed one.
         BarLinkDatabases.Strings.Clear()
-        For Each Obj In ConnectionList
+        For Each Obj In ConnectionList.ToArray()
             dbConn = CType(Obj, ConnectionString)
             If dbConn.ConnId = Connection.ConnId Then
+                ConnectionList(ConnectionList.IndexOf(Obj)) = Connection
                 Obj = Connection
                 dbConn = CType(Obj, ConnectionString)
 
@@ -336,6 +337,7 @@ Partial Public Class MainForm
                 ' CurrentDocument must be set before any connection is clicked, or this line
                 ' throws.
                 CurrentDocument.Database = dbConn.ConnId
+                CurrentDocument.ConnectionId = dbConn.ConnId
                 CurrentDocument.Environment = dbConn.ConnectionEnvironment
                 CurrentDocument.ConnectionString = ConnectionString
                 ' A provider not listed here leaves _ConnectionType as it was for the previous
@@ -449,25 +451,29 @@ Partial Public Class MainForm
                     BarLinkDatabases.Strings.Add(ConnectionString.ConnectionName)
                 Next
 
-                ' When all five groups exist, they appear as DEV, CIT, IIT, UAT, PROD from left to
-                ' right.
+                ' The groups that exist appear as DEV, CIT, IIT, UAT, PROD from left to right.
+                Dim GroupIndex As Integer = 0
                 If PageExistDEV = True Then
-                    RibbonControl1.Pages(1).Groups.Insert(0, DbConnectionPageDEV)
+                    RibbonControl1.Pages(1).Groups.Insert(GroupIndex, DbConnectionPageDEV)
+                    GroupIndex += 1
                 End If
                 If PageExistCIT = True Then
-                    RibbonControl1.Pages(1).Groups.Insert(1, DbConnectionPageCIT)
+                    RibbonControl1.Pages(1).Groups.Insert(GroupIndex, DbConnectionPageCIT)
+                    GroupIndex += 1
                 End If
 
                 If PageExistIIT = True Then
-                    RibbonControl1.Pages(1).Groups.Insert(2, DbConnectionPageIIT)
+                    RibbonControl1.Pages(1).Groups.Insert(GroupIndex, DbConnectionPageIIT)
+                    GroupIndex += 1
                 End If
 
                 If PageExistUAT = True Then
-                    RibbonControl1.Pages(1).Groups.Insert(3, DbConnectionPageUAT)
+                    RibbonControl1.Pages(1).Groups.Insert(GroupIndex, DbConnectionPageUAT)
+                    GroupIndex += 1
                 End If
 
                 If PageExistPROD = True Then
-                    RibbonControl1.Pages(1).Groups.Insert(4, DbConnectionPageProd)
+                    RibbonControl1.Pages(1).Groups.Insert(GroupIndex, DbConnectionPageProd)
                 End If
 
             Else

@@ -332,8 +332,8 @@ Partial Public Class MainForm
         adps.Delete(CurrentDocument.DokId, ReplaceName)
 
         ' Check if the SnippetName have bookmark or Shape , if yes then delete them
+        CurentBookmark = doc.Bookmarks(ReplaceName)
         For Each shape As DevExpress.XtraRichEdit.API.Native.Shape In shapes
-            CurentBookmark = doc.Bookmarks(ReplaceName)
 
             If IsNothing(CurentBookmark) Then
                 'Nothing found, so we do not need to delet
@@ -341,10 +341,10 @@ Partial Public Class MainForm
 
                 doc.Selection = shape.Range
                 doc.Delete(doc.Selection)
-                doc.RemoveBookmark(CurentBookmark)
 
             End If
         Next shape
+        If Not IsNothing(CurentBookmark) Then doc.RemoveBookmark(CurentBookmark)
 
         'Delete the entry from BarItem and the Listbox
         ScriptCollection.Strings.RemoveAt(ScriptsOnForm.SelectedIndex)
@@ -365,7 +365,7 @@ Partial Public Class MainForm
         f.MyConnectionProvider = CurrentDocument.ConnectionProvider
         f.IsArchived = CurrentDocument.IsArchived
         f.UpdateDocument = True
-        f.SaveDocument.PerformClick()
+        f.SaveDocument_Click(sender, e)
 
         doc = Nothing
     End Sub

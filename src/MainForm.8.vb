@@ -28,9 +28,9 @@ Partial Public Class MainForm
         Dim PhysicalMemPercent As Integer
         Dim VirtalMemPercent As Integer
         ' `/` always yields a Double, so the quotient is taken before multiplying and CInt rounds
-        ' the result. For example, 100 / 16000 * 4000 gives 25.
-        PhysicalMemPercent = CInt(100 / My.Computer.Info.TotalPhysicalMemory * My.Computer.Info.AvailablePhysicalMemory)
-        VirtalMemPercent = CInt(100 / My.Computer.Info.TotalVirtualMemory * My.Computer.Info.AvailableVirtualMemory)
+        ' the result. For example, 100 / 16000 * (16000 - 12000) gives 25.
+        PhysicalMemPercent = CInt(100 / My.Computer.Info.TotalPhysicalMemory * (My.Computer.Info.TotalPhysicalMemory - My.Computer.Info.AvailablePhysicalMemory))
+        VirtalMemPercent = CInt(100 / My.Computer.Info.TotalVirtualMemory * (My.Computer.Info.TotalVirtualMemory - My.Computer.Info.AvailableVirtualMemory))
         Dim phydesc As String = "Physical Mem Used [%] " & PhysicalMemPercent.ToString
         Dim vitdesc As String = "Virtual Mem Used [%] " & VirtalMemPercent.ToString
         PhysicalMemory.Caption = phydesc

@@ -119,7 +119,7 @@ Partial Public Class SQLComposer
             Windows.Forms.Clipboard.SetText(strBuffer, Windows.Forms.TextDataFormat.Rtf)
 
             ' With no selection the text is first inserted at the caret. Paste then runs in both
-            ' cases, so with a selection the clipboard content replaces it.
+            ' cases, but the clipboard holds no RTF under the Rtf format, so it adds nothing.
             If ComposerBox.Document.Selection.Length = 0 Then ComposerBox.Document.InsertText(ComposerBox.Document.CaretPosition, strBuffer)
             ComposerBox.Paste()
             arrDestScript.Clear()

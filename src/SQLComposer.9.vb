@@ -201,7 +201,7 @@ Partial Public Class SQLComposer
                 If CurrentReportAccountItem = QuickLaunch.Item("SnippetId") Then
                     If MsgBox(Replace(MainForm.AppDb.GetText(MainForm.MainLanguage, 5063), "{Replace}", QuickLaunch.Item("MenuText").ToString), MsgBoxStyle.Information + MsgBoxStyle.YesNo + MsgBoxStyle.ApplicationModal, MainForm.AppDb.GetText(MainForm.MainLanguage, 5064)) = MsgBoxResult.Yes Then
 
-                        QuickAppCheckAdapter.Delete(ApplicationID, DocumentId, QuickLaunch.Item("MenuText"))
+                        QuickAppCheckAdapter.Delete(ApplicationID, DocumentId, QuickLaunch.Item("SnippetId"))
 
                         ReloadQuickApps()
                         Exit Sub
@@ -362,7 +362,7 @@ Partial Public Class SQLComposer
                 If CurrentReportAccountItem = QuickLaunch.Item("SnippetId") Then
                     If MsgBox(Replace(MainForm.AppDb.GetText(MainForm.MainLanguage, 5069), "{Replace}", QuickLaunch.Item("MenuText").ToString), MsgBoxStyle.Information + MsgBoxStyle.YesNo + MsgBoxStyle.ApplicationModal, MainForm.AppDb.GetText(MainForm.MainLanguage, 5070)) = MsgBoxResult.Yes Then
 
-                        QuickAppCheckAdapter.Delete(ApplicationID, DocumentId, QuickLaunch.Item("MenuText"))
+                        QuickAppCheckAdapter.Delete(ApplicationID, DocumentId, QuickLaunch.Item("SnippetId"))
 
                         ReloadQuickApps()
                         ' Writing an empty string removes the stored form, which matches the empty

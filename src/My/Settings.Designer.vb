@@ -88,7 +88,7 @@ Namespace My
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("4096")>  _
         Public Property TransactionType() As Integer
             Get
                 Return CType(Me("TransactionType"),Integer)

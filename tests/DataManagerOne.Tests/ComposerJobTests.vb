@@ -45,7 +45,7 @@ Public Class ComposerJobTests
             Composer.ToggleCheckboxes.PerformClick()
             For Each c As TreeNode In fruit.Nodes : c.Checked = True : Next
             Composer.ItemCreateSelect.PerformClick()
-            Assert.Contains("SELECT Fruit.Id,Fruit.Name FROM " & Catalogue() & ".dbo.Fruit", Composer.ComposerBox.Text.Replace("Fruit.Name,Fruit.Id", "Fruit.Id,Fruit.Name"))
+            Assert.Equal("SELECT Fruit.Id,Fruit.Name FROM " & Catalogue() & ".dbo.Fruit", Composer.ComposerBox.Text.Trim().Replace("Fruit.Name,Fruit.Id", "Fruit.Id,Fruit.Name"))
             Composer.Close()
         End Using
     End Sub
@@ -93,9 +93,6 @@ Public Class ComposerJobTests
     <Fact>
     Public Sub VariableFormAsksForValuesDuringARunAndTheRunGoesOnWithThem()
         Dim m = Main()
-        ' File > New empties the editor in the real RichEdit; the stand-in's does not, so the earlier tests'
-        ' frames would stay and, inherited by this new version of "Script on Shop", run as extra snippets.
-        m.SqlScript.RtfText = ""
         ConnectionJobTests.NewScript(m, "Shop", "SELECT Name FROM Fruit WHERE Id = @id")
         m.AddVariableForm.PerformClick()
         Dim designer = Application.OpenForms.OfType(Of Form1).Single()
@@ -115,30 +112,18 @@ Public Class ComposerJobTests
     End Sub
 
     <Fact>
-    Public Sub QuickLaunchEntryInTheTrayMenuRunsTheSnippet()
+    Public Sub QuickLaunchEntryInTheTrayMenuRunsTheSnippetAndIsRemovedAgain()
         Dim m = Main()
-        m.SqlScript.RtfText = "" ' what File > New does in the real editor (see above)
         ConnectionJobTests.NewScript(m, "Shop", "SELECT Name FROM Fruit WHERE Id = @id")
-        Using a As New DialogAnswerer
-            ' A new document knows its connection only as Database; ConnectionId, which the entry stores,
-            ' is read back when the document is opened from the list, so the user opens it first.
-            Dim version = " Version: " & m.CurrentDocument.Version.ToString("000")
-            m.BarListItem1.ItemIndex = 0 : m.BarListItem1.PerformClick()
-            Dim list = Application.OpenForms.OfType(Of QuickListForm).Single()
-            list.QuickListBox.SelectedIndex = list.QuickListBox.Items.Cast(Of String).ToList().FindIndex(Function(x) x.Contains("Script on Shop") AndAlso x.EndsWith(version))
-            m.ScriptsOnForm.SelectedIndex = 0
-            a.Answer = Function(f)
-                           Dim box = Controls(Of TextBox)(f).FirstOrDefault()
-                           If box IsNot Nothing AndAlso f.GetType().Name <> "MessageBoxForm" Then
-                               box.Text = "Pears"
-                               Controls(Of Button)(f).First(Function(b) b.Text = "OK").PerformClick()
-                           End If
-                           Return True
-                       End Function
-            m.btnOpenComposer.PerformClick()
-            Composer.AddQuickLaunchApp.PerformClick()
-            Composer.Close()
-        End Using
+        m.ScriptsOnForm.SelectedIndex = 0
+        QuickLaunchButton(m, Function(f)
+                                 Dim box = Controls(Of TextBox)(f).FirstOrDefault()
+                                 If box IsNot Nothing AndAlso f.GetType().Name <> "MessageBoxForm" Then
+                                     box.Text = "Pears"
+                                     Controls(Of Button)(f).First(Function(b) b.Text = "OK").PerformClick()
+                                 End If
+                                 Return True
+                             End Function)
         Assert.Equal("Pears", CStr(TestDatabase.Scalar("SELECT MenuText FROM QuickApp WHERE DocumentId = @p0", m.CurrentDocument.DokId)))
         Assert.Equal(m.CurrentDocument.Database, CInt(TestDatabase.Scalar("SELECT ConnectionId FROM QuickApp WHERE DocumentId = @p0", m.CurrentDocument.DokId)))
         Dim entry = m.QuickLaunchMenu.Items.Cast(Of ToolStripItem).First(Function(i) i.Text = "Pears")
@@ -151,5 +136,21 @@ Public Class ComposerJobTests
         Dim grid = Controls(Of DataGridView)(app).Single()
         Assert.Equal("Apple", CStr(CType(grid.DataSource, DataTable).Rows(0)("Name")))
         app.Close()
+        ' The same button on the same snippet offers to remove the entry; Yes removes it.
+        QuickLaunchButton(m, Function(f)
+                                 If f.Text = m.AppDb.GetText(1, 5064) Then f.DialogResult = DialogResult.Yes
+                                 Return True
+                             End Function)
+        Assert.Equal(0, CInt(TestDatabase.Scalar("SELECT COUNT(*) FROM QuickApp WHERE DocumentId = @p0", m.CurrentDocument.DokId)))
+        Assert.DoesNotContain("Pears", m.QuickLaunchMenu.Items.Cast(Of ToolStripItem).Select(Function(i) i.Text))
+    End Sub
+
+    ''' <summary>The composer's quick-launch button on the selected snippet, its dialogs answered by <paramref name="answer"/>.</summary>
+    Private Shared Sub QuickLaunchButton(m As MainForm, answer As Func(Of Form, Boolean))
+        Using a As New DialogAnswerer With {.Answer = answer}
+            m.btnOpenComposer.PerformClick()
+            Composer.AddQuickLaunchApp.PerformClick()
+            Composer.Close()
+        End Using
     End Sub
 End Class

@@ -6,7 +6,7 @@
 ''' </summary>
 Public Class ConnectionJobTests
     Private Shared _main As MainForm
-    Friend Shared ReadOnly MySqlCs As String = "Server=127.0.0.1;Port=3306;Database=dmo_test;Uid=dmo;Pwd=dmo;SslMode=None;Persist Security Info=True"
+    Friend Shared ReadOnly MySqlCs As String = "Server=127.0.0.1;Port=3306;Database=dmo_test;Uid=dmo;Pwd=dmo;SslMode=None"
 
     Private Shared Function Main() As MainForm
         If _main Is Nothing OrElse Not Object.ReferenceEquals(_main, DataManagerOne.My.MyProject.Forms.MainForm) Then _main = StartProgram()
@@ -15,7 +15,6 @@ Public Class ConnectionJobTests
 
     ' Starts the program on a fresh database with a table Fruit and a connection "Shop" to it.
     Friend Shared Function StartProgram() As MainForm
-        DataManagerOne.My.MySettings.Default.TransactionType = 4096
         Dim m = TestProgram.Start(1)
         m.LicenseValid = True
         Dim db = "Shop" & Guid.NewGuid.ToString("N").Substring(0, 8)
@@ -82,7 +81,8 @@ Public Class ConnectionJobTests
             ConnectionButton(m, connection).PerformClick()
             m.BarListItem1.ItemIndex = 2 : m.BarListItem1.PerformClick()
             Dim qs = Application.OpenForms.OfType(Of QuickSaveForm).Last()
-            qs.Titel1.Text = "Script on " & connection
+            ' Each script is a new document: a title saved before would make it a new version that inherits the old snippets.
+            qs.Titel1.Text = "Script on " & connection & " " & Guid.NewGuid.ToString("N").Substring(0, 4)
             qs.SaveDocument.PerformClick()
             For Each s In sql
                 m.AddMark.PerformClick()
@@ -137,6 +137,19 @@ Public Class ConnectionJobTests
                   "INSERT INTO fruit (id, name) VALUES (1, 'Quince')", "SELECT id, name FROM fruit ORDER BY id")
         Run(m)
         Assert.Equal({"Quince"}, Column(Result(m).DataTable, "name"))
+        ' Edited (double-click on the button): the button and the Databases list use the new name and string.
+        GetType(BarItem).GetMethod("DoubleClickFromView", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ConnectionButton(m, "OraShop"), {Nothing})
+        Using a As New DialogAnswerer
+            Dim r = DataManagerOne.My.MyProject.Forms.CreateConnectionStringRecord
+            r.txtConnectionName.Text = "OraShop2"
+            r.listConnectionProvider.SelectedIndex = 1
+            r.boxConnectionString.Text = "Data Source=orashop;User Id=adams"
+            r.btnTestConnection.PerformClick()
+            r.SaveConnection.PerformClick()
+        End Using
+        m.BarLinkDatabases.ItemIndex = m.BarLinkDatabases.Strings.IndexOf("OraShop2") : m.BarLinkDatabases.PerformClick()
+        Assert.True(CType(ConnectionButton(m, "OraShop2"), BarButtonItem).Down)
+        Assert.Equal("Data Source=orashop;User Id=adams", m.BarItemConnectionString.Caption)
     End Sub
 
     <Fact>
@@ -145,12 +158,24 @@ Public Class ConnectionJobTests
         Dim table = "fruit_" & Guid.NewGuid.ToString("N").Substring(0, 8)
         Dim seen = NewConnection(m, "MyShop", 3, MySqlCs)
         Assert.True("MYSQL" = CStr(TestDatabase.Scalar("SELECT ConnectionProvider FROM ConnectionSet WHERE ConnectionName = @p0", "MyShop")), String.Join(" / ", seen))
+        ' The tested string is stored with its password.
+        Assert.Contains("Pwd=dmo", CStr(TestDatabase.Scalar("SELECT ConnectionString FROM ConnectionSet WHERE ConnectionName = @p0", "MyShop")))
         NewScript(m, "MyShop", "CREATE TABLE " & table & " (id INT PRIMARY KEY, name VARCHAR(20))",
                   "INSERT INTO " & table & " VALUES (1, 'Lime'), (2, 'Mango')", "SELECT id, name FROM " & table & " ORDER BY id")
         Try
             seen = Run(m)
             Assert.True(m.XtraTabControl1.TabPages.Count > 3, String.Join(" / ", seen) & " / " & m.CurrentDocument.ConnectionString & " / " & m.ConnectionString)
             Assert.Equal({"Lime", "Mango"}, Column(Result(m).DataTable, "name"))
+            ' A cell edit in the result grid is written to the MySQL table.
+            Dim dgv = ResultGridTests.Show(m, Result(m), 1)
+            Using a As New DialogAnswerer
+                dgv(dgv.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName = "name").Index, 0).Value = "Lemon"
+                Application.DoEvents()
+                Assert.Empty(a.Seen)
+            End Using
+            Using cn As New MySql.Data.MySqlClient.MySqlConnection(MySqlCs), cmd As New MySql.Data.MySqlClient.MySqlCommand("SELECT name FROM " & table & " WHERE id = 1", cn)
+                cn.Open() : Assert.Equal("Lemon", CStr(cmd.ExecuteScalar()))
+            End Using
             Finally
             Using cn As New MySql.Data.MySqlClient.MySqlConnection(MySqlCs), cmd As New MySql.Data.MySqlClient.MySqlCommand("DROP TABLE IF EXISTS " & table, cn)
                 cn.Open() : cmd.ExecuteNonQuery()

@@ -49,8 +49,8 @@ Public Class DocumentJobTests
 
     ''' <summary>Picks the work connection and saves the editor's content as a new document (Document menu).</summary>
     Private Shared Function NewDocument(m As MainForm, title As String, text As String) As Integer
-        m.SqlScript.RtfText = text
         m.FileNewItem1.PerformClick()
+        m.SqlScript.RtfText = text
         m.BarLinkDatabases.ItemIndex = m.BarLinkDatabases.Strings.IndexOf("WorkDb")
         m.BarLinkDatabases.PerformClick()
         m.BarListItem1.ItemIndex = 2
@@ -135,9 +135,10 @@ Public Class DocumentJobTests
             m.ScriptCollection.PerformClick()
             Assert.Equal(first, CStr(m.ScriptsOnForm.SelectedValue))
             Assert.Equal(m.SqlScript.Document.Bookmarks(first).Range.Start.ToInt, m.SqlScript.Document.Selection.Start.ToInt)
-            ' Delete it: its text box, bookmark, list entry and definition go.
+            ' Delete it: its text box and result area, bookmark, list entry and definition go; the document is stored.
             m.ToolStripMenuItem1.PerformClick()
-            Assert.Null(ShapeText(m, first))
+            Assert.Equal({"Second_Part"}, m.SqlScript.Document.GetShapes(m.SqlScript.Document.Range).Cast(Of DevExpress.XtraRichEdit.API.Native.Shape).Select(Function(s) s.Name).ToArray())
+            Assert.Equal(m.SqlScript.RtfText, CStr(TestDatabase.Scalar("SELECT ScriptRTF FROM DocumentSet WHERE Id = @p0", m.CurrentDocument.DokId)))
             Assert.Null(m.SqlScript.Document.Bookmarks(first))
             Assert.Equal({"Second_Part"}, Names(m.ScriptsOnForm.Items))
             Assert.Equal(1, m.ScriptCollection.Strings.Count)
@@ -157,9 +158,17 @@ Public Class DocumentJobTests
             m.BarListItem1.ItemIndex = 1
             m.BarListItem1.PerformClick()
             Application.OpenForms.OfType(Of QuickSaveForm).Single().SaveDocument.PerformClick()
-            m.SqlScript.RtfText = ""
+            Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "docjobs-" & Guid.NewGuid.ToString("N") & ".rtf")
+            IO.File.WriteAllText(file, m.SqlScript.RtfText)
             m.FileNewItem1.PerformClick()
+            Assert.Equal("", m.SqlScript.Text)
             Assert.Empty(m.ScriptsOnForm.Items)
+            ' File > Open loads the document written to a file, with its snippet box.
+            answers.Answer = Function(f) TypeFileName(f, file)
+            m.FileOpenItem1.PerformClick()
+            answers.Answer = AddressOf Yes
+            Assert.StartsWith("Stored text", m.SqlScript.Text)
+            Assert.Equal("SELECT Qty FROM Fruit", ShapeText(m, name).Trim())
             m.BarListItem1.ItemIndex = 0
             m.BarListItem1.PerformClick()
             Dim list = Application.OpenForms.OfType(Of QuickListForm).Single()
@@ -239,17 +248,21 @@ Public Class DocumentJobTests
         Next
     End Function
 
+    ''' <summary>Answers a file dialog: types the file name and presses its Open button.</summary>
+    Private Shared Function TypeFileName(f As Form, file As String) As Boolean
+        Return Later(f, Sub()
+                            Dim all = Descendants(f).ToList()
+                            all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                            all.OfType(Of Button)().First(Function(b) b.Text.Contains("Open")).PerformClick()
+                        End Sub)
+    End Function
+
     <Fact>
     Public Sub ExportPdfAndPrintPreview()
         Dim m = Main()
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "docjobs-" & Guid.NewGuid.ToString("N") & ".pdf")
         Using answers As New DialogAnswerer
-            ' The file dialog: type the name and press its Open button.
-            answers.Answer = Function(f) f.Text = "Print Preview" OrElse Later(f, Sub()
-                                                       Dim all = Descendants(f).ToList()
-                                                       all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
-                                                       all.OfType(Of Button)().First(Function(b) b.Text.Contains("Open")).PerformClick()
-                                                   End Sub)
+            answers.Answer = Function(f) f.Text = "Print Preview" OrElse TypeFileName(f, file)
             NewDocument(m, "Pdf", "Quarterly fruit figures" & vbLf)
             m.ExportPDF.PerformClick()
             Dim bytes = IO.File.ReadAllBytes(file)
@@ -329,9 +342,9 @@ Public Class DocumentJobTests
             answers.Seen.Clear()
             m.ExecuteSQL.PerformClick()
             m.ExecuteSingleSQL.PerformClick()
+            Assert.Equal(Msg(5036) & " " & name, ShapeText(m, "Table_" & name).Trim())
             m.FileNewItem1.PerformClick()
             Assert.Equal(Enumerable.Repeat(Msg(5011) & "|" & Msg(5010), 3), answers.Seen)
-            Assert.Equal(Msg(5036) & " " & name, ShapeText(m, "Table_" & name).Trim())
             Assert.Equal({name}, Names(m.ScriptsOnForm.Items))
             For Each f In Application.OpenForms.OfType(Of LizenzManager).ToList()
                 f.Close()

@@ -103,6 +103,8 @@ Public Class ResultGridTests
         Assert.Equal(3, dgv.Rows.Count)
         Assert.Equal("Pear", tab.GridView1.GetRowCellValue(1, "Name"))
         Assert.Equal({"Apple", "Pear", "Plum"}, dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(1).Value)).ToArray())
+        ' The SELECT's success row, in the repository and in the tab's log.
+        Assert.Contains(CType(tab.GridControl3.DataSource, DataView).Cast(Of DataRowView), Function(r) CStr(r("LogText")).Trim() = "SELECT Id, Name, Qty FROM Fruit ORDER BY Id" AndAlso CInt(r("ExecutionResultSuccess")) = 1)
         Show(m, tab, 2)
         Assert.Same(tab.DataTable, tab.GridControl2.DataSource)
         Assert.Equal("Plum", tab.LayoutView1.GetRowCellValue(2, "Name"))
@@ -110,10 +112,22 @@ Public Class ResultGridTests
     End Sub
 
     <Fact>
-    Public Sub EditingACellWritesItBackToTheDatabase()
+    Public Sub EditingACellWritesItBackToTheDatabaseAlsoAfterARerun()
         Dim m = Main(), seen As New List(Of String)
-        NewScript(m, "SELECT Id, Name, Qty FROM Fruit ORDER BY Id", seen)
+        Dim snippet = NewScript(m, "SELECT Id, Name, Qty FROM Fruit ORDER BY Id", seen)
+        Using a As New DialogAnswerer With {.Answer = AddressOf ConnectionJobTests.Yes}
+            m.AddResult.PerformClick()
+        End Using
         Dim tab = Run(m, seen)
+        ' Re-run after a change: the current rows in the grid and in the Table_ area, a success in the log.
+        Shop("UPDATE Fruit SET Name = 'Medlar' WHERE Id = 3")
+        Show(m, tab, 0)
+        tab.RunExecuteSql.PerformClick()
+        Shop("UPDATE Fruit SET Name = 'Plum' WHERE Id = 3")
+        Assert.True(tab.IsSuccessful, String.Join(" / ", tab.ErrorLog.ToArray()))
+        Assert.Equal("Medlar", tab.GridView1.GetRowCellValue(2, "Name"))
+        Dim box = m.SqlScript.Document.GetShapes(m.SqlScript.Document.Range)("Table_" & snippet)
+        Assert.Contains("Medlar", box.TextBox.Document.GetText(box.TextBox.Document.Range))
         Dim dgv = Show(m, tab, 1)
         Dim qty = dgv.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName = "Qty").Index
         Using a As New DialogAnswerer
@@ -234,5 +248,6 @@ Public Class ResultGridTests
         Assert.Contains(bad.ErrorLog.Cast(Of String), Function(s) s.Contains("Colour"))
         Dim log = CType(bad.GridControl1.DataSource, DataView)
         Assert.Contains(log.Cast(Of DataRowView), Function(r) CStr(r("LogText")).Contains("Colour") AndAlso CInt(r("ExecutionResultSuccess")) = 0)
+        Assert.DoesNotContain(log.Cast(Of DataRowView), Function(r) CStr(r("LogText")).Contains("Colour") AndAlso CInt(r("ExecutionResultSuccess")) = 1)
     End Sub
 End Class

@@ -5,7 +5,8 @@ Public Class StartupTests
     <Fact>
     Public Sub FirstStartRegistersUserCreatesArchiveAndBuildsTheWindow()
         TestDatabase.Fresh()
-        TestDatabase.Scalar("INSERT INTO ConnectionSet (ConnectionName, Environment, ConnectionString, Status, ConnectionProvider) VALUES ('Dev db', 5, 'Data Source=a', 1, 'SQLSERVER'), ('Cit db', 4, 'Data Source=b', 1, 'SQLSERVER')")
+        ' Connections in CIT, UAT and PROD only (no DEV, no IIT).
+        TestDatabase.Scalar("INSERT INTO ConnectionSet (ConnectionName, Environment, ConnectionString, Status, ConnectionProvider) VALUES ('Prod db', 1, 'Data Source=a', 1, 'ORACLE'), ('Cit db', 4, 'Data Source=b', 1, 'SQLSERVER'), ('Uat db', 2, 'Server=c', 1, 'MYSQL')")
         Dim answers As New DialogAnswerer With {.Answer = AddressOf TestProgram.AnswerStart}
         Dim main = TestProgram.Start(1, False, answers, firstStart:=True)
         answers.Dispose()
@@ -25,8 +26,19 @@ Public Class StartupTests
         Assert.False(DataManagerOne.My.MySettings.Default.FirstStart)
         ' The connections page: a group per environment with connections, and the database list.
         Dim groups = main.RibbonControl1.Pages(1).Groups
-        Assert.Equal({"DEV", "CIT"}, Enumerable.Range(0, 2).Select(Function(i) groups(i).Text).ToArray())
-        Assert.Equal({"Dev db", "Cit db"}, main.BarLinkDatabases.Strings.Cast(Of String).ToArray())
+        Assert.Equal({"CIT", "UAT", "PROD"}, Enumerable.Range(0, 3).Select(Function(i) groups(i).Text).ToArray())
+        Assert.Equal({"Cit db", "Uat db", "Prod db"}, Enumerable.Range(0, 3).Select(Function(i) groups(i).ItemLinks(0).Item.Caption).ToArray())
+        Assert.Equal({"Prod db", "Cit db", "Uat db"}, main.BarLinkDatabases.Strings.Cast(Of String).ToArray())
+        ' A stored connection chosen by its button keeps its provider, and the document takes its id.
+        groups(1).ItemLinks(0).Item.PerformClick()
+        Assert.Equal(DataTabControl.DbMode.IsMySql, main._ConnectionType)
+        Assert.Equal(CInt(TestDatabase.Scalar("SELECT Id FROM ConnectionSet WHERE ConnectionName = 'Uat db'")), main.CurrentDocument.ConnectionId)
+        groups(2).ItemLinks(0).Item.PerformClick()
+        Assert.Equal(DataTabControl.DbMode.IsOracle, main._ConnectionType)
+        ' The memory captions show the used share: 100 / Total * (Total - Available).
+        main.GetType().GetMethod("TickTimer_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {Nothing, EventArgs.Empty})
+        Dim info = My.Computer.Info
+        Assert.InRange(CInt(main.PhysicalMemory.Caption.Split(" "c).Last()), 100 / info.TotalPhysicalMemory * (info.TotalPhysicalMemory - info.AvailablePhysicalMemory) - 3, 100 / info.TotalPhysicalMemory * (info.TotalPhysicalMemory - info.AvailablePhysicalMemory) + 3)
         Assert.True(main.Visible)
         Assert.True(main.NotifyIcon1.Visible)
         main.ExitApplicationNow = True
@@ -77,21 +89,24 @@ Public Class StartupTests
     End Sub
 
     <Fact>
-    Public Sub ClosingSendsTheWindowToTheTrayAndTheTrayBringsItBack()
-        Dim main = TestProgram.Start(1)
-        main.Close()
-        Assert.False(main.IsDisposed)
+    Public Sub StartMinimisedAndClosingGoToTheTrayAndTheTrayBringsTheWindowBack()
+        Dim main = TestProgram.Start(1, minimized:=True)
         Assert.True(TestProgram.WaitFor(Function() main.WindowState = FormWindowState.Minimized))
         Assert.True(main.NotifyIcon1.Visible)
         main.GetType().GetMethod("NotifyIcon1_MouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {main.NotifyIcon1, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
         Assert.True(TestProgram.WaitFor(Function() main.WindowState <> FormWindowState.Minimized))
         Assert.True(main.Visible)
         Assert.False(main.NotifyIcon1.Visible)
-        ' The tray menu's last entry ends the program.
+        main.Close()
+        Assert.False(main.IsDisposed)
+        Assert.True(TestProgram.WaitFor(Function() main.WindowState = FormWindowState.Minimized))
+        Assert.True(main.NotifyIcon1.Visible)
+        ' The tray menu's last entry ends the program and removes the tray icon.
         Dim menu = main.QuickLaunchMenu
         menu.Items(menu.Items.Count - 1).PerformClick()
         Assert.True(main.ExitApplicationNow)
         Assert.True(main.IsDisposed)
+        Assert.False(main.NotifyIcon1.Visible)
     End Sub
 
     <Fact>

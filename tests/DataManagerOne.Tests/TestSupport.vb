@@ -93,18 +93,18 @@ End Class
 Public Module TestProgram
     Public Property Password As String = "password"
 
-    Public Function Start(Optional language As Integer = 1, Optional fresh As Boolean = True, Optional answers As DialogAnswerer = Nothing, Optional firstStart As Boolean = False) As MainForm
+    Public Function Start(Optional language As Integer = 1, Optional fresh As Boolean = True, Optional answers As DialogAnswerer = Nothing, Optional firstStart As Boolean = False, Optional minimized As Boolean = False) As MainForm
         If fresh Then TestDatabase.Fresh()
         With DataManagerOne.My.MySettings.Default
-            .Language = language : .FirstStart = firstStart : .StartMinimized = 0
+            .Language = language : .FirstStart = firstStart : .StartMinimized = minimized
         End With
         ' A new start begins without the forms that earlier tests left open.
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             f.Dispose()
         Next
         DataManagerOne.My.MyProject.Forms.MainForm = Nothing
-        Using own As New DialogAnswerer
-            If answers Is Nothing Then answers = own : answers.Answer = AddressOf AnswerStart
+        ' A test's own answerer is the only one: a second one could close its dialogs before it sees them.
+        Using own As DialogAnswerer = If(answers Is Nothing, New DialogAnswerer With {.Answer = AddressOf AnswerStart}, Nothing)
             Dim main = DataManagerOne.My.MyProject.Forms.MainForm
             Try
                 main.Show()

@@ -153,6 +153,13 @@ Namespace DevExpress.XtraRichEdit
             End If
         End Sub
 
+        ''' <summary>Clipboard data under the Rtf format is pasted as RTF (nothing when it is not RTF),
+        ''' other text as text.</summary>
+        Public Shadows Sub Paste()
+            Dim r = TryCast(Clipboard.GetData(DataFormats.Rtf), String)
+            If r Is Nothing OrElse r.TrimStart().StartsWith("{\rtf") Then MyBase.Paste()
+        End Sub
+
         Public Sub SaveDocument(fileName As String, documentFormat As DocumentFormat)
             IO.File.WriteAllText(fileName, If(documentFormat = DocumentFormat.PlainText, Text, RtfText))
         End Sub

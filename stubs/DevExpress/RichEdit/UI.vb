@@ -1,6 +1,7 @@
 ' Stand-in for DevExpress XtraRichEdit.UI (the RichEdit ribbon pages, page groups, categories, bars and command
 ' bar items, RichEditBarController): plain subclasses of the XtraBars/Ribbon stand-in types. Items get a caption
-' made from their class name; they carry no editing command (the program's own handlers do the work).
+' made from their class name; they carry no editing command (the program's own handlers do the work), except
+' File New and File Open, which work on the control linked by the RichEditBarController.
 
 Namespace DevExpress.XtraRichEdit.UI
 
@@ -14,6 +15,7 @@ Namespace DevExpress.XtraRichEdit.UI
 
     ''' <summary>Bases of the command items: the caption comes from the class name.</summary>
     Public Class UiButtonItem : Inherits BarButtonItem
+        Friend Editor As RichEditControl ' set by the RichEditBarController
         Public Sub New()
             Caption = UiText.Caption(Me)
         End Sub
@@ -46,6 +48,9 @@ Namespace DevExpress.XtraRichEdit.UI
         Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
         End Sub
         Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+            For Each i In BarItems.OfType(Of UiButtonItem)()
+                i.Editor = Control
+            Next
         End Sub
         Public Property Control As RichEditControl
         Public ReadOnly Property BarItems As New List(Of BarItem)
@@ -74,8 +79,24 @@ Namespace DevExpress.XtraRichEdit.UI
     Public Class DeleteTableRowsItem : Inherits UiButtonItem : End Class
     Public Class EditPageFooterItem : Inherits UiButtonItem : End Class
     Public Class EditPageHeaderItem : Inherits UiButtonItem : End Class
-    Public Class FileNewItem : Inherits UiButtonItem : End Class
-    Public Class FileOpenItem : Inherits UiButtonItem : End Class
+    ''' <summary>Empties the linked control's document.</summary>
+    Public Class FileNewItem : Inherits UiButtonItem
+        Protected Overrides Sub OnClick(link As BarItemLink)
+            If Editor IsNot Nothing Then Editor.ResetText()
+            MyBase.OnClick(link)
+        End Sub
+    End Class
+    ''' <summary>Loads an RTF or text file chosen in an open-file dialog into the linked control.</summary>
+    Public Class FileOpenItem : Inherits UiButtonItem
+        Protected Overrides Sub OnClick(link As BarItemLink)
+            If Editor IsNot Nothing Then
+                Using d As New OpenFileDialog With {.Filter = "Rich Text Format (*.rtf)|*.rtf|Text Files (*.txt)|*.txt"}
+                    If d.ShowDialog() = DialogResult.OK Then Editor.LoadDocument(d.FileName, If(d.FileName.EndsWith(".txt", StringComparison.OrdinalIgnoreCase), DocumentFormat.PlainText, DocumentFormat.Rtf))
+                End Using
+            End If
+            MyBase.OnClick(link)
+        End Sub
+    End Class
     Public Class FileSaveAsItem : Inherits UiButtonItem : End Class
     Public Class FileSaveItem : Inherits UiButtonItem : End Class
     Public Class FindItem : Inherits UiButtonItem : End Class
