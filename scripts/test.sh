@@ -6,6 +6,8 @@ export MONO_IOMAP=all
 dotnet build DataManagerOne.sln -nologo -v q || exit 1
 # The tests start from the settings' defaults: forget user settings saved by earlier test runs.
 rm -rf "$HOME"/.local/share/*/DataManagerOne.Tests_*
+# Mono's file dialogs reopen the last folder they saw; a folder of an earlier checkout may be gone.
+rm -f "$HOME/.mono/mwf_config"
 runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472)/xunit.console.exe
 out=$(mktemp)
 # A window manager (openbox) on the virtual display: minimising a window needs one.
