@@ -38,7 +38,8 @@ Public Class StartupTests
         ' The memory captions show the used share: 100 / Total * (Total - Available).
         main.GetType().GetMethod("TickTimer_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {Nothing, EventArgs.Empty})
         Dim info = My.Computer.Info
-        Assert.InRange(CInt(main.PhysicalMemory.Caption.Split(" "c).Last()), 100 / info.TotalPhysicalMemory * (info.TotalPhysicalMemory - info.AvailablePhysicalMemory) - 3, 100 / info.TotalPhysicalMemory * (info.TotalPhysicalMemory - info.AvailablePhysicalMemory) + 3)
+        Dim used = 100 / info.TotalPhysicalMemory * (info.TotalPhysicalMemory - info.AvailablePhysicalMemory)
+        Assert.InRange(CInt(main.PhysicalMemory.Caption.Split(" "c).Last()), used - 3, used + 3)
         Assert.True(main.Visible)
         Assert.True(main.NotifyIcon1.Visible)
         main.ExitApplicationNow = True
