@@ -1793,7 +1793,6 @@ Public Class DataTabControl
             _DataSet.Clear()
             _ExecuteSqlList.Clear()
             ExecuteSql = SqlScriptText.Text
-            LogSqlExecution(_ConnectionType.ToString, _ExecuteSql, 1)
             DoUpdate()
             _SnippetName = SnippetName1.Text.ToString
             ' Needs a shape named "Table_" plus the snippet name in the main form's script

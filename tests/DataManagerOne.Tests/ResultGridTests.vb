@@ -122,9 +122,12 @@ Public Class ResultGridTests
         ' Re-run after a change: the current rows in the grid and in the Table_ area, a success in the log.
         Shop("UPDATE Fruit SET Name = 'Medlar' WHERE Id = 3")
         Show(m, tab, 0)
+        Dim successes = Function() CType(tab.GridControl3.DataSource, DataView).Cast(Of DataRowView).Count(Function(r) CStr(r("LogText")).Trim() = "SELECT Id, Name, Qty FROM Fruit ORDER BY Id" AndAlso CInt(r("ExecutionResultSuccess")) = 1)
+        Dim before = successes()
         tab.RunExecuteSql.PerformClick()
         Shop("UPDATE Fruit SET Name = 'Plum' WHERE Id = 3")
         Assert.True(tab.IsSuccessful, String.Join(" / ", tab.ErrorLog.ToArray()))
+        Assert.Equal(before + 1, successes())
         Assert.Equal("Medlar", tab.GridView1.GetRowCellValue(2, "Name"))
         Dim box = m.SqlScript.Document.GetShapes(m.SqlScript.Document.Range)("Table_" & snippet)
         Assert.Contains("Medlar", box.TextBox.Document.GetText(box.TextBox.Document.Range))
