@@ -16,7 +16,8 @@ Namespace Global.SqlServerStandIn
         Public W As New Tw, Db As String, LoginDb As String, LastError As String
         Private ReadOnly _srv As TdsServer
         Private _con As SqliteConnection, _fmtOnly, _browse, _noCount As Boolean, _tx As Integer, _txId As Long
-        Private ReadOnly _attached As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+        Private ReadOnly _attached As New List(Of String) ' least recently used first
+        Private ReadOnly _named As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) ' attached for the statement in hand
 
         ' SQL Server system types: name, system_type_id, max_length, precision, scale.
         Friend Shared ReadOnly Types As New Dictionary(Of String, Integer())(StringComparer.OrdinalIgnoreCase)
@@ -79,11 +80,21 @@ Namespace Global.SqlServerStandIn
 
         ''' <summary>Attaches another database file so 3-part names reach it; its alias is the database name.</summary>
         Friend Function Attach(name As String) As Boolean
-            If String.Equals(name, Db, StringComparison.OrdinalIgnoreCase) OrElse _attached.Contains(name) Then Return True
-            Dim f = _srv.DbFile(name)
-            If Not File.Exists(f) Then Return False
-            Run("ATTACH DATABASE '" & f.Replace("'", "''") & "' AS [" & name & "]")
-            _attached.Add(name) : Return True
+            If String.Equals(name, Db, StringComparison.OrdinalIgnoreCase) Then Return True
+            Dim f = _srv.DbFile(name), had = _attached.RemoveAll(Function(x) String.Equals(x, name, StringComparison.OrdinalIgnoreCase)) > 0
+            If Not had AndAlso Not File.Exists(f) Then Return False
+            ' SQLite attaches at most ten databases: detach the least recently used one that this statement does
+            ' not name; one that an open transaction holds can't be detached and stays.
+            If Not had AndAlso _attached.Count >= 10 Then
+                For Each old In _attached.Where(Function(x) Not _named.Contains(x)).ToArray()
+                    Try
+                        Run("DETACH DATABASE [" & old & "]") : _attached.Remove(old) : Exit For
+                    Catch ex As SqliteException
+                    End Try
+                Next
+            End If
+            If Not had Then Run("ATTACH DATABASE '" & f.Replace("'", "''") & "' AS [" & name & "]")
+            _attached.Add(name) : _named.Add(name) : Return True
         End Function
 
         ' ---------------------------------------------------------------- batches
@@ -91,7 +102,7 @@ Namespace Global.SqlServerStandIn
             LastError = Nothing
             Dim failed = False
             For Each st In SqlText.Split(SqlText.Lex(sql))
-                W.B.Flush()
+                W.B.Flush() : _named.Clear()
                 Dim mark = W.Ms.Length
                 Try
                     Exec(st, prm, rpc)
@@ -170,7 +181,7 @@ Namespace Global.SqlServerStandIn
                             If k = "CREATE" Then CreateDb(st(i).Name) : Exit For
                             If String.Equals(st(i).Name, Db, StringComparison.OrdinalIgnoreCase) Then Throw New SqlErr(3702, "Cannot drop database """ & Db & """ because it is currently in use.")
                             If Not File.Exists(_srv.DbFile(st(i).Name)) Then Throw New SqlErr(3701, "Cannot drop the database '" & st(i).Name & "', because it does not exist or you do not have permission.")
-                            If _attached.Remove(st(i).Name) Then Run("DETACH DATABASE [" & st(i).Name & "]")
+                            If _attached.RemoveAll(Function(x) String.Equals(x, st(i).Name, StringComparison.OrdinalIgnoreCase)) > 0 Then Run("DETACH DATABASE [" & st(i).Name & "]")
                             DeleteDb(_srv.DbFile(st(i).Name))
                         Next
                     Else

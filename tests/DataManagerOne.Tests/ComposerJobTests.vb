@@ -35,8 +35,14 @@ Public Class ComposerJobTests
     Public Sub ObjectTreeShowsTheSqlServerCatalogueAndCheckedColumnsBecomeASelect()
         Dim m = Main()
         ConnectionJobTests.NewScript(m, "Shop", "SELECT 1")
+        ' More databases than SQLite attaches to one connection at once: the tree reads them all over one.
+        For i = CInt(TestDatabase.Scalar("SELECT COUNT(*) FROM sys.databases")) To 11
+            TestDatabase.Scalar("CREATE DATABASE Extra" & Guid.NewGuid.ToString("N").Substring(0, 8))
+        Next
         Using a As New DialogAnswerer
             OpenComposer(m)
+            Assert.Empty(a.Seen)
+            Assert.Equal(CInt(TestDatabase.Scalar("SELECT COUNT(*) FROM sys.databases")), Composer.SQLObjectTree.Nodes.Count)
             Dim db = Composer.SQLObjectTree.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = Catalogue())
             Dim fruit = db.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Fruit")
             Assert.Equal({"Id", "Name"}, fruit.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).OrderBy(Function(s) s).ToArray())
