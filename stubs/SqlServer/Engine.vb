@@ -82,18 +82,20 @@ Namespace Global.SqlServerStandIn
         Friend Function Attach(name As String) As Boolean
             If String.Equals(name, Db, StringComparison.OrdinalIgnoreCase) Then Return True
             Dim f = _srv.DbFile(name), had = _attached.RemoveAll(Function(x) String.Equals(x, name, StringComparison.OrdinalIgnoreCase)) > 0
-            If Not had AndAlso Not File.Exists(f) Then Return False
-            ' SQLite attaches at most ten databases: detach the least recently used one that this statement does
-            ' not name; one that an open transaction holds can't be detached and stays.
-            If Not had AndAlso _attached.Count >= 10 Then
-                For Each old In _attached.Where(Function(x) Not _named.Contains(x)).ToArray()
-                    Try
-                        Run("DETACH DATABASE [" & old & "]") : _attached.Remove(old) : Exit For
-                    Catch ex As SqliteException
-                    End Try
-                Next
+            If Not had Then
+                If Not File.Exists(f) Then Return False
+                ' SQLite attaches at most ten databases: detach the least recently used one that this statement
+                ' does not name; one that an open transaction holds can't be detached and stays.
+                If _attached.Count >= 10 Then
+                    For Each old In _attached.Where(Function(x) Not _named.Contains(x)).ToArray()
+                        Try
+                            Run("DETACH DATABASE [" & old & "]") : _attached.Remove(old) : Exit For
+                        Catch ex As SqliteException
+                        End Try
+                    Next
+                End If
+                Run("ATTACH DATABASE '" & f.Replace("'", "''") & "' AS [" & name & "]")
             End If
-            If Not had Then Run("ATTACH DATABASE '" & f.Replace("'", "''") & "' AS [" & name & "]")
             _attached.Add(name) : _named.Add(name) : Return True
         End Function
 
