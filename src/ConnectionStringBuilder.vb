@@ -45,7 +45,9 @@ Public Class ConnectionStringBuilder
         ' and values.
         Me.CnnTypeCombo.DisplayMember = "Name"
         Me.CnnTypeCombo.ValueMember = "Value"
+        RemoveHandler CnnTypeCombo.SelectedIndexChanged, AddressOf CnnTypeCombo_SelectedIndexChanged
         Me.CnnTypeCombo.DataSource = dt
+        AddHandler CnnTypeCombo.SelectedIndexChanged, AddressOf CnnTypeCombo_SelectedIndexChanged
     End Sub
 
     Private Sub BuildButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BuildButton.Click
@@ -85,7 +87,7 @@ Public Class ConnectionStringBuilder
                     Case 4
                         MsgBox("Nicht verfügbar")
                         'Oracle MSDAORA
-                    Case 4
+                    Case 5
                         MsgBox("Nicht verfügbar")
                         'MYSQL NET
 

@@ -274,8 +274,11 @@ Public Class ConnectionJobTests
     Public Sub ConnectionStringWizardFillsTheDialogsProviderAndString()
         Dim m = Main()
         Dim boxText As String = Nothing, provider As Integer = -1
+        Dim kept As String = Nothing
         InDialog(m, Sub(r)
+                        r.boxConnectionString.Text = MySqlCs
                         r.ShowOleDbWizard.PerformClick()
+                        kept = r.boxConnectionString.Text
                         Dim w = DataManagerOne.My.MyProject.Forms.ConnectionStringBuilder
                         w.CnnTypeCombo.SelectedIndex = w.CnnTypeCombo.FindStringExact("MySql")
                         w.BuildButton.PerformClick()
@@ -289,6 +292,7 @@ Public Class ConnectionJobTests
                      End If
                      Return True
                  End Function)
+        Assert.Equal(MySqlCs, kept)
         Assert.Equal(3, provider)
         Assert.Contains("Server=127.0.0.1;" & vbNewLine, boxText)
         Assert.Contains("Database=dmo_test;" & vbNewLine, boxText)
