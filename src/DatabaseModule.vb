@@ -20,7 +20,7 @@ Module DatabaseModule
     Public DatabaseConnectionString As String = My.Settings.TellanoConnectionString1.ToString()
     Public OleConnection As SqlConnection = New SqlConnection(DatabaseConnectionString)
 
-    Private NativeDBConn As New SqlConnection
+    Private NativeDBConn As New SqlConnection(DatabaseConnectionString)
     Private OleDbConn As OleDb.OleDbConnection
     Private MySqlNativeConn As New MySql.Data.MySqlClient.MySqlConnection
     Private OracleConn As New Oracle.DataAccess.Client.OracleConnection
@@ -146,8 +146,8 @@ Module DatabaseModule
         Dim Environ As String
         Dim ContentFormatted As String
         ContentFormatted = ""
-        ' The Environment column always receives this literal, joined into the SQL text.
-        Environ = "UNDEFINED"
+        ' The Environment column receives the caller's value, or this literal when Nothing is passed.
+        Environ = If(Environment, "UNDEFINED")
         Try
             ' APERTURA DELLA CONNESSIONE
             If NativeDBConn.State <> ConnectionState.Open Then NativeDBConn.Open()
@@ -156,7 +156,7 @@ Module DatabaseModule
             ' EFFETTUO LA CONVERSIONE DELLE QUOTE SINGOLE IN APICI (LA query non lo consente)
             ContentFormatted = Strings.Replace(LogFileContent, "'", "´", Start:=1, Compare:=CompareMethod.Binary)
 
-            cmnd.CommandText = "INSERT INTO LogFiles (UserId, InstallationPath, TimeStamped, LogFileContent, Environment) VALUES (@UserId, @InstallationPath, @TimeStamped, @LogFileContent, '" + Environ + "')"
+            cmnd.CommandText = "INSERT INTO LogFiles (UserId, InstallationPath, TimeStamped, LogFileContent, Environment) VALUES (@UserId, @InstallationPath, @TimeStamped, @LogFileContent, @Environment)"
 
             ' This must be the first parameter added, because Parameters(0) below refers to it.
             ' Its size equals the length of the text after replacement.
@@ -165,6 +165,7 @@ Module DatabaseModule
             cmnd.Parameters.AddWithValue("@UserId", If(UserId, ""))
             cmnd.Parameters.AddWithValue("@InstallationPath", If(InstallationPath, ""))
             cmnd.Parameters.AddWithValue("@TimeStamped", If(TimeStamp, ""))
+            cmnd.Parameters.AddWithValue("@Environment", Environ)
             ' 600 seconds, or 10 minutes, for large log contents.
             cmnd.CommandTimeout = 600
 
@@ -258,6 +259,7 @@ Module DatabaseModule
             ' NO ACTION REQUIRED EXCEPTION HANDLER
         Finally
             If NativeDBConn.State = ConnectionState.Open Then NativeDBConn.Close()
+            Connection.Close()
         End Try
         ' After an error, whatever words were collected so far are still returned.
         Return WordsList
