@@ -10,7 +10,7 @@ Module LogWriter
     ''' The name is fixed when the module loads, so a run past midnight keeps writing to the first
     ''' day's file. Colons are removed because Windows file names cannot contain them.
     ''' </summary>
-    Private LogFileName As String = Replace(My.Application.Info.ProductName, " ", "_") + "_" + My.Application.Info.Version.ToString() + "_" + Replace(Now.Date.ToString(), ":", "") + ".txt"
+    Private LogFileName As String = Replace(My.Application.Info.ProductName, " ", "_") + "_" + My.Application.Info.Version.ToString() + "_" + Replace(Replace(Now.Date.ToString(), ":", ""), "/", "-") + ".txt"
 
     Public Sub WriteRow(ByVal sender As String, ByVal e As String)
         Dim numFile As Integer

@@ -138,6 +138,9 @@ Public Class ApplicationDataTests
             Dim row = db.GetLogFileRecords(2, doc, 12)(0)
             Assert.Equal("other", row("LogText"))
             Assert.Equal(Environment.MachineName, row("LogMachine").ToString, StringComparer.OrdinalIgnoreCase)
+            ' The program's error log file takes today's date in its name whatever the date format.
+            LogWriter.WriteRow("Log", "entry")
+            Assert.Empty(answers.Seen)
         End Using
     End Sub
 End Class
