@@ -168,7 +168,7 @@ Partial Public Class MainForm
         TP.Controls.Add(DataTab1)
         DataGridView.CreateSplitContainer
 
-        DataGridView.CreateGraphics()
+        DataGridView.CreateGraphics().Dispose()
 
         ' Add throws if a tab page with this name is already stored. Tab page names must be
         ' unique.
@@ -294,7 +294,7 @@ Partial Public Class MainForm
 
         TP.Controls.Add(DataTab1)
         DataGridView.CreateSplitContainer
-        DataGridView.CreateGraphics()
+        DataGridView.CreateGraphics().Dispose()
 
         ' The indexer replaces the grid stored for this tab. UpdatedTabControlPages.Add still
         ' throws on a name it already holds.
@@ -312,8 +312,9 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub btnCommit_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnCommit.ItemClick
-        ' Any failure from here on jumps to the next statement. The rest of the commit, closing
-        ' and clearing still runs when one tab fails.
+        ' Any failure from here on jumps to the next statement. Tabs of one connection share its
+        ' transaction, so the tabs after the one that commits it fail. A failure is reported only
+        ' when no tab committed, and then the commit ends before closing and clearing.
         On Error Resume Next
         ' With one tab page or fewer there is nothing to commit. Tab page 0 is never treated as a
         ' result tab.
@@ -322,16 +323,24 @@ Partial Public Class MainForm
         End If
 
 
-        For GG = 1 To XtraTabControl1.TabPages.Count
+        Dim failure As String = ""
+        Dim committed As Boolean = False
+        For GG = 1 To XtraTabControl1.TabPages.Count - 1
             Dim pg As DataTabControl
             ' Controls(0) must be the DataTabControl. UpdateGrid clears the page before adding its
             ' control so that this stays true.
             pg = XtraTabControl1.TabPages(GG).Controls(0)
             If pg.TransactionDone = False Then
+                Err.Clear()
                 If _TransactionMode Then pg.CommitTransaction()
+                If Err.Number = 0 Then committed = True Else failure = Err.Description
             End If
             pg = Nothing
         Next
+        If failure <> "" And Not committed Then
+            MsgBox(failure, MsgBoxStyle.Critical)
+            Exit Sub
+        End If
 
         ' Emptying all four dictionaries lets the next CreateNewGrid or UpdateGrid begin a new
         ' transaction instead of reusing the committed one.

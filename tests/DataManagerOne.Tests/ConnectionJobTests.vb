@@ -245,10 +245,27 @@ Public Class ConnectionJobTests
             Assert.Contains(seen, Function(s) s.Contains("Violation of PRIMARY KEY"))
             m.btnRollback.PerformClick()
             Assert.Equal(0, CInt(Shop("SELECT COUNT(*) FROM Fruit WHERE Id = 5")))
+            ' A commit that fails, here on a lost connection, is reported and leaves the transaction open.
+            Run(m)
+            Result(m)._SqlClientConnection.Close()
+            Using a As New DialogAnswerer
+                m.btnCommit.PerformClick()
+                Assert.NotEmpty(a.Seen)
+            End Using
+            Assert.True(m.btnCommit.Enabled)
+            m.btnRollback.PerformClick()
+            ' Both tabs share the transaction: the first commits it, and the second tab's failure is no error.
+            Run(m)
+            Using a As New DialogAnswerer
+                m.btnCommit.PerformClick()
+                Assert.Empty(a.Seen)
+            End Using
+            Assert.Equal(1, CInt(Shop("SELECT COUNT(*) FROM Fruit WHERE Id = 5")))
         Finally
             Using a As New DialogAnswerer With {.Answer = AddressOf Yes}
                 m.btnTransaction.PerformClick()
             End Using
+            Shop("DELETE FROM Fruit WHERE Id = 5")
         End Try
     End Sub
 
