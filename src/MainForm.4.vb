@@ -45,7 +45,7 @@ Partial Public Class MainForm
 
                 For Each drv As DataRowView In dv
 
-                    If drv("SnippetName") = document.Bookmarks(drv("SnippetName").ToString).Name Then
+                    If document.Bookmarks(drv("SnippetName").ToString) IsNot Nothing AndAlso drv("SnippetName") = document.Bookmarks(drv("SnippetName").ToString).Name Then
                         BookMark = document.Bookmarks(drv("SnippetName").ToString)
                         _CurrentExecutedSnippet = BookMark.Name
 
