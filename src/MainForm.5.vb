@@ -105,6 +105,7 @@ Partial Public Class MainForm
                     frmQS.MyConnection = CurrentDocument.ConnectionId
                     frmQS.MyEnvironment = CurrentDocument.Environment
                     frmQS.MyConnectionString = CurrentDocument.ConnectionString
+                    frmQS.MyConnectionProvider = CurrentDocument.ConnectionProvider
                     frmQS.IsArchived = False
                     frmQS.UpdateDocument = False
                     Me.AddMark.Enabled = True
@@ -147,6 +148,7 @@ Partial Public Class MainForm
                     frmQS.MyConnection = CurrentDocument.ConnectionId
                     frmQS.MyEnvironment = CurrentDocument.Environment
                     frmQS.MyConnectionString = CurrentDocument.ConnectionString
+                    frmQS.MyConnectionProvider = CurrentDocument.ConnectionProvider
                     frmQS.UpdateDocument = True
                     ' Archiving goes through the update path of the save form with Archivieren
                     ' set.
@@ -312,6 +314,7 @@ Partial Public Class MainForm
             cPen.EndCap = Drawing2D.LineCap.ArrowAnchor
             ' The arrow runs from the left edge (x = 0) to the mark, at the mark's height.
             e.Graphics.DrawLine(cPen, New Point(0, customMarkElem.Bounds.Y), customMarkElem.Bounds.Location)
+            cPen.Dispose()
             Dim F1 As System.Drawing.Font = Me.Font
             ' The label is drawn at x = 50 on the same line as the mark.
             e.Graphics.DrawString(dataMark, F1, Brushes.YellowGreen, New Point(50, customMarkElem.Bounds.Y))
