@@ -21,9 +21,9 @@ Public Class QuickListForm
             Return Me.ListBox
         End Get
         Set(ByVal Value As System.Collections.ArrayList)
-            ' Clear empties the list handed in earlier, so anything else holding that instance
-            ' sees it empty as well.
-            Me.ListBox.Clear()
+            ' Clear empties the list handed in earlier when a different instance is assigned, so
+            ' anything else holding that earlier instance sees it empty as well.
+            If Not Object.ReferenceEquals(Me.ListBox, Value) Then Me.ListBox.Clear()
             Me.ListBox = Value
             Call Me.UpdateList()
         End Set
