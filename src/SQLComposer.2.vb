@@ -122,7 +122,7 @@ Partial Public Class SQLComposer
             _ConnectionProvider = value
             ' A provider not listed here leaves ConnectionMode as it was. Keys are matched
             ' case-sensitively, so "MySql" falls through.
-            Select Case MainForm._ConnectionProvider
+            Select Case _ConnectionProvider
                 Case "SQLSERVER"
                     ConnectionMode = "Native"
                 Case "OLEDB"
