@@ -220,39 +220,42 @@ Partial Public Class SQLComposer
         Dim currCat As String = ""
         Dim statement As String = ""
         ' Columns are gathered in tree order, so the columns of one table sit next to each other.
-        ' A table name is added only when it differs from the one before. sortedList keeps the
-        ' database at the same index as its table in dboList.
+        ' A table name is added only when it or its database differs from the one before.
+        ' sortedList keeps the database at the same index as its table in dboList.
         For Each s In NodeArray
             Dim NodeInfo As String = CType(s, String)
             ' FullPath joins node texts with the TreeView path separator, a backslash by default.
             ' For a column this gives database, table and column in parts 0, 1 and 2.
             Dim TempArr() As String = NodeInfo.Split(CType("\", Char))
             Dbo = TempArr(0).ToString
-            If TempArr(1).ToString <> prevCat Then
+            If TempArr(0).ToString & "\" & TempArr(1).ToString <> prevCat Then
                 sortedList.Add(TempArr(0).ToString)
                 dboList.Add(TempArr(1).ToString)
             End If
-            prevCat = TempArr(1).ToString
+            prevCat = TempArr(0).ToString & "\" & TempArr(1).ToString
         Next
         ' One statement is written per table that has checked columns. If no column is checked,
         ' dboList is empty and nothing is inserted.
+        Dim catIndex As Integer = -1
         For Each cat In dboList
+            catIndex += 1
             For Each s In NodeArray
                 Dim NodeInfo As String = CType(s, String)
                 Dim TempArr() As String = NodeInfo.Split(CType("\", Char))
                 Dbo = TempArr(0).ToString
                 currCat = TempArr(1).ToString
-                If currCat = cat Then
+                If currCat = cat AndAlso Dbo = sortedList(catIndex) Then
                     ' Each column is qualified by its table. For example, table Orders and column
                     ' Id give Orders.Id.
                     catList.Add("" & TempArr(1).ToString & "." & TempArr(2).ToString & "")
                 End If
             Next
+            statement = ""
             If ConnectionMode = "Native" Then
-                statement = "USE " & sortedList(dboList.IndexOf(cat)) & "" & vbCr
+                statement = "USE " & sortedList(catIndex) & "" & vbCr
             End If
 
-            statement = "SELECT "
+            statement = statement & "SELECT "
             For Each col In catList
                 statement = statement & col & ","
             Next
@@ -262,9 +265,9 @@ Partial Public Class SQLComposer
             If ConnectionMode = "Native" Then
                 ' Native uses the dbo schema between database and table, OleDb joins database and
                 ' table directly, and MySql and Oracle use the table alone.
-                statement = statement & " FROM " & "" & sortedList(dboList.IndexOf(cat)) & ".dbo." & cat & ""
+                statement = statement & " FROM " & "" & sortedList(catIndex) & ".dbo." & cat & ""
             ElseIf ConnectionMode = "OleDb" Then
-                statement = statement & " FROM " & "" & sortedList(dboList.IndexOf(cat)) & "." & cat & ""
+                statement = statement & " FROM " & "" & sortedList(catIndex) & "." & cat & ""
             ElseIf ConnectionMode = "MySql" Then
                 statement = statement & " FROM " & "" & cat & ""
             ElseIf ConnectionMode = "Oracle" Then
@@ -272,9 +275,12 @@ Partial Public Class SQLComposer
             End If
             statement = vbCr & statement & vbCr & vbCr
             Clipboard.Clear()
-            Clipboard.SetText(statement, TextDataFormat.Rtf)
-            If ComposerBox.Document.Selection.Length = 0 Then ComposerBox.Document.InsertText(ComposerBox.Document.CaretPosition, statement)
-            Me.ComposerBox.Paste()
+            Clipboard.SetText(statement, TextDataFormat.Text)
+            If ComposerBox.Document.Selection.Length = 0 Then
+                ComposerBox.Document.InsertText(ComposerBox.Document.CaretPosition, statement)
+            Else
+                Me.ComposerBox.Paste()
+            End If
             catList.Clear()
         Next
 
@@ -317,31 +323,34 @@ Partial Public Class SQLComposer
             Dim NodeInfo As String = CType(s, String)
             Dim TempArr() As String = NodeInfo.Split(CType("\", Char))
             Dbo = TempArr(0).ToString
-            If TempArr(1).ToString <> prevCat Then
+            If TempArr(0).ToString & "\" & TempArr(1).ToString <> prevCat Then
                 sortedList.Add(TempArr(0).ToString)
                 dboList.Add(TempArr(1).ToString)
             End If
-            prevCat = TempArr(1).ToString
+            prevCat = TempArr(0).ToString & "\" & TempArr(1).ToString
         Next
+        Dim catIndex As Integer = -1
         For Each cat In dboList
+            catIndex += 1
             For Each s In NodeArray
                 Dim NodeInfo As String = CType(s, String)
                 Dim TempArr() As String = NodeInfo.Split(CType("\", Char))
                 Dbo = TempArr(0).ToString
                 currCat = TempArr(1).ToString
-                If currCat = cat Then
+                If currCat = cat AndAlso Dbo = sortedList(catIndex) Then
                     catList.Add("" & TempArr(1).ToString & "." & TempArr(2).ToString & "")
                 End If
             Next
+            statement = ""
             If ConnectionMode = "Native" Then
-                statement = "USE " & sortedList(dboList.IndexOf(cat)) & "" & vbCr
+                statement = "USE " & sortedList(catIndex) & "" & vbCr
             End If
 
-            statement = "INSERT "
+            statement = statement & "INSERT "
             If ConnectionMode = "Native" Then
-                statement = statement & " INTO " & "" & sortedList(dboList.IndexOf(cat)) & ".dbo." & cat & " ("
+                statement = statement & " INTO " & "" & sortedList(catIndex) & ".dbo." & cat & " ("
             ElseIf ConnectionMode = "OleDb" Then
-                statement = statement & " INTO " & "" & sortedList(dboList.IndexOf(cat)) & "." & cat & " ("
+                statement = statement & " INTO " & "" & sortedList(catIndex) & "." & cat & " ("
             ElseIf ConnectionMode = "MySql" Then
                 statement = statement & " INTO " & "" & cat & " ("
             ElseIf ConnectionMode = "Oracle" Then
@@ -355,17 +364,20 @@ Partial Public Class SQLComposer
             statement = Mid(statement, 1, Len(statement) - 2)
             statement = statement & ") VALUES ("
             For Each col In catList
-                ' Placeholders reuse the qualified column text. For example, Orders.Id becomes
-                ' @Orders.Id.
-                statement = statement & "@" & col & ", "
+                ' Placeholders reuse the qualified column text with the dot replaced. For example,
+                ' Orders.Id becomes @Orders_Id.
+                statement = statement & "@" & Replace(col, ".", "_") & ", "
             Next
             statement = Mid(statement, 1, Len(statement) - 2)
             statement = statement & ")"
             statement = vbCr & statement & vbCr & vbCr
             Clipboard.Clear()
-            Clipboard.SetText(statement, TextDataFormat.Rtf)
-            If ComposerBox.Document.Selection.Length = 0 Then ComposerBox.Document.InsertText(ComposerBox.Document.CaretPosition, statement)
-            Me.ComposerBox.Paste()
+            Clipboard.SetText(statement, TextDataFormat.Text)
+            If ComposerBox.Document.Selection.Length = 0 Then
+                ComposerBox.Document.InsertText(ComposerBox.Document.CaretPosition, statement)
+            Else
+                Me.ComposerBox.Paste()
+            End If
             catList.Clear()
         Next
     End Sub

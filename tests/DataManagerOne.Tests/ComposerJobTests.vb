@@ -51,7 +51,11 @@ Public Class ComposerJobTests
             Composer.ToggleCheckboxes.PerformClick()
             For Each c As TreeNode In fruit.Nodes : c.Checked = True : Next
             Composer.ItemCreateSelect.PerformClick()
-            Assert.Equal("SELECT Fruit.Id,Fruit.Name FROM " & Catalogue() & ".dbo.Fruit", Composer.ComposerBox.Text.Trim().Replace("Fruit.Name,Fruit.Id", "Fruit.Id,Fruit.Name"))
+            Assert.Equal("USE " & Catalogue() & vbLf & "SELECT Fruit.Id,Fruit.Name FROM " & Catalogue() & ".dbo.Fruit", Composer.ComposerBox.Text.Trim().Replace("Fruit.Name,Fruit.Id", "Fruit.Id,Fruit.Name"))
+            ' The INSERT is written once, with placeholders that are valid parameter names.
+            Composer.ComposerBox.Text = ""
+            Composer.ItemCreateInsert.PerformClick()
+            Assert.Equal("USE " & Catalogue() & vbLf & "INSERT  INTO " & Catalogue() & ".dbo.Fruit (Fruit.Id, Fruit.Name) VALUES (@Fruit_Id, @Fruit_Name)", Composer.ComposerBox.Text.Trim().Replace("Name, Fruit.Id", "Id, Fruit.Name").Replace("Name, @Fruit_Id", "Id, @Fruit_Name"))
             Composer.Close()
         End Using
     End Sub
