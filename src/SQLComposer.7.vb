@@ -131,10 +131,10 @@ Partial Public Class SQLComposer
     End Sub
 
     ''' <summary>
-    ''' Returns focus to the editor on every repaint, so typing always goes into the query.
+    ''' Returns focus to the editor on repaint unless the tag box holds it, so typing goes into the query.
     ''' </summary>
     Private Sub SQLComposer_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
-        ComposerBox.Focus()
+        If Not SqlTagName.Focused Then ComposerBox.Focus()
     End Sub
 
     ''' <summary>
@@ -237,14 +237,15 @@ Partial Public Class SQLComposer
         AddHandler VarForm.FormClosing, AddressOf SaveFormDesign
     End Sub
     ''' <summary>
-    ''' Reads VarForm rather than sender, so it saves whichever Form1 was opened last.
+    ''' Reads sender, so it saves the Form1 that is closing.
     ''' </summary>
     Private Sub SaveFormDesign(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim content As String = VarForm.GetForm()
+        Dim closingForm As Form1 = CType(sender, Form1)
+        Dim content As String = closingForm.GetForm()
         MainForm.AppDb.SetFormBySnippetName(MainForm.CurrentDocument.DokId, CurrentReportAccountItem, content)
         ' The composer is brought to the front again once the designed form has been stored.
         Me.TopMost = True
-        VarForm.TopMost = False
+        closingForm.TopMost = False
         ' Runs after the store, so the reload sees the new form content.
         Call ReloadQuickApps()
     End Sub
