@@ -32,9 +32,9 @@ Partial Public Class SQLComposer
             Dim itm As String
             Dim tokenValue As String = item.Value
             Dim word As String = tokenValue.Trim()
-            ' Regex.Escape makes characters such as "." or "(" match literally. The \b on each
-            ' side stops a short token such as IN from matching inside INSERT.
-            itm = "\b" + Regex.Escape(word) + "\b"
+            ' Regex.Escape makes characters such as "." or "(" match literally. The word-character
+            ' checks on each side stop a short token such as IN from matching inside INSERT.
+            itm = "(?<!\w)" + Regex.Escape(word) + "(?!\w)"
             Dim myreg As New System.Text.RegularExpressions.Regex(itm)
             ' FindAll searches the whole document for the token's text, not just this token's
             ' position. A word that appears five times is found five times for each of its five
