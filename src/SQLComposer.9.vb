@@ -31,7 +31,7 @@ Partial Public Class SQLComposer
     Private Sub ComposerBox_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ComposerBox.MouseClick
 
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            rtbContext.Show(e.Location)
+            rtbContext.Show(ComposerBox.PointToScreen(e.Location))
         End If
     End Sub
 
@@ -53,8 +53,9 @@ Partial Public Class SQLComposer
         ' add a tab with an empty grid.
         Select Case ConnectionMode
             Case "Native"
+                Dim SqlDbConnection As SqlConnection = Nothing
                 Try
-                    Dim SqlDbConnection As New SqlConnection(_ConnectionString)
+                    SqlDbConnection = New SqlConnection(_ConnectionString)
                     SqlDbConnection.Open()
                     Dim CmdPro As New SqlDataAdapter(MySqlString, SqlDbConnection)
 
@@ -66,12 +67,14 @@ Partial Public Class SQLComposer
                     ' provider's own error message.
                     Message = MainForm.AppDb.GetText(MainForm.MainLanguage, 5062) + ControlChars.Cr + ControlChars.Cr + exp.Message
                     MsgBox(Message, MsgBoxStyle.Critical + MsgBoxStyle.ApplicationModal, "SQL Server: Error")
+                    If SqlDbConnection IsNot Nothing Then SqlDbConnection.Dispose()
                     ' Leaving here on an error keeps a failed query from adding a result tab.
                     Exit Sub
                 End Try
             Case "Oracle"
+                Dim SqlDbConnection As OracleConnection = Nothing
                 Try
-                    Dim SqlDbConnection As New OracleConnection(_ConnectionString)
+                    SqlDbConnection = New OracleConnection(_ConnectionString)
                     SqlDbConnection.Open()
                     Dim CmdPro As New OracleDataAdapter(MySqlString, SqlDbConnection)
                     CmdPro.Fill(NewDataTable)
@@ -80,11 +83,13 @@ Partial Public Class SQLComposer
                     Dim Message As String
                     Message = MainForm.AppDb.GetText(MainForm.MainLanguage, 5062) + ControlChars.Cr + ControlChars.Cr + exp.Message
                     MsgBox(Message, MsgBoxStyle.Critical + MsgBoxStyle.ApplicationModal, "Oracle Server: Error")
+                    If SqlDbConnection IsNot Nothing Then SqlDbConnection.Dispose()
                     Exit Sub
                 End Try
             Case "OleDb"
+                Dim SqlDbConnection As OleDbConnection = Nothing
                 Try
-                    Dim SqlDbConnection As New OleDbConnection(_ConnectionString)
+                    SqlDbConnection = New OleDbConnection(_ConnectionString)
                     SqlDbConnection.Open()
                     Dim CmdPro As New OleDbDataAdapter(MySqlString, SqlDbConnection)
                     CmdPro.Fill(NewDataTable)
@@ -93,11 +98,13 @@ Partial Public Class SQLComposer
                     Dim Message As String
                     Message = MainForm.AppDb.GetText(MainForm.MainLanguage, 5062) + ControlChars.Cr + ControlChars.Cr + exp.Message
                     MsgBox(Message, MsgBoxStyle.Critical + MsgBoxStyle.ApplicationModal, "OleDb: Error")
+                    If SqlDbConnection IsNot Nothing Then SqlDbConnection.Dispose()
                     Exit Sub
                 End Try
             Case "MySql"
+                Dim SqlDbConnection As MySqlConnection = Nothing
                 Try
-                    Dim SqlDbConnection As New MySqlConnection(_ConnectionString)
+                    SqlDbConnection = New MySqlConnection(_ConnectionString)
                     SqlDbConnection.Open()
                     Dim CmdPro As New MySqlDataAdapter(MySqlString, SqlDbConnection)
                     CmdPro.Fill(NewDataTable)
@@ -106,6 +113,7 @@ Partial Public Class SQLComposer
                     Dim Message As String
                     Message = MainForm.AppDb.GetText(MainForm.MainLanguage, 5062) + ControlChars.Cr + ControlChars.Cr + exp.Message
                     MsgBox(Message, MsgBoxStyle.Critical + MsgBoxStyle.ApplicationModal, "MySql Server: Error")
+                    If SqlDbConnection IsNot Nothing Then SqlDbConnection.Dispose()
                     Exit Sub
                 End Try
         End Select
@@ -140,9 +148,9 @@ Partial Public Class SQLComposer
         ' The newest result tab is brought to the front.
         MyTabControl.SelectedIndex = MyTabControl.TabPages.Count - 1
 
-        _QuickForm.Show()
         _QuickForm.StartPosition = Windows.Forms.FormStartPosition.CenterParent
         _QuickForm.Width = 500
+        _QuickForm.Show()
         _QuickForm.TopMost = True
     End Sub
 
@@ -216,6 +224,7 @@ Partial Public Class SQLComposer
         TopMost = False
         Dim QuickLinkName = InputBox("Quick Link Name:", MainForm.AppDb.GetText(MainForm.MainLanguage, 5065), CeckId)
         TopMost = True
+        If QuickLinkName = "" Then Exit Sub
 
         Dim CheckMenuAdapter As New TellanoDataSetTableAdapters.QuickAppTableAdapter
         Dim CheckMenuTable As New TellanoDataSet.QuickAppDataTable
@@ -360,6 +369,7 @@ Partial Public Class SQLComposer
             If QuickLaunch.Item("ApplicationId").ToString = ApplicationID = True And QuickLaunch.Item("DocumentId").ToString = DocumentId Then
 
                 If CurrentReportAccountItem = QuickLaunch.Item("SnippetId") Then
+                    IsDeleted = True
                     If MsgBox(Replace(MainForm.AppDb.GetText(MainForm.MainLanguage, 5069), "{Replace}", QuickLaunch.Item("MenuText").ToString), MsgBoxStyle.Information + MsgBoxStyle.YesNo + MsgBoxStyle.ApplicationModal, MainForm.AppDb.GetText(MainForm.MainLanguage, 5070)) = MsgBoxResult.Yes Then
 
                         QuickAppCheckAdapter.Delete(ApplicationID, DocumentId, QuickLaunch.Item("SnippetId"))
@@ -375,15 +385,15 @@ Partial Public Class SQLComposer
                     End If
                 End If
             End If
-            ' Every row that does not end the loop above brings up this prompt. Yes clears the
-            ' stored form for the current snippet and goes on to the next row. No ends the loop.
+        Next
+        ' When no entry for the current snippet was found above, this prompt appears once. Yes
+        ' clears the stored form for the current snippet.
+        If IsDeleted = False Then
             If MsgBox(MainForm.AppDb.GetText(MainForm.MainLanguage, 5071), MsgBoxStyle.Information + MsgBoxStyle.YesNo + MsgBoxStyle.ApplicationModal, MainForm.AppDb.GetText(MainForm.MainLanguage, 5070)) = MsgBoxResult.Yes Then
                 MyAppData.SetFormBySnippetName(MainForm.CurrentDocument.DokId, CurrentReportAccountItem, "")
 
-            Else
-                Exit For
             End If
-        Next
+        End If
     End Sub
 
     Public Delegate Sub SaveSqlEventHandler()
