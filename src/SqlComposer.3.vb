@@ -52,7 +52,7 @@ Partial Public Class SQLComposer
             LogWriter.WriteRow("SQL", itemText)
 
             Dim selectionStart As Integer
-            selectionStart = ComposerBox.Document.Selection.Start.ToInt
+            selectionStart = ComposerBox.Document.GetText(ComposerBox.Document.CreateRange(0, ComposerBox.Document.Selection.Start.ToInt)).Length
             ' Assigning Text rebuilds the document as plain text, so existing formatting, such as
             ' search highlights, is dropped. This assignment also raises TextChanged, which copies
             ' the new text back to the main window. The item goes in at the selection start, and
@@ -70,10 +70,10 @@ Partial Public Class SQLComposer
         Try
 
             Dim searchText As String = ToolStripSearch.Text
-            ' The search text goes into the pattern unescaped, so characters like ( or * act as
-            ' regex syntax. The \b on each side makes only whole-word matches count. An invalid
+            ' The search text is escaped, so characters like ( or * match literally. The
+            ' lookarounds on each side make only whole-word matches count. An invalid
             ' pattern throws here and is only logged.
-            Dim searchText2 As String = "\b" & searchText & "\b"
+            Dim searchText2 As String = "(?<!\w)" & System.Text.RegularExpressions.Regex.Escape(searchText) & "(?!\w)"
             Dim regEx As New Regex(searchText2)
             Dim ranges As DocumentRange() = ComposerBox.Document.FindAll(regEx)
             Dim i As Integer
@@ -138,7 +138,7 @@ Partial Public Class SQLComposer
             openFileDialog1.InitialDirectory = initDir
             openFileDialog1.DefaultExt = "sql"
             openFileDialog1.AddExtension = True
-            openFileDialog1.ShowDialog()
+            If openFileDialog1.ShowDialog() <> DialogResult.OK Then Return
             Dim file As String
             file = openFileDialog1.FileName
             ComposerBox.LoadDocument(file, DocumentFormat.Rtf)
