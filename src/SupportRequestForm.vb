@@ -48,6 +48,7 @@ Public Class SupportRequestForm
             mail.SendMail("no-reply@support.example", "tickets@support.example", ReplyAddress.Text, "helpdesk@support.example", "Support Request - " & My.Settings.UserEmail, Message, True, FileAttachment)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Ticket Mail System Communication Failed")
+            Throw
         End Try
 
     End Sub
@@ -150,7 +151,11 @@ Public Class SupportRequestForm
 
         Dim Message As String = CreateMessage()
 
-        SendMail(Message, FileList)
+        Try
+            SendMail(Message, FileList)
+        Catch
+            Return
+        End Try
         Close()
     End Sub
 

@@ -322,8 +322,16 @@ Public Class DocumentJobTests
         DataManagerOne.My.MySettings.Default.SMTPServer = "127.0.0.1:" & port
         Try
             Using answers As New DialogAnswerer
-                answers.Answer = Function(f) TypeOf f IsNot SupportRequestForm OrElse Later(f, Sub() CType(f, SupportRequestForm).SendRequest.PerformClick())
+                Dim kept = False
+                answers.Answer = Function(f) TypeOf f IsNot SupportRequestForm OrElse Later(f, Sub()
+                                                                                              Dim req = CType(f, SupportRequestForm)
+                                                                                              req.SupportRequestText.Text = "Not sent"
+                                                                                              req.SendRequest.PerformClick()
+                                                                                              kept = req.Visible AndAlso req.SupportRequestText.Text = "Not sent"
+                                                                                              req.Close()
+                                                                                          End Sub)
                 m.SendSupportRequest.PerformClick()
+                Assert.True(kept)
                 Assert.Equal({"SupportRequestForm", "Ticket Mail System Communication Failed"}, answers.Seen.Select(Function(x) x.Split("|"c)(If(x.EndsWith("|SupportRequestForm"), 1, 0))).Distinct().ToArray())
             End Using
         Finally
