@@ -153,7 +153,7 @@ Namespace TellanoDataSetTableAdapters
                 "    ConnectionProvider = @ConnectionProvider"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"WHERE        (ConnectionName "& _ 
                 "= @Original_ConnectionName) AND (Environment = @Original_Environment) AND (Conne"& _ 
                 "ctionString = @Original_ConnectionString) AND "&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                      "& _ 
-                "   (Status = @Original_Status) AND (ConnectionProvider = @Original_ConnectionPro"& _ 
+                "   ((Status = @Original_Status) OR (Status IS NULL AND @Original_Status IS NULL)) AND (ConnectionProvider = @Original_ConnectionPro"& _ 
                 "vider)"
             Me._adapter.UpdateCommand.CommandType = Global.System.Data.CommandType.Text
             Me._adapter.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ConnectionName", Global.System.Data.SqlDbType.NVarChar, 2147483647, Global.System.Data.ParameterDirection.Input, 0, 0, "ConnectionName", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
