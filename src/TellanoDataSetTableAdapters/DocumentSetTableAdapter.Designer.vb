@@ -142,8 +142,8 @@ Namespace TellanoDataSetTableAdapters
             Me._adapter.DeleteCommand.CommandText = "DELETE FROM DocumentSet"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"WHERE        (Title = @Original_Title) AND (Owner = @Original_Ow"& _ 
                 "ner) AND ([Database] = @Original_Database) AND (ScriptText = @Original_ScriptTex"& _ 
                 "t) AND "&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                         (ScriptRTF = @Original_ScriptRTF) AND (Version "& _ 
-                "= @Original_Version) AND (PreviousId = @Original_PreviousId) AND (IsArchived = @"& _ 
-                "Original_IsArchived) "&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                         AND (Id = @Original_Id)"
+                "= @Original_Version) AND ((PreviousId = @Original_PreviousId) OR (PreviousId IS NULL AND @Original_PreviousId IS NULL)) AND ((IsArchived = @"& _ 
+                "Original_IsArchived) OR (IsArchived IS NULL AND @Original_IsArchived IS NULL)) "&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                         AND (Id = @Original_Id)"
             Me._adapter.DeleteCommand.CommandType = Global.System.Data.CommandType.Text
             Me._adapter.DeleteCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_Title", Global.System.Data.SqlDbType.NVarChar, 2147483647, Global.System.Data.ParameterDirection.Input, 0, 0, "Title", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
             Me._adapter.DeleteCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_Owner", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "Owner", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
@@ -176,8 +176,8 @@ Namespace TellanoDataSetTableAdapters
                 "rchived"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"WHERE        (Title = @Original_Title) AND (Owner = @Original_Ow"& _ 
                 "ner) AND ([Database] = @Original_Database) AND (ScriptText = @Original_ScriptTex"& _ 
                 "t) AND "&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                         (ScriptRTF = @Original_ScriptRTF) AND (Version "& _ 
-                "= @Original_Version) AND (PreviousId = @Original_PreviousId) AND (IsArchived = @"& _ 
-                "Original_IsArchived) "&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                         AND (Id = @Original_Id)"
+                "= @Original_Version) AND ((PreviousId = @Original_PreviousId) OR (PreviousId IS NULL AND @Original_PreviousId IS NULL)) AND ((IsArchived = @"& _ 
+                "Original_IsArchived) OR (IsArchived IS NULL AND @Original_IsArchived IS NULL)) "&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                         AND (Id = @Original_Id)"
             Me._adapter.UpdateCommand.CommandType = Global.System.Data.CommandType.Text
             Me._adapter.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Title", Global.System.Data.SqlDbType.NVarChar, 2147483647, Global.System.Data.ParameterDirection.Input, 0, 0, "Title", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
             Me._adapter.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Owner", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "Owner", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
