@@ -3,6 +3,8 @@ Public Class formApplicationManager
     Private Sub formApplicationManager_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Saves the card edits before the main window reloads, so the reload comes after the
         ' write.
+        Me.Validate()
+        Me.ApplicationsBindingSource.EndEdit()
         Me.ApplicationsTableAdapter.Update(Me.TellanoDataSet.Applications)
         MainForm.LoadConnectionStrings()
     End Sub
