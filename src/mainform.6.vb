@@ -14,7 +14,7 @@ Partial Public Class MainForm
         If CurrentDocument.DokId = 0 Or Me.ApplicationId = 0 Then
             MsgBox(AppDb.GetText(MainLanguage, 5028), MsgBoxStyle.OkOnly, AppDb.GetText(MainLanguage, 5029))
         Else
-            On Error Resume Next
+            On Error GoTo SnippetError
             While (True)
                 Dim Zufallszahl As New System.Random
                 SnippetName = "SqlSnippet_" & Zufallszahl.Next(1, Integer.MaxValue)
@@ -72,7 +72,7 @@ NextTry:
             TextBox.Line.Thickness = 1
             TextBox.Line.Color = My.Settings.SnippetFrameColor
 
-            Dim docPosNew As DocumentPosition = TextBox.TextBox.Document.CreatePosition(doc.Selection.Start.ToInt)
+            Dim docPosNew As DocumentPosition = TextBox.TextBox.Document.Range.Start
             If doc.GetText(doc.Selection).ToString = "" Then
                 TextBox.TextBox.Document.InsertText(docPosNew, "/*'" & SnippetName & "'*/")
             Else
@@ -105,6 +105,9 @@ NextTry:
                 .SaveDocument.PerformClick()
             End With
         End If
+        Exit Sub
+SnippetError:
+        MsgBox(Err.Description, MsgBoxStyle.Critical, "Snippet Name")
     End Sub
 
     Private Sub AddResult_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles AddResult.ItemClick
@@ -117,7 +120,7 @@ NextTry:
             While (True)
                 Dim resQuery As MsgBoxResult = MsgBox(Replace(AppDb.GetText(MainLanguage, 5034), "{Replace}", Me.ScriptsOnForm.SelectedValue), MsgBoxStyle.YesNo, AppDb.GetText(MainLanguage, 5035))
                 If resQuery = MsgBoxResult.Yes Then
-                    Snippetname = Me.ScriptsOnForm.SelectedValue.ToString
+                    Snippetname = Convert.ToString(Me.ScriptsOnForm.SelectedValue)
                     If Snippetname = "" Then Exit Sub
                     Snippetname = Replace(Snippetname, " ", "_")
                     If Not Regex.IsMatch(Snippetname, "^[A-Za-z0-9_]+$") Then
@@ -143,7 +146,7 @@ NextTry:
             TextBox.Line.Thickness = 1
             TextBox.Line.Color = Color.DarkOrange
 
-            Dim TextPosition As DocumentPosition = TextBox.TextBox.Document.CreatePosition(doc.Selection.Start.ToInt)
+            Dim TextPosition As DocumentPosition = TextBox.TextBox.Document.Range.Start
             TextBox.TextBox.Document.InsertText(TextPosition, AppDb.GetText(MainLanguage, 5036) & " " & Snippetname)
 
             TextBox.RelativeHorizontalPosition = CType(1, ShapeRelativeHorizontalPosition)
@@ -163,7 +166,7 @@ COUt:
             While (True)
                 Dim resQuery As MsgBoxResult = MsgBox("Wollen Sie für das Snippet '" & Me.ScriptsOnForm.SelectedValue & "' wirklich einen Log Bereich erstellen?", MsgBoxStyle.YesNo, "Resultat Bereich")
                 If resQuery = MsgBoxResult.Yes Then
-                    Snippetname = Me.ScriptsOnForm.SelectedValue.ToString
+                    Snippetname = Convert.ToString(Me.ScriptsOnForm.SelectedValue)
                     If Snippetname = "" Then Exit Sub
                     Snippetname = Replace(Snippetname, " ", "_")
                     If Not Regex.IsMatch(Snippetname, "^[A-Za-z0-9_]+$") Then
@@ -189,7 +192,7 @@ COUt:
             TextBox.Line.Thickness = 1
             TextBox.Line.Color = Color.DarkOrange
 
-            Dim TextPosition As DocumentPosition = TextBox.TextBox.Document.CreatePosition(doc.Selection.Start.ToInt)
+            Dim TextPosition As DocumentPosition = TextBox.TextBox.Document.Range.Start
             TextBox.TextBox.Document.InsertText(TextPosition, AppDb.GetText(MainLanguage, 5037) & " " & Snippetname)
 
             TextBox.RelativeHorizontalPosition = CType(1, ShapeRelativeHorizontalPosition)
@@ -209,7 +212,7 @@ COUt:
             While (True)
                 Dim resQuery As MsgBoxResult = MsgBox("Wollen Sie für das Snippet '" & Me.ScriptsOnForm.SelectedValue & "' wirklich einen Resultatbereich erstellen?", MsgBoxStyle.YesNo, "Resultat Bereich")
                 If resQuery = MsgBoxResult.Yes Then
-                    Snippetname = Me.ScriptsOnForm.SelectedValue.ToString
+                    Snippetname = Convert.ToString(Me.ScriptsOnForm.SelectedValue)
                     If Snippetname = "" Then Exit Sub
                     Snippetname = Replace(Snippetname, " ", "_")
                     If Not Regex.IsMatch(Snippetname, "^[A-Za-z0-9_]+$") Then
@@ -235,7 +238,7 @@ COUt:
             TextBox.Line.Thickness = 1
             TextBox.Line.Color = Color.DarkOrange
 
-            Dim TextPosition As DocumentPosition = TextBox.TextBox.Document.CreatePosition(doc.Selection.Start.ToInt)
+            Dim TextPosition As DocumentPosition = TextBox.TextBox.Document.Range.Start
             TextBox.TextBox.Document.InsertText(TextPosition, AppDb.GetText(MainLanguage, 5061) & " " & Snippetname)
 
             TextBox.RelativeHorizontalPosition = CType(1, ShapeRelativeHorizontalPosition)
@@ -292,7 +295,7 @@ COUt:
                         Me.SqlScript.VerticalScrollPosition = 0
                     End If
                 End If
-                Doc.SelectBookmark(Doc.Bookmarks.Item(0))
+                Doc.SelectBookmark(Doc.Bookmarks.Item(Me.ScriptsOnForm.SelectedIndex))
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -311,14 +314,15 @@ COUt:
             Exit Sub
         End If
 
-        Dim DokTextbox As Shape
+        Dim DokTextbox As Shape = Nothing
         Dim shapeCol As DevExpress.XtraRichEdit.API.Native.ShapeCollection = doc.GetShapes(doc.Range)
         For Each TextBox In shapeCol
-            DokTextbox = TextBox
-            If DokTextbox.Name = ScriptsOnForm.SelectedValue Then
+            If TextBox.Name = ScriptsOnForm.SelectedValue Then
+                DokTextbox = TextBox
                 Exit For
             End If
         Next
+        If DokTextbox Is Nothing Then Exit Sub
 
         Dim myStringValue = Me.ScriptsOnForm.SelectedValue.ToString
         Dim myBookmark As Bookmark = doc.Bookmarks.Item(myStringValue)
@@ -329,6 +333,7 @@ COUt:
         SQLComposer.Show()
 
         SQLComposer.ShowComposerWindow()
+        RemoveHandler SQLComposer.SaveSql, AddressOf ComposerClosing
         AddHandler SQLComposer.SaveSql, AddressOf ComposerClosing
     End Sub
 
