@@ -1045,7 +1045,7 @@ Public Class ApplicationData
         dtScriptDefinition.Dispose()
         taScriptDefinition.Dispose()
     End Function
-    Public Function GetCodeFieldtName(ByVal DokId As Integer, ByVal SnippetName As String) As String
+    Public Function GetCodeFieldName(ByVal DokId As Integer, ByVal SnippetName As String) As String
 
         Dim taScriptDefinition As New TellanoDataSetTableAdapters.ScriptDefinitionTableAdapter
         Dim dtScriptDefinition As New TellanoDataSet.ScriptDefinitionDataTable

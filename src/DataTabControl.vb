@@ -120,7 +120,7 @@ Public Class DataTabControl
         End Set
     End Property
 
-    Public Property OleTransactio() As OleDb.OleDbTransaction
+    Public Property OleTransaction() As OleDb.OleDbTransaction
         Get
             Return _SqlOleTransaction
         End Get
@@ -949,7 +949,7 @@ Public Class DataTabControl
         Finally
             ' Runs after success and failure alike, so the log grid always shows the latest
             ' records.
-            Dim SnippetId As Integer = AppData.GetSnippetID(_Document.DokId, AppData.GetCodeFieldtName(_Document.DokId, SnippetName1.Text))
+            Dim SnippetId As Integer = AppData.GetSnippetID(_Document.DokId, AppData.GetCodeFieldName(_Document.DokId, SnippetName1.Text))
             ' CInt(AppID.Text) throws when ApplicationId has not been set, and because it is
             ' raised in Finally that exception leaves DoUpdate.
             LogDataView = AppData.GetLogFileRecords(CInt(AppID.Text), _Document, SnippetId, 200)
@@ -1776,7 +1776,7 @@ Public Class DataTabControl
     Private Sub LogSqlExecution(ByVal RecordSource As String, ByVal LogRecordText As String, Optional ByVal IsSuccess As Integer = 0)
         ' GetSnippetID runs before On Error Resume Next, so a failure there propagates to the
         ' caller, while failures in the write below are ignored.
-        Dim SnippetId As Integer = AppData.GetSnippetID(DokID.Text, AppData.GetCodeFieldtName(DokID.Text, SnippetName1.Text))
+        Dim SnippetId As Integer = AppData.GetSnippetID(DokID.Text, AppData.GetCodeFieldName(DokID.Text, SnippetName1.Text))
         On Error Resume Next
         AppData.AddLogFileRecords(CInt(AppID.Text), _Document, SnippetId, RecordSource, LogRecordText, IsSuccess)
         ' Only code 1 counts as success; the default 0 and provider error codes are recorded as

@@ -91,7 +91,7 @@ Partial Public Class MainForm
                             Dim result As MsgBoxResult = MsgBox(AppDb.GetText(MainLanguage, 5018), MsgBoxStyle.YesNo, "SQL Error")
                             If result = MsgBoxResult.Yes Then
                                 SqlCommandRunStatus(i) = False
-                                RunExcepion = True
+                                RunException = True
                                 ' Leaving here still runs the Finally block, so results written so
                                 ' far are copied into the document before the run stops.
                                 Exit Sub
@@ -223,7 +223,7 @@ Partial Public Class MainForm
 
             _CurrentExecutedSnippet = BookMark.Name
             'This Event will be reset when ExecuteSql is called from the button events at the bottom of this call.
-            If RunExcepion = True Then Exit Sub
+            If RunException = True Then Exit Sub
             If Not SqlForm(CurrentSelectedSQL) = "" Then
 
                 frm = New VariableFormDesigner.MoveYourControls.Form1
@@ -253,7 +253,7 @@ Partial Public Class MainForm
                     Dim result As MsgBoxResult = MsgBox(AppDb.GetText(MainLanguage, 5021), MsgBoxStyle.YesNo, "SQL Error")
                     If result = MsgBoxResult.Yes Then
                         SqlCommandRunStatus(CurrentSelectedSQL) = False
-                        RunExcepion = True
+                        RunException = True
                         Exit Sub
                     End If
                 End If

@@ -180,11 +180,11 @@ Partial Class MainForm
         Me.btnRollback.Id = 86
         Me.btnRollback.Name = "btnRollback"
         Me.btnRollback.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
-        resources.ApplyResources(Me.TransactionIsoationLevel, "TransactionIsoationLevel")
-        Me.TransactionIsoationLevel.Id = 87
-        Me.TransactionIsoationLevel.Name = "TransactionIsoationLevel"
-        Me.TransactionIsoationLevel.Strings.AddRange(New Object() {"Unspecified", "Chaos", "Read Uncommitted", "Read Committed", "Repeatable Read", "Serializable", "Snapshot"})
-        Me.TransactionIsoationLevel.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
+        resources.ApplyResources(Me.TransactionIsolationLevel, "TransactionIsolationLevel")
+        Me.TransactionIsolationLevel.Id = 87
+        Me.TransactionIsolationLevel.Name = "TransactionIsolationLevel"
+        Me.TransactionIsolationLevel.Strings.AddRange(New Object() {"Unspecified", "Chaos", "Read Uncommitted", "Read Committed", "Repeatable Read", "Serializable", "Snapshot"})
+        Me.TransactionIsolationLevel.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
         resources.ApplyResources(Me.OpenTransactionsList, "OpenTransactionsList")
         Me.OpenTransactionsList.Id = 93
         Me.OpenTransactionsList.LargeGlyph = Global.DataManagerOne.My.Resources.Resources.LinqIcon
@@ -283,7 +283,7 @@ Partial Class MainForm
         Me.RibbonPageGroup2.ItemLinks.Add(Me.btnTransaction)
         Me.RibbonPageGroup2.ItemLinks.Add(Me.btnCommit)
         Me.RibbonPageGroup2.ItemLinks.Add(Me.btnRollback)
-        Me.RibbonPageGroup2.ItemLinks.Add(Me.TransactionIsoationLevel)
+        Me.RibbonPageGroup2.ItemLinks.Add(Me.TransactionIsolationLevel)
         Me.RibbonPageGroup2.ItemLinks.Add(Me.OpenTransactionsList)
         Me.RibbonPageGroup2.Name = "RibbonPageGroup2"
         resources.ApplyResources(Me.RibbonPageGroup2, "RibbonPageGroup2")

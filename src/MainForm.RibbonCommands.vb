@@ -385,7 +385,7 @@ Partial Public Class MainForm
         End If
         ' The flags are reset for each run so a previous exception or sequential run does not
         ' carry over.
-        RunExcepion = False
+        RunException = False
         RunSingleStep = True
 
         ''Load the Rich Text Document and

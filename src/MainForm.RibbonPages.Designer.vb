@@ -18,7 +18,7 @@ Partial Class MainForm
     Friend WithEvents btnTransaction As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents btnCommit As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents btnRollback As DevExpress.XtraBars.BarButtonItem
-    Friend WithEvents TransactionIsoationLevel As DevExpress.XtraBars.BarListItem
+    Friend WithEvents TransactionIsolationLevel As DevExpress.XtraBars.BarListItem
     Friend WithEvents ToolTipController1 As DevExpress.Utils.ToolTipController
     Friend WithEvents BarListItem4 As DevExpress.XtraBars.BarListItem
     Friend WithEvents RepositoryItemImageComboBox2 As DevExpress.XtraEditors.Repository.RepositoryItemImageComboBox

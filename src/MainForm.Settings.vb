@@ -245,7 +245,7 @@ Partial Public Class MainForm
                 btnTransaction.LargeGlyph = My.Resources.ButtonOn
                 btnCommit.Visibility = BarItemVisibility.Always
                 btnRollback.Visibility = BarItemVisibility.Always
-                TransactionIsoationLevel.Visibility = BarItemVisibility.Always
+                TransactionIsolationLevel.Visibility = BarItemVisibility.Always
                 ' The open-transaction list is shown only for SQL Server connections.
                 If _ConnectionType = DataTabControl.DbMode.IsSqlClient Then OpenTransactionsList.Visibility = BarItemVisibility.Always
 
@@ -263,7 +263,7 @@ Partial Public Class MainForm
                     btnTransaction.LargeGlyph = My.Resources.ButtonOff
                     btnCommit.Visibility = BarItemVisibility.Never
                     btnRollback.Visibility = BarItemVisibility.Never
-                    TransactionIsoationLevel.Visibility = BarItemVisibility.Never
+                    TransactionIsolationLevel.Visibility = BarItemVisibility.Never
                     OpenTransactionsList.Visibility = BarItemVisibility.Never
                     _TransactionMode = False
                     ' Clearing the dictionaries and closing the connections ends transaction mode.
@@ -299,18 +299,18 @@ Partial Public Class MainForm
             Next
 
             ' This runs only when at least one data tab exists.
-            TransactionIsoationLevel.PerformClick()
+            TransactionIsolationLevel.PerformClick()
         End If
 
     End Sub
 
-    Private Sub TransactionIsoationLevel_ListItemClick(sender As Object, e As DevExpress.XtraBars.ListItemClickEventArgs) Handles TransactionIsoationLevel.ListItemClick
+    Private Sub TransactionIsolationLevel_ListItemClick(sender As Object, e As DevExpress.XtraBars.ListItemClickEventArgs) Handles TransactionIsolationLevel.ListItemClick
         On Error Resume Next
         ToolTipController1.ToolTipStyle = DevExpress.Utils.ToolTipStyle.Windows7
         ToolTipController1.ToolTipType = DevExpress.Utils.ToolTipType.SuperTip
         ' Item positions 0 to 6 must match the order of entries in the list. An index outside that
         ' range matches no case and keeps the previous _IsolationLevel.
-        Select Case TransactionIsoationLevel.ItemIndex
+        Select Case TransactionIsolationLevel.ItemIndex
             Case 0
                 _IsolationLevel = Data.IsolationLevel.Unspecified
                 ToolTipController1.ToolTipLocation = DevExpress.Utils.ToolTipLocation.BottomCenter
@@ -347,7 +347,7 @@ Partial Public Class MainForm
                 ToolTipController1.AutoPopDelay = 15000
                 ToolTipController1.ShowHint(AppDb.GetText(MainLanguage, 5058))
         End Select
-        TransactionIsoationLevel.Caption = _IsolationLevel.ToString
+        TransactionIsolationLevel.Caption = _IsolationLevel.ToString
         ' This stores the enum's numeric value, not the list index. For example, ReadCommitted is
         ' saved as 4096 and Snapshot as 16777216, so whatever reads TransactionType back must map
         ' it through IsolationLevel.
@@ -486,7 +486,7 @@ Partial Public Class MainForm
         System.Threading.Thread.CurrentThread.CurrentUICulture = New System.Globalization.CultureInfo("de-DE")
         DevExpress.XtraEditors.Controls.Localizer.Active = DevExpress.XtraEditors.Controls.Localizer.CreateDefaultLocalizer
         MainLanguage = 0
-        LanguageMdule.Initialize(LanguageMdule.Language.German)
+        LanguageModule.Initialize(LanguageModule.Language.German)
         My.Settings.Language = 0
     End Sub
 
@@ -495,7 +495,7 @@ Partial Public Class MainForm
         System.Threading.Thread.CurrentThread.CurrentUICulture = New System.Globalization.CultureInfo("en-US")
         DevExpress.XtraEditors.Controls.Localizer.Active = DevExpress.XtraEditors.Controls.Localizer.CreateDefaultLocalizer
         MainLanguage = 1
-        LanguageMdule.Initialize(LanguageMdule.Language.English)
+        LanguageModule.Initialize(LanguageModule.Language.English)
         My.Settings.Language = 1
     End Sub
 

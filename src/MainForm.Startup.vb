@@ -79,7 +79,7 @@ Partial Public Class MainForm
         End If
 
         AppDb = New ApplicationData
-        Call LanguageMdule.Initialize(MainLanguage)
+        Call LanguageModule.Initialize(MainLanguage)
         '--------------------------------------- Prüfung Userexistenz------------------------------------
         CurrentUser = Environment.UserName
         Dim TellanoDataSetApplications As New DataManagerOne.TellanoDataSetTableAdapters.ApplicationsTableAdapter
@@ -114,25 +114,25 @@ Partial Public Class MainForm
         Select Case My.Settings.TransactionType
             Case -1
                 _IsolationLevel = IsolationLevel.Unspecified
-                TransactionIsoationLevel.Caption = "Unspecified"
+                TransactionIsolationLevel.Caption = "Unspecified"
             Case 16
                 _IsolationLevel = IsolationLevel.Chaos
-                TransactionIsoationLevel.Caption = "Chaos"
+                TransactionIsolationLevel.Caption = "Chaos"
             Case 4096
                 _IsolationLevel = IsolationLevel.ReadCommitted
-                TransactionIsoationLevel.Caption = "Read Committed"
+                TransactionIsolationLevel.Caption = "Read Committed"
             Case 256
                 _IsolationLevel = IsolationLevel.ReadUncommitted
-                TransactionIsoationLevel.Caption = "Read Uncommitted"
+                TransactionIsolationLevel.Caption = "Read Uncommitted"
             Case 65536
                 _IsolationLevel = IsolationLevel.RepeatableRead
-                TransactionIsoationLevel.Caption = "Repeatable Read"
+                TransactionIsolationLevel.Caption = "Repeatable Read"
             Case 1048576
                 _IsolationLevel = IsolationLevel.Serializable
-                TransactionIsoationLevel.Caption = "Serializable"
+                TransactionIsolationLevel.Caption = "Serializable"
             Case 16777216
                 _IsolationLevel = IsolationLevel.Snapshot
-                TransactionIsoationLevel.Caption = "Snapshot"
+                TransactionIsolationLevel.Caption = "Snapshot"
         End Select
 
         LizenzManager.StartMode = True

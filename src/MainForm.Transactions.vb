@@ -120,7 +120,7 @@ Partial Public Class MainForm
                         btnRollback.Enabled = True
                     End If
 
-                    DataTab1.OleTransactio = OleTransaction.Item(TiS1)
+                    DataTab1.OleTransaction = OleTransaction.Item(TiS1)
 
                 Case Is = DataTabControl.DbMode.IsMySql
 
@@ -250,7 +250,7 @@ Partial Public Class MainForm
                         btnRollback.Enabled = True
                     End If
 
-                    DataTab1.OleTransactio = OleTransaction.Item(TiS1)
+                    DataTab1.OleTransaction = OleTransaction.Item(TiS1)
 
                 Case Is = DataTabControl.DbMode.IsMySql
 
@@ -470,7 +470,7 @@ Partial Public Class MainForm
                 Exit Sub
             End If
 
-            RunExcepion = False
+            RunException = False
             Me.RunSingleStep = False
 
             If Not _ConnectionString = "" Then

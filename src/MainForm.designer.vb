@@ -359,7 +359,7 @@ Partial Class MainForm
         Me.btnTransaction = New DevExpress.XtraBars.BarButtonItem()
         Me.btnCommit = New DevExpress.XtraBars.BarButtonItem()
         Me.btnRollback = New DevExpress.XtraBars.BarButtonItem()
-        Me.TransactionIsoationLevel = New DevExpress.XtraBars.BarListItem()
+        Me.TransactionIsolationLevel = New DevExpress.XtraBars.BarListItem()
         Me.OpenTransactionsList = New DevExpress.XtraBars.BarListItem()
         Me.License = New DevExpress.XtraBars.BarButtonItem()
         Me.BarButtonItem9 = New DevExpress.XtraBars.BarButtonItem()

@@ -53,7 +53,7 @@ Partial Public Class MainForm
   Private SqlCommandHasError As New ArrayList
   Private RunSequential As Boolean = False
   Private RunSingleStep As Boolean = False
-  Private RunExcepion As Boolean = False
+  Private RunException As Boolean = False
 
   '
   ' Connection List

@@ -186,10 +186,10 @@ Partial Public Class SQLComposer
         Dim ConnectionId As Integer = MainForm.CurrentDocument.ConnectionId
         Dim DocumentId As Integer = MainForm.CurrentDocument.DokId
 
-        Dim CeckId As String
+        Dim CheckId As String
         ' The code field name is offered as the default link name and also stored with the new
         ' entry.
-        CeckId = MyAppData.GetCodeFieldtName(DocumentId, CurrentReportAccountItem.ToString)
+        CheckId = MyAppData.GetCodeFieldName(DocumentId, CurrentReportAccountItem.ToString)
 
         'Prüfen ob schon vorhanden
         Dim QuickAppCheckAdapter As New TellanoDataSetTableAdapters.QuickAppTableAdapter
@@ -222,7 +222,7 @@ Partial Public Class SQLComposer
         ' TopMost is switched off while the input box is open and restored afterwards, so this
         ' form does not cover the prompt.
         TopMost = False
-        Dim QuickLinkName = InputBox("Quick Link Name:", MainForm.AppDb.GetText(MainForm.MainLanguage, 5065), CeckId)
+        Dim QuickLinkName = InputBox("Quick Link Name:", MainForm.AppDb.GetText(MainForm.MainLanguage, 5065), CheckId)
         TopMost = True
         If QuickLinkName = "" Then Exit Sub
 
@@ -251,7 +251,7 @@ Partial Public Class SQLComposer
         ' A new entry is inserted only when no entry with this document and name exists. Otherwise
         ' the user gets a warning.
         If HasMenuItem = False Then
-            QuickAppAdapter.Insert(ApplicationID, DocumentId, ConnectionId, CeckId, QuickLinkName)
+            QuickAppAdapter.Insert(ApplicationID, DocumentId, ConnectionId, CheckId, QuickLinkName)
         Else
             MsgBox(MainForm.AppDb.GetText(MainForm.MainLanguage, 5066), MsgBoxStyle.Exclamation, MainForm.AppDb.GetText(MainForm.MainLanguage, 5067))
         End If
@@ -354,7 +354,7 @@ Partial Public Class SQLComposer
         Dim DocumentId As Integer = MainForm.CurrentDocument.DokId
 
         ' Prüfen ob schon vorhanden
-        Dim CeckId = MyAppData.GetCodeFieldtName(DocumentId, CurrentReportAccountItem.ToString)
+        Dim CheckId = MyAppData.GetCodeFieldName(DocumentId, CurrentReportAccountItem.ToString)
 
 
         Dim QuickAppCheckAdapter As New TellanoDataSetTableAdapters.QuickAppTableAdapter

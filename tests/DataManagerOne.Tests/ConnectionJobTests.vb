@@ -200,7 +200,7 @@ Public Class ConnectionJobTests
     <Fact>
     Public Sub TransactionRollbackUndoesTheRunAndCommitKeepsIt()
         Dim m = Main()
-        Assert.Equal("Read Committed", m.TransactionIsoationLevel.Caption)
+        Assert.Equal("Read Committed", m.TransactionIsolationLevel.Caption)
         NewScript(m, "Shop", "INSERT INTO Fruit VALUES (3, 'Plum')")
         m.RemoveAllTabPages.PerformClick()
         Using a As New DialogAnswerer

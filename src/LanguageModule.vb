@@ -3,7 +3,7 @@
 ''' fixed numeric id, so a control keeps its text only while its id still points at the same entry
 ''' in both languages.
 ''' </summary>
-Module LanguageMdule
+Module LanguageModule
     ''' <summary>
     ''' One instance is shared by every call to Initialize. It is created the first time the module
     ''' is used and lives as long as the application.
@@ -29,7 +29,7 @@ Module LanguageMdule
     ''' call. Ids are not contiguous (for example, 23 to 42 are not read here). Each line stands on
     ''' its own, and adding a control only needs an unused id present in both languages.
     ''' </summary>
-    Public Sub Initialize(Language As LanguageMdule.Language)
+    Public Sub Initialize(Language As LanguageModule.Language)
         ' This is the default form instance. Only that instance is relabelled. A main window
         ' created separately with New keeps its existing captions.
         With MainForm
@@ -42,7 +42,7 @@ Module LanguageMdule
             .ExecuteSQL.Caption = AppDatabase.GetText(Language, 6)
             .ExecuteSingleSQL.Caption = AppDatabase.GetText(Language, 7)
             .btnTransaction.Caption = AppDatabase.GetText(Language, 8)
-            .TransactionIsoationLevel.Caption = AppDatabase.GetText(Language, 9)
+            .TransactionIsolationLevel.Caption = AppDatabase.GetText(Language, 9)
             .OpenTransactionsList.Caption = AppDatabase.GetText(Language, 10)
             .RemoveSelectedTabPage.Caption = AppDatabase.GetText(Language, 11)
             .RemoveAllTabPages.Caption = AppDatabase.GetText(Language, 12)

@@ -1,7 +1,7 @@
 Imports System.Data.OleDb
 Imports System.Data.SqlClient
 
-Public Class Class1
+Public Class ClientConnection
     Private _SqlClient As SqlConnection = New SqlConnection
     Private _OleDbClient As OleDbConnection = New OleDbConnection
     Private _ConnectionString As String
