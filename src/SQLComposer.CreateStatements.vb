@@ -226,7 +226,7 @@ Partial Public Class SQLComposer
             Dim NodeInfo As String = CType(s, String)
             ' FullPath joins node texts with the TreeView path separator, a backslash by default.
             ' For a column this gives database, table and column in parts 0, 1 and 2.
-            Dim TempArr() As String = NodeInfo.Split(CType("\", Char))
+            Dim TempArr() As String = NodeInfo.Split("\"c)
             Dbo = TempArr(0).ToString
             If TempArr(0).ToString & "\" & TempArr(1).ToString <> prevCat Then
                 sortedList.Add(TempArr(0).ToString)
@@ -241,7 +241,7 @@ Partial Public Class SQLComposer
             catIndex += 1
             For Each s In NodeArray
                 Dim NodeInfo As String = CType(s, String)
-                Dim TempArr() As String = NodeInfo.Split(CType("\", Char))
+                Dim TempArr() As String = NodeInfo.Split("\"c)
                 Dbo = TempArr(0).ToString
                 currCat = TempArr(1).ToString
                 If currCat = cat AndAlso Dbo = sortedList(catIndex) Then
@@ -321,7 +321,7 @@ Partial Public Class SQLComposer
         Dim statement As String = ""
         For Each s In NodeArray
             Dim NodeInfo As String = CType(s, String)
-            Dim TempArr() As String = NodeInfo.Split(CType("\", Char))
+            Dim TempArr() As String = NodeInfo.Split("\"c)
             Dbo = TempArr(0).ToString
             If TempArr(0).ToString & "\" & TempArr(1).ToString <> prevCat Then
                 sortedList.Add(TempArr(0).ToString)
@@ -334,7 +334,7 @@ Partial Public Class SQLComposer
             catIndex += 1
             For Each s In NodeArray
                 Dim NodeInfo As String = CType(s, String)
-                Dim TempArr() As String = NodeInfo.Split(CType("\", Char))
+                Dim TempArr() As String = NodeInfo.Split("\"c)
                 Dbo = TempArr(0).ToString
                 currCat = TempArr(1).ToString
                 If currCat = cat AndAlso Dbo = sortedList(catIndex) Then
