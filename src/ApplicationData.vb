@@ -355,6 +355,9 @@ Public Class ApplicationData
             Dim blnExists As Boolean = False
 
             For Each objRecord In dv
+                ' Each row starts from an empty structure and reads its own owner's name.
+                objReturn = New SQLDocument
+                dvUser.RowFilter = "Id=" & objRecord("Owner")
 
                 Dim dbsnr As Integer = objRecord("Database")
                 Dim dvConnection, dvEnvironment As DataView
@@ -471,8 +474,9 @@ Public Class ApplicationData
                 Dim dvDocument As New DataView(dtDocument)
 
                 ' Insert does not return the new Id, so after a full reload the row is found again
-                ' by PreviousId, owner, title, version, database and IsArchived=0.
-                dvDocument.RowFilter = "PreviousId=" & objDocument.DokId & " AND Owner=" & _UserId & " AND Title='" & objDocument.Title & "' AND Version=" & objDocument.Version & " AND IsArchived=0 AND Database=" & objDocument.Database
+                ' by the values just written: PreviousId, owner, title, version, IsArchived and
+                ' database. Quotes in the title are doubled for the filter literal.
+                dvDocument.RowFilter = "PreviousId=" & objDocument.DokId & " AND Owner=" & objDocument.OwnerId & " AND Title='" & objDocument.Title.Replace("'", "''") & "' AND Version=" & objDocument.Version & " AND IsArchived=" & CInt(objDocument.IsArchived) & " AND Database=" & objDocument.Database
 
 
                 objDocument.DokId = dvDocument(0)(0)
@@ -582,6 +586,9 @@ Public Class ApplicationData
             Dim blnExists = False
 
             For Each objRecord In dv
+                ' Each row starts from an empty structure and reads its own owner's name.
+                objReturn = New SQLDocument
+                dvUser.RowFilter = "Id=" & objRecord("Owner")
 
                 Dim dbsnr As Integer = objRecord("Database")
 
@@ -738,6 +745,9 @@ Public Class ApplicationData
 
 
             For Each objRecord In dv
+                ' Each row starts from an empty structure and reads its own owner's name.
+                objReturn = New SQLDocument
+                dvUser.RowFilter = "Id=" & objRecord("Owner")
 
                 Dim dbsnr As Integer = objRecord("Database")
 

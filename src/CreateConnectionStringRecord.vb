@@ -227,6 +227,8 @@ Public Class CreateConnectionStringRecord
         ' The String field holds the index as text, for example "1", until SaveConnection_Click
         ' replaces it with the provider key.
         _ConnectionProvider = listConnectionProvider.SelectedIndex
+        ' A test passed for another provider does not count for this one.
+        SetAmpel(AmpelFarbe.Gelb)
         Select Case listConnectionProvider.SelectedIndex
             Case DatenbankProviderTyp.MSSQL
                 _ConnectionProviderName = "Microsoft SQL Server Datenbank (TCP/IP)"
@@ -308,7 +310,7 @@ Public Class CreateConnectionStringRecord
                     _ConnectionString = FormatConnectionString(_ConnectionString, 0).ToString
                     _CheckConnection.ConnectionString = _ConnectionString
                     _CheckConnection.Open()
-                Catch ex As SqlClient.SqlException
+                Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "String Error:" & _ConnectionProviderName)
                     SetAmpel(AmpelFarbe.Rot)
                     Exit Sub

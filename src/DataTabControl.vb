@@ -524,7 +524,7 @@ Public Class DataTabControl
         Select Case _ConnectionType
             Case DbMode.IsSqlClient
                 Try
-                    If _ExecuteSqlList.Count = 1 And _CommandSqlList.Count = 0 Then
+                    If Not (_ExecuteSqlList.Count > 1 And _CommandSqlList.Count > 0) Then
                         _SqlClientDataAdapter.Fill(DS)
                         ' GetUpdateCommand(True) names parameters after the columns. The builder
                         ' can only produce an update when the select result includes key column
@@ -533,8 +533,8 @@ Public Class DataTabControl
                         DS.Tables(0).Rows(RowIndex)(ColIndex) = e.Value
                         _SqlClientDataAdapter.Update(DS.Tables(0))
                     Else
-                        _SqlClientDataAdapter.Fill(DS)
-                        _SqlClientDataAdapter.UpdateCommand = _SqlCommandBuilder.GetUpdateCommand(True)
+                        _DataAdapterDictionary(0).Fill(DS)
+                        _DataAdapterDictionary(0).UpdateCommand = _CommandBuilderDictionary(0).GetUpdateCommand(True)
                         DS.Tables(0).Rows(RowIndex)(ColIndex) = e.Value
                         _DataAdapterDictionary(0).Update(DS.Tables(0))
                     End If
@@ -544,14 +544,14 @@ Public Class DataTabControl
                 End Try
             Case DbMode.IsOracle
                 Try
-                    If _ExecuteSqlList.Count = 1 And _CommandSqlList.Count = 0 Then
+                    If Not (_ExecuteSqlList.Count > 1 And _CommandSqlList.Count > 0) Then
                         _OracleDataAdapter.Fill(DS)
                         _OracleDataAdapter.UpdateCommand = _OracleCommandBuilder.GetUpdateCommand(True)
                         DS.Tables(0).Rows(RowIndex)(ColIndex) = e.Value
                         _OracleDataAdapter.Update(DS.Tables(0))
                     Else
-                        _OracleDataAdapter.Fill(DS)
-                        _OracleDataAdapter.UpdateCommand = _OracleCommandBuilder.GetUpdateCommand(True)
+                        _DataAdapterDictionary(0).Fill(DS)
+                        _DataAdapterDictionary(0).UpdateCommand = _CommandBuilderDictionary(0).GetUpdateCommand(True)
                         DS.Tables(0).Rows(RowIndex)(ColIndex) = e.Value
                         _DataAdapterDictionary(0).Update(DS.Tables(0))
                     End If
@@ -561,14 +561,14 @@ Public Class DataTabControl
                 End Try
             Case DbMode.IsOleDb
                 Try
-                    If _ExecuteSqlList.Count = 1 And _CommandSqlList.Count = 0 Then
+                    If Not (_ExecuteSqlList.Count > 1 And _CommandSqlList.Count > 0) Then
                         _SqlOleDbDataAdapter.Fill(DS)
                         _SqlOleDbDataAdapter.UpdateCommand = _SqlOleCommandBuilder.GetUpdateCommand(True)
                         DS.Tables(0).Rows(RowIndex)(ColIndex) = e.Value
                         _SqlOleDbDataAdapter.Update(DS.Tables(0))
                     Else
-                        _SqlOleDbDataAdapter.Fill(DS)
-                        _SqlOleDbDataAdapter.UpdateCommand = _SqlOleCommandBuilder.GetUpdateCommand(True)
+                        _DataAdapterDictionary(0).Fill(DS)
+                        _DataAdapterDictionary(0).UpdateCommand = _CommandBuilderDictionary(0).GetUpdateCommand(True)
                         DS.Tables(0).Rows(RowIndex)(ColIndex) = e.Value
                         _DataAdapterDictionary(0).Update(DS.Tables(0))
                     End If
@@ -578,14 +578,14 @@ Public Class DataTabControl
                 End Try
             Case DbMode.IsMySql
                 Try
-                    If _ExecuteSqlList.Count = 1 And _CommandSqlList.Count = 0 Then
+                    If Not (_ExecuteSqlList.Count > 1 And _CommandSqlList.Count > 0) Then
                         _MySqlDataAdapter.Fill(DS)
                         _MySqlDataAdapter.UpdateCommand = _MySqlDbCommandBuilder.GetUpdateCommand(True)
                         DS.Tables(0).Rows(RowIndex)(ColIndex) = e.Value
                         _MySqlDataAdapter.Update(DS.Tables(0))
                     Else
-                        _MySqlDataAdapter.Fill(DS)
-                        _MySqlDataAdapter.UpdateCommand = _MySqlDbCommandBuilder.GetUpdateCommand(True)
+                        _DataAdapterDictionary(0).Fill(DS)
+                        _DataAdapterDictionary(0).UpdateCommand = _CommandBuilderDictionary(0).GetUpdateCommand(True)
                         DS.Tables(0).Rows(RowIndex)(ColIndex) = e.Value
                         _DataAdapterDictionary(0).Update(DS.Tables(0))
                     End If
@@ -631,8 +631,8 @@ Public Class DataTabControl
 
                         _SqlOleAdapter = CType(BindDataAdapter(SqlStatement), OleDb.OleDbDataAdapter)
                         ' Keys are statement positions starting at 0. Add throws on an existing
-                        ' key, so the dictionary must be empty when this loop starts, and nothing
-                        ' in this class clears it.
+                        ' key, so the dictionary must be empty when this loop starts; a rerun
+                        ' through RunExecuteSql_Click clears it first.
                         _DataAdapterDictionary.Add(ObjectId, _SqlOleAdapter)
 
                         If ObjectId = 0 Then
@@ -1789,9 +1789,11 @@ Public Class DataTabControl
 
     Private Sub RunExecuteSql_Click(sender As System.Object, e As System.EventArgs) Handles RunExecuteSql.Click
         Try
-            ' DataSet.Clear removes rows only; the tables and relations stay in _DataSet.
-            _DataSet.Clear()
+            ' Reset drops the earlier run's tables and relations, so the new result gets its own
+            ' columns; the relation run's lists and dictionaries start empty again as well.
+            _DataSet.Reset()
             _ExecuteSqlList.Clear()
+            _CommandSqlList.Clear() : _DataAdapterDictionary.Clear() : _CommandBuilderDictionary.Clear() : _GridViewDictionary.Clear()
             ExecuteSql = SqlScriptText.Text
             DoUpdate()
             _SnippetName = SnippetName1.Text.ToString

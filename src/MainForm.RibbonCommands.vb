@@ -18,14 +18,14 @@ Partial Public Class MainForm
         Dim CurentBookmark As DevExpress.XtraRichEdit.API.Native.Bookmark
 
         'Find Bookmark for current Shape
-        On Error Resume Next
+        On Error GoTo ComposerCloseFailed
         For Each shape As DevExpress.XtraRichEdit.API.Native.Shape In shapes
             MyShape = shape
             If MyShape.Name = ScriptsOnForm.SelectedValue Then Exit For
         Next shape
 
         'if no Bookmark was found, Exit procedure
-        If MyShape.Name = "" Then Exit Sub
+        If MyShape Is Nothing OrElse MyShape.Name <> ScriptsOnForm.SelectedValue Then Exit Sub
 
         For Each bookmk As DevExpress.XtraRichEdit.API.Native.Bookmark In doc.Bookmarks
             If bookmk.Name = MyShape.Name Then CurentBookmark = bookmk
@@ -34,10 +34,10 @@ Partial Public Class MainForm
         'Ask for overwrite code, the old code is not recoverable
         Dim DoSave As Boolean = True
         If My.Settings.AskSnippetSave = True Then
-            ' Answering No skips only the text replacement below. Formatting and both database
-            ' saves still run with ReplaceText.
+            ' Answering No keeps the old code: nothing is replaced, formatted or saved.
             If MsgBox(AppDb.GetText(MainLanguage, 5038), vbYesNo, AppDb.GetText(MainLanguage, 5039)) = DialogResult.No Then DoSave = False
         End If
+        If DoSave = False Then Exit Sub
 
         ' replace the code in Text and RTF
         If DoSave = True Then
@@ -120,7 +120,11 @@ Partial Public Class MainForm
         AddMark.Enabled = True
         ' The save handler is called directly and the form is never shown.
         f.SaveDocument_Click(Nothing, Nothing)
+        Exit Sub
 
+ComposerCloseFailed:
+        ' A missing bookmark or a failed database write stops here and is shown.
+        MsgBox(Err.Description, MsgBoxStyle.Critical)
     End Sub
 
     ''' <summary>
@@ -269,15 +273,15 @@ Partial Public Class MainForm
 
                     'Change CurentBookmark.Name
                     For Each bookmk As DevExpress.XtraRichEdit.API.Native.Bookmark In SqlScript.Document.Bookmarks
-                        CurentBookmark = bookmk
                         If bookmk.Name = CurentSnippetName Then
+                            CurentBookmark = bookmk
                             ' A bookmark cannot be renamed, so a new one is created over the same
                             ' range. The old one is removed after the loop has ended.
                             SqlScript.Document.CreateBookmark(bookmk.Range, CalculatedText)
                             Exit For
                         End If
                     Next bookmk
-                    SqlScript.Document.RemoveBookmark(CurentBookmark)
+                    If CurentBookmark IsNot Nothing Then SqlScript.Document.RemoveBookmark(CurentBookmark)
 
                     SqlScript.Refresh()
 

@@ -427,20 +427,21 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub DefaultSnippetFont_ShowingEditor(sender As Object, e As EventArgs) Handles DefaultSnippetFont.ShowingEditor
-        DefaultSnippetFont.EditValue = My.Settings.SnippetFont
+        DefaultSnippetFont.EditValue = My.Settings.SnippetFont.Name
     End Sub
 
     Private Sub DefaultSnippetFont_ItemClick_1(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles DefaultSnippetFont.ItemClick
-        DefaultSnippetFontDialog.ShowDialog()
-        DefaultSnippetFontDialog.Font = DefaultSnippetFont.EditValue
+        ' A confirmed choice is stored whole; the editor then shows its name.
+        If DefaultSnippetFontDialog.ShowDialog() = DialogResult.OK Then My.Settings.SnippetFont = DefaultSnippetFontDialog.Font : My.Settings.Save()
+        DefaultSnippetFont.EditValue = My.Settings.SnippetFont.Name
     End Sub
 
     ''' <summary>
-    ''' This handler and DefaultSnippetFont_EditValueChanged both answer the same event. Each one
-    ''' writes SnippetFont.
+    ''' This handler and DefaultSnippetFont_EditValueChanged both answer the same event. This one
+    ''' keeps the dialog on the font the other one stored, and saves it.
     ''' </summary>
     Private Sub DefaultSnippetFont_EditValueChanged_1(sender As Object, e As EventArgs) Handles DefaultSnippetFont.EditValueChanged
-        My.Settings.SnippetFont = DefaultSnippetFontDialog.Font
+        DefaultSnippetFontDialog.Font = My.Settings.SnippetFont
         My.Settings.Save()
     End Sub
 
@@ -455,8 +456,8 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub DefaultFormFont_ItemClick_1(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles DefaultFormFont.ItemClick
-        DefaultFormFontDialog.ShowDialog()
-        DefaultFormFontDialog.Font = DefaultFormFont.EditValue
+        If DefaultFormFontDialog.ShowDialog() = DialogResult.OK Then My.Settings.FormFont = DefaultFormFontDialog.Font : My.Settings.Save()
+        DefaultFormFont.EditValue = My.Settings.FormFont
     End Sub
 
     Private Sub chkAskSnippetSave_ItemClick(sender As Object, e As EventArgs) Handles chkAskSnippetSave.EditValueChanged

@@ -74,8 +74,12 @@ Partial Public Class MainForm
         ' so a failed fill, insert or dialog does not stop start-up.
         On Error Resume Next
         If CheckDbConnection(My.Settings.TellanoConnectionString1) = False Then
+            ' The message reads its texts through AppDb, which is not yet set at this point.
+            AppDb = New ApplicationData
             MsgBox(AppDb.GetText(MainLanguage, 5083) & vbCr & vbCr & My.Settings.TellanoConnectionString1 & vbCr & vbCr & AppDb.GetText(MainLanguage, 5084), MsgBoxStyle.Critical, AppDb.GetText(MainLanguage, 5085))
             Application.Exit()
+            ' As with stop.txt, Application.Exit returns here; start-up ends now.
+            Exit Sub
         End If
 
         AppDb = New ApplicationData
@@ -192,7 +196,7 @@ Partial Public Class MainForm
         Dim xpfont As Font
         xpfont = New Font("Arial", 11)
         DefaultSnippetFrameColor.EditValue = My.Settings.SnippetFrameColor
-        DefaultSnippetFont.EditValue = My.Settings.SnippetFont
+        DefaultSnippetFont.EditValue = My.Settings.SnippetFont.Name
         DefaultFormatSnippetText.EditValue = My.Settings.SnippetAutoFormatCode
         DefaultFormFont.EditValue = My.Settings.FormFont
         chkStartMinimized.EditValue = My.Settings.StartMinimized

@@ -141,7 +141,8 @@ Partial Public Class SQLComposer
             If openFileDialog1.ShowDialog() <> DialogResult.OK Then Return
             Dim file As String
             file = openFileDialog1.FileName
-            ComposerBox.LoadDocument(file, DocumentFormat.Rtf)
+            ' Scripts saved here are RTF; any other .sql file is read as plain text.
+            ComposerBox.LoadDocument(file, If(IO.File.ReadAllText(file).StartsWith("{\rtf"), DocumentFormat.Rtf, DocumentFormat.PlainText))
         Catch ex As Exception
             LogWriter.WriteRow(ex.TargetSite.ToString, ex.ToString)
         End Try
@@ -162,7 +163,7 @@ Partial Public Class SQLComposer
                 Dim file As String
                 file = saveFileDialog1.FileName
                 ' Scripts are written as RTF even under a .sql extension. Open reads them back as
-                ' RTF.
+                ' RTF and other files as plain text.
                 ComposerBox.SaveDocument(file, DocumentFormat.Rtf)
             End If
         Catch ex As Exception

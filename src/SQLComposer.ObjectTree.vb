@@ -216,7 +216,7 @@ Partial Public Class SQLComposer
                             ' one system type ID. DISTINCT collapses the duplicate rows. Excluding
                             ' 'sysname' keeps nvarchar columns from being listed a second time
                             ' under that alias type.
-                            Dim tablecolumn As String() = {"SELECT DISTINCT C.NAME as [COLUMN NAME], P.NAME as [DATA TYPE], P.MAX_LENGTH as [SIZE], CAST(P.PRECISION AS VARCHAR) +'/'+ CAST(P.SCALE AS VARCHAR) AS [PRECISION/SCALE] FROM ",
+                            Dim tablecolumn As String() = {"SELECT DISTINCT C.NAME as [COLUMN NAME], P.NAME as [DATA TYPE], C.MAX_LENGTH as [SIZE], CAST(C.PRECISION AS VARCHAR) +'/'+ CAST(C.SCALE AS VARCHAR) AS [PRECISION/SCALE] FROM ",
                                                            sqlDbName,
                                                            ".SYS.OBJECTS AS T JOIN ", sqlDbName,
                                                            ".SYS.COLUMNS AS C ON T.OBJECT_ID=C.OBJECT_ID JOIN ", sqlDbName,
@@ -231,7 +231,7 @@ Partial Public Class SQLComposer
                             SQLAdapter.Fill(columnList)
 
                         Case "OleDb"
-                            Dim tablecolumn As String() = {"SELECT DISTINCT C.NAME as [COLUMN NAME], P.NAME as [DATA TYPE], P.MAX_LENGTH as [SIZE], CAST(P.PRECISION AS VARCHAR) +'/'+ CAST(P.SCALE AS VARCHAR) AS [PRECISION/SCALE] FROM ",
+                            Dim tablecolumn As String() = {"SELECT DISTINCT C.NAME as [COLUMN NAME], P.NAME as [DATA TYPE], C.MAX_LENGTH as [SIZE], CAST(C.PRECISION AS VARCHAR) +'/'+ CAST(C.SCALE AS VARCHAR) AS [PRECISION/SCALE] FROM ",
                                                            sqlDbName,
                                                            ".SYS.OBJECTS AS T JOIN ", sqlDbName,
                                                            ".SYS.COLUMNS AS C ON T.OBJECT_ID=C.OBJECT_ID JOIN ", sqlDbName,
@@ -425,11 +425,12 @@ Partial Public Class SQLComposer
 
                         Case "Native"
                             ' Same column query as for tables, except T.TYPE_DESC is 'VIEW'.
-                            Dim tablecolumn As String() = {"SELECT DISTINCT C.NAME as [COLUMN NAME], P.NAME as [DATA TYPE], P.MAX_LENGTH as [SIZE], CAST(P.PRECISION AS VARCHAR) +'/'+ CAST(P.SCALE AS VARCHAR) AS [PRECISION/SCALE]  FROM ",
+                            Dim tablecolumn As String() = {"SELECT DISTINCT C.NAME as [COLUMN NAME], P.NAME as [DATA TYPE], C.MAX_LENGTH as [SIZE], CAST(C.PRECISION AS VARCHAR) +'/'+ CAST(C.SCALE AS VARCHAR) AS [PRECISION/SCALE]  FROM ",
                                                            sqlDbName,
                                                            ".SYS.OBJECTS AS T JOIN ", sqlDbName,
                                                            ".SYS.COLUMNS AS C ON T.OBJECT_ID=C.OBJECT_ID JOIN ", sqlDbName,
-                                                           ".SYS.TYPES AS P ON C.SYSTEM_TYPE_ID=P.SYSTEM_TYPE_ID WHERE T.TYPE_DESC='VIEW' AND T.name = @ObjectName"}
+                                                           ".SYS.TYPES AS P ON C.SYSTEM_TYPE_ID=P.SYSTEM_TYPE_ID WHERE T.TYPE_DESC='VIEW' AND T.name = @ObjectName",
+                                                           " AND P.name <> 'sysname'"}
                             Dim usertbllist As String = String.Concat(tablecolumn)
                             Dim SQLCommand As SqlCommand = New SqlCommand(usertbllist, SQLConn)
                             ' The view name is bound as a parameter, while the database name is
@@ -464,11 +465,12 @@ Partial Public Class SQLComposer
                             Next
 
                         Case "OleDb"
-                            Dim tablecolumn As String() = {"SELECT DISTINCT C.NAME as [COLUMN NAME], P.NAME as [DATA TYPE], P.MAX_LENGTH as [SIZE], CAST(P.PRECISION AS VARCHAR) +'/'+ CAST(P.SCALE AS VARCHAR) AS [PRECISION/SCALE] FROM ",
+                            Dim tablecolumn As String() = {"SELECT DISTINCT C.NAME as [COLUMN NAME], P.NAME as [DATA TYPE], C.MAX_LENGTH as [SIZE], CAST(C.PRECISION AS VARCHAR) +'/'+ CAST(C.SCALE AS VARCHAR) AS [PRECISION/SCALE] FROM ",
                                                            sqlDbName,
                                                            ".SYS.OBJECTS AS T JOIN ", sqlDbName,
                                                            ".SYS.COLUMNS AS C ON T.OBJECT_ID=C.OBJECT_ID JOIN ", sqlDbName,
-                                                           ".SYS.TYPES AS P ON C.SYSTEM_TYPE_ID=P.SYSTEM_TYPE_ID WHERE T.TYPE_DESC='VIEW' AND T.name = ?"}
+                                                           ".SYS.TYPES AS P ON C.SYSTEM_TYPE_ID=P.SYSTEM_TYPE_ID WHERE T.TYPE_DESC='VIEW' AND T.name = ?",
+                                                           " AND P.name <> 'sysname'"}
                             Dim usertbllist As String = String.Concat(tablecolumn)
                             Dim SQLCommand As OleDbCommand = New OleDbCommand(usertbllist, OleConn)
                             ' Positional OleDb placeholder, filled by the single value added here.

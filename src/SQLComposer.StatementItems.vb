@@ -63,29 +63,32 @@ Partial Public Class SQLComposer
             strDbName = varArr(0).ToString
 
             ' Paths arrive in tree order, so all columns of one table sit next to each other.
-            ' Comparing with the previous path's table therefore lists each table once.
-            ' arrSourceScript and colarray are always added together and stay index-aligned for
-            ' the IndexOf lookups below.
-            If varArr(1).ToString <> strPom3 Then
+            ' Comparing with the previous path's database and table therefore lists each table
+            ' once. arrSourceScript and colarray are always added together and stay index-aligned.
+            If varArr(0).ToString & "\" & varArr(1).ToString <> strPom3 Then
                 arrSourceScript.Add(varArr(0).ToString)
                 colarray.Add(varArr(1).ToString)
             End If
-            strPom3 = varArr(1).ToString
+            strPom3 = varArr(0).ToString & "\" & varArr(1).ToString
         Next CheckedNode
 
+        ' tableIndex is the position of CheckedTableNode, so the database at the same position
+        ' belongs to it even when two databases hold a table of that name.
+        Dim tableIndex As Integer = -1
         For Each CheckedTableNode In colarray
+            tableIndex += 1
             For Each CheckedNode In CheckedNodes
                 strPom = CheckedNode
                 varArr = strPom.Split("\")
                 strDbName = varArr(0).ToString
                 strPom3 = varArr(1).ToString
-                If strPom3 = CheckedTableNode Then arrDestScript.Add("" & varArr(1).ToString & "." & varArr(2).ToString & "")
+                If strPom3 = CheckedTableNode And strDbName = arrSourceScript(tableIndex) Then arrDestScript.Add("" & varArr(1).ToString & "." & varArr(2).ToString & "")
             Next CheckedNode
 
             strBuffer = ""
             ' Only Native gets a USE line. The "dbo" schema in the Native name below is fixed.
             If ConnectionMode = "Native" Then
-                strBuffer = "USE " & arrSourceScript(colarray.IndexOf(CheckedTableNode)) & "" & Chr(13)
+                strBuffer = "USE " & arrSourceScript(tableIndex) & "" & Chr(13)
             End If
 
             strBuffer = strBuffer & "DELETE "
@@ -97,11 +100,11 @@ Partial Public Class SQLComposer
             ' A ConnectionMode other than these four adds no FROM clause, leaving a bare DELETE.
             ' Oracle uses the table name with no database prefix.
             If ConnectionMode = "Native" Then
-                strBuffer = strBuffer & " FROM " & "" & arrSourceScript(colarray.IndexOf(CheckedTableNode)) & ".dbo." & CheckedTableNode & ""
+                strBuffer = strBuffer & " FROM " & "" & arrSourceScript(tableIndex) & ".dbo." & CheckedTableNode & ""
             ElseIf ConnectionMode = "OleDb" Then
-                strBuffer = strBuffer & " FROM " & "" & arrSourceScript(colarray.IndexOf(CheckedTableNode)) & "." & CheckedTableNode & ""
+                strBuffer = strBuffer & " FROM " & "" & arrSourceScript(tableIndex) & "." & CheckedTableNode & ""
             ElseIf ConnectionMode = "MySql" Then
-                strBuffer = strBuffer & " FROM " & "" & arrSourceScript(colarray.IndexOf(CheckedTableNode)) & "." & CheckedTableNode & ""
+                strBuffer = strBuffer & " FROM " & "" & arrSourceScript(tableIndex) & "." & CheckedTableNode & ""
 
             ElseIf ConnectionMode = "Oracle" Then
                 strBuffer = strBuffer & " FROM " & CheckedTableNode & ""
@@ -114,14 +117,13 @@ Partial Public Class SQLComposer
 
 
             ' Clearing and setting the clipboard replaces whatever the user had copied. The text
-            ' is stored under the Rtf format.
+            ' is stored as plain text.
             System.Windows.Forms.Clipboard.Clear()
-            Windows.Forms.Clipboard.SetText(strBuffer, Windows.Forms.TextDataFormat.Rtf)
+            Windows.Forms.Clipboard.SetText(strBuffer, Windows.Forms.TextDataFormat.Text)
 
-            ' With no selection the text is first inserted at the caret. Paste then runs in both
-            ' cases, but the clipboard holds no RTF under the Rtf format, so it adds nothing.
-            If ComposerBox.Document.Selection.Length = 0 Then ComposerBox.Document.InsertText(ComposerBox.Document.CaretPosition, strBuffer)
-            ComposerBox.Paste()
+            ' With no selection the text is inserted at the caret; otherwise the paste replaces the
+            ' selection.
+            If ComposerBox.Document.Selection.Length = 0 Then ComposerBox.Document.InsertText(ComposerBox.Document.CaretPosition, strBuffer) Else ComposerBox.Paste()
             arrDestScript.Clear()
         Next CheckedTableNode
 
@@ -175,33 +177,37 @@ Partial Public Class SQLComposer
             strDbName = varArr(0).ToString
 
 
-            If varArr(1).ToString <> strPom3 Then
+            If varArr(0).ToString & "\" & varArr(1).ToString <> strPom3 Then
                 arrSourceScript.Add(varArr(0).ToString)
                 colarray.Add(varArr(1).ToString)
             End If
-            strPom3 = varArr(1).ToString
+            strPom3 = varArr(0).ToString & "\" & varArr(1).ToString
         Next CheckedNode
 
+        ' tableIndex is the position of CheckedTableNode, so the database at the same position
+        ' belongs to it even when two databases hold a table of that name.
+        Dim tableIndex As Integer = -1
         For Each CheckedTableNode In colarray
+            tableIndex += 1
             For Each CheckedNode In CheckedNodes
                 strPom = CheckedNode
                 varArr = strPom.Split("\")
                 strDbName = varArr(0).ToString
                 strPom3 = varArr(1).ToString
-                If strPom3 = CheckedTableNode Then arrDestScript.Add("" & varArr(2).ToString & "")
+                If strPom3 = CheckedTableNode And strDbName = arrSourceScript(tableIndex) Then arrDestScript.Add("" & varArr(2).ToString & "")
             Next CheckedNode
             strBuffer = ""
             If ConnectionMode = "Native" Then
-                strBuffer = "USE " & arrSourceScript(colarray.IndexOf(CheckedTableNode)) & "" & Chr(13)
+                strBuffer = "USE " & arrSourceScript(tableIndex) & "" & Chr(13)
             End If
 
             For Each CheckedColNode In arrDestScript
                 If ConnectionMode = "Native" Then
-                    strBuffer = strBuffer & " ALTER TABLE " & "" & arrSourceScript(colarray.IndexOf(CheckedTableNode)) & ".dbo." & CheckedTableNode & " "
+                    strBuffer = strBuffer & " ALTER TABLE " & "" & arrSourceScript(tableIndex) & ".dbo." & CheckedTableNode & " "
                 ElseIf ConnectionMode = "OleDb" Then
-                    strBuffer = strBuffer & " ALTER TABLE " & "" & arrSourceScript(colarray.IndexOf(CheckedTableNode)) & "." & CheckedTableNode & " "
+                    strBuffer = strBuffer & " ALTER TABLE " & "" & arrSourceScript(tableIndex) & "." & CheckedTableNode & " "
                 ElseIf ConnectionMode = "MySql" Then
-                    strBuffer = strBuffer & " ALTER TABLE " & "" & arrSourceScript(colarray.IndexOf(CheckedTableNode)) & "." & CheckedTableNode & " "
+                    strBuffer = strBuffer & " ALTER TABLE " & "" & arrSourceScript(tableIndex) & "." & CheckedTableNode & " "
                 ElseIf ConnectionMode = "Oracle" Then
                     strBuffer = strBuffer & " ALTER TABLE " & CheckedTableNode & " "
                 End If
@@ -216,10 +222,9 @@ Partial Public Class SQLComposer
             strBuffer = Chr(13) & strBuffer & Chr(13) & Chr(13)
 
             System.Windows.Forms.Clipboard.Clear()
-            Windows.Forms.Clipboard.SetText(strBuffer, Windows.Forms.TextDataFormat.Rtf)
+            Windows.Forms.Clipboard.SetText(strBuffer, Windows.Forms.TextDataFormat.Text)
 
-            If ComposerBox.Document.Selection.Length = 0 Then ComposerBox.Document.InsertText(ComposerBox.Document.CaretPosition, strBuffer)
-            ComposerBox.Paste()
+            If ComposerBox.Document.Selection.Length = 0 Then ComposerBox.Document.InsertText(ComposerBox.Document.CaretPosition, strBuffer) Else ComposerBox.Paste()
             ' Clearing is required because arrDestScript collects columns across iterations.
             ' Without it, the next table's ALTER statements would repeat the previous table's
             ' columns.
@@ -276,35 +281,39 @@ Partial Public Class SQLComposer
             strDbName = varArr(0).ToString
 
 
-            If varArr(1).ToString <> strPom3 Then
+            If varArr(0).ToString & "\" & varArr(1).ToString <> strPom3 Then
                 arrSourceScript.Add(varArr(0).ToString)
                 colarray.Add(varArr(1).ToString)
             End If
-            strPom3 = varArr(1).ToString
+            strPom3 = varArr(0).ToString & "\" & varArr(1).ToString
         Next CheckedNode
 
+        ' tableIndex is the position of CheckedTableNode, so the database at the same position
+        ' belongs to it even when two databases hold a table of that name.
+        Dim tableIndex As Integer = -1
         For Each CheckedTableNode In colarray
+            tableIndex += 1
             For Each CheckedNode In CheckedNodes
                 strPom = CheckedNode
                 varArr = strPom.Split("\")
                 strDbName = varArr(0).ToString
                 strPom3 = varArr(1).ToString
-                If strPom3 = CheckedTableNode Then arrDestScript.Add("" & varArr(2).ToString & "")
+                If strPom3 = CheckedTableNode And strDbName = arrSourceScript(tableIndex) Then arrDestScript.Add("" & varArr(2).ToString & "")
             Next CheckedNode
             strBuffer = ""
             If ConnectionMode = "Native" Then
-                strBuffer = "USE " & arrSourceScript(colarray.IndexOf(CheckedTableNode)) & "" & Chr(13)
+                strBuffer = "USE " & arrSourceScript(tableIndex) & "" & Chr(13)
             End If
 
 
             If ConnectionMode = "Native" Then
-                strBuffer = strBuffer & " DROP TABLE " & "" & arrSourceScript(colarray.IndexOf(CheckedTableNode)) & ".dbo." & CheckedTableNode & ""
+                strBuffer = strBuffer & " DROP TABLE " & "" & arrSourceScript(tableIndex) & ".dbo." & CheckedTableNode & ""
             ElseIf ConnectionMode = "OleDb" Then
-                strBuffer = strBuffer & " DROP TABLE " & "" & arrSourceScript(colarray.IndexOf(CheckedTableNode)) & "." & CheckedTableNode & ""
+                strBuffer = strBuffer & " DROP TABLE " & "" & arrSourceScript(tableIndex) & "." & CheckedTableNode & ""
             ElseIf ConnectionMode = "MySql" Then
                 ' Only MySql quotes names, putting backticks around both the database and the
                 ' table.
-                strBuffer = strBuffer & " DROP TABLE " & "`" & arrSourceScript(colarray.IndexOf(CheckedTableNode)) & "`.`" & CheckedTableNode & "`"
+                strBuffer = strBuffer & " DROP TABLE " & "`" & arrSourceScript(tableIndex) & "`.`" & CheckedTableNode & "`"
             ElseIf ConnectionMode = "Oracle" Then
                 strBuffer = strBuffer & " DROP TABLE " & CheckedTableNode & ""
             End If
@@ -315,10 +324,9 @@ Partial Public Class SQLComposer
             strBuffer = Chr(13) & strBuffer & Chr(13) & Chr(13)
 
             System.Windows.Forms.Clipboard.Clear()
-            Windows.Forms.Clipboard.SetText(strBuffer, Windows.Forms.TextDataFormat.Rtf)
+            Windows.Forms.Clipboard.SetText(strBuffer, Windows.Forms.TextDataFormat.Text)
 
-            If ComposerBox.Document.Selection.Length = 0 Then ComposerBox.Document.InsertText(ComposerBox.Document.CaretPosition, strBuffer)
-            ComposerBox.Paste()
+            If ComposerBox.Document.Selection.Length = 0 Then ComposerBox.Document.InsertText(ComposerBox.Document.CaretPosition, strBuffer) Else ComposerBox.Paste()
             arrDestScript.Clear()
 
         Next CheckedTableNode
@@ -342,10 +350,10 @@ Partial Public Class SQLComposer
 
 
             If CurrentDbNode.Level = 0 And CurrentDbNode.Checked Then
-                ' Native emits "USE name" before the DROP DATABASE for the same name. Names are
-                ' trimmed in both places.
+                ' Native emits "USE master" before the DROP DATABASE, as a database in use
+                ' cannot be dropped. The name is trimmed.
                 If ConnectionMode = "Native" Then
-                    SQLCommand = SQLCommand & "USE " & Trim(CurrentDbNode.Text) & Chr(13)
+                    SQLCommand = SQLCommand & "USE master" & Chr(13)
                 End If
 
 
@@ -361,9 +369,8 @@ Partial Public Class SQLComposer
         SQLCommand = Chr(13) & SQLCommand & Chr(13) & Chr(13)
 
         System.Windows.Forms.Clipboard.Clear()
-        Windows.Forms.Clipboard.SetText(SQLCommand, Windows.Forms.TextDataFormat.Rtf)
-        If ComposerBox.Document.Selection.Length = 0 Then ComposerBox.Document.InsertText(ComposerBox.Document.CaretPosition, SQLCommand)
-        ComposerBox.Paste()
+        Windows.Forms.Clipboard.SetText(SQLCommand, Windows.Forms.TextDataFormat.Text)
+        If ComposerBox.Document.Selection.Length = 0 Then ComposerBox.Document.InsertText(ComposerBox.Document.CaretPosition, SQLCommand) Else ComposerBox.Paste()
 
     End Sub
 

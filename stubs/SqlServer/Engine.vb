@@ -603,6 +603,8 @@ Namespace Global.SqlServerStandIn
                 Select Case kind
                     Case "columns" : Ins(tn, x(0), x(3), CLng(x(2)) + 1, ti(0), ti(0), ml, prec, sc, nul, If(ident, 1, 0))
                     Case "types" : If seen.Add(tname) Then Ins(tn, tname, ti(0), ti(0), 4, ti(1), ti(2), ti(3), 1, 0)
+                        ' sysname is the alias type that shares nvarchar's system type.
+                        If tname = "nvarchar" AndAlso seen.Add("sysname") Then Ins(tn, "sysname", ti(0), 256, 4, 256, 0, 0, 0, 0)
                     Case Else
                         Ins(tn, db, "dbo", x(1), x(3), CLng(x(2)) + 1, x(8), If(nul = 1, "YES", "NO"), tname, If(isChar, CObj(If(ml > 0 AndAlso tname.StartsWith("n"), ml \ 2, ml)), DBNull.Value),
                             If(isChar, DBNull.Value, CObj(prec)), If(c.Kind = "i"c OrElse c.Kind = "d"c, CObj(sc), DBNull.Value))

@@ -50,6 +50,7 @@ Public Class ApplicationDataTests
     Public Sub DocumentVersionsListsAndFiles()
         TestDatabase.Fresh()
         Using answers As New DialogAnswerer
+            TestDatabase.Scalar("INSERT INTO UserSet (UserName, Password, UserGroup, Email, Phone, Status) VALUES ('colleague', 'x', 'user', '', '', 0)")
             Dim db As New ApplicationData
             db.ApplicationId = 7
             Dim v1 = db.DocumentAdd(NewDocument("Report", "select 1"))
@@ -83,6 +84,28 @@ Public Class ApplicationDataTests
             TestDatabase.Scalar("UPDATE DocumentSet SET IsArchived = -1 WHERE Id = @p0", other.DokId)
             Dim archived = db.GetDocumentList(-999).Cast(Of SQLDocument).ToList()
             Assert.Equal(other.DokId, Assert.Single(archived).DokId)
+
+            ' Each list entry names its own owner and only its own connection.
+            Dim cs As New ConnectionString
+            cs.ConnectionName = "Sales" : cs.ConnectionEnvironment = "2" : cs.ConnString = "Data Source=x" : cs.ConnectionProvider = "SQLSERVER"
+            db.SetDatabaseConnection = cs
+            Dim connected = NewDocument("Connected", "select 5")
+            connected.Database = db.SetDatabaseConnection.ConnId
+            db.DocumentAdd(connected)
+            db.ApplicationId = 7
+            Dim list = db.GetDocumentList().Cast(Of SQLDocument).ToList()
+            Assert.Equal("Data Source=x", list(0).ConnectionString)
+            Assert.All(list.Skip(1), Sub(d) Assert.Null(d.ConnectionString))
+            Assert.All(list, Sub(d) Assert.Equal(Environment.UserName, d.OnwerName))
+            ' A quoted title, a colleague's document and an archived one are found again once written.
+            Dim quoted = db.DocumentAdd(NewDocument("O'Brien's list", "select 6"))
+            Assert.Equal(1, CInt(TestDatabase.Scalar("SELECT COUNT(*) FROM AppCrossTab WHERE DocumentId = @p0", quoted.DokId)))
+            Dim forColleague = NewDocument("For colleague", "select 7")
+            forColleague.OwnerId = CInt(TestDatabase.Scalar("SELECT Id FROM UserSet WHERE UserName = 'colleague'"))
+            Assert.True(db.DocumentAdd(forColleague).DokId > 0)
+            Dim archivedCopy = NewDocument("Archived copy", "select 8")
+            archivedCopy.IsArchived = True
+            Assert.True(db.DocumentAdd(archivedCopy).DokId > 0)
             Assert.Empty(answers.Seen)
         End Using
     End Sub

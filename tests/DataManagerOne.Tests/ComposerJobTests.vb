@@ -61,6 +61,59 @@ Public Class ComposerJobTests
     End Sub
 
     <Fact>
+    Public Sub DeleteAndDropStatementsNameEachTablesOwnDatabase()
+        Dim m = Main()
+        ConnectionJobTests.NewScript(m, "Shop", "SELECT 1")
+        ' A second database with a table of the same name, and a view over Fruit.
+        Dim other = "Other" & Guid.NewGuid.ToString("N").Substring(0, 8)
+        TestDatabase.Scalar("CREATE DATABASE " & other)
+        Using cn As New Data.SqlClient.SqlConnection(New Data.SqlClient.SqlConnectionStringBuilder(ConnectionJobTests.ShopCs) With {.InitialCatalog = other}.ConnectionString),
+              cmd As New Data.SqlClient.SqlCommand("CREATE TABLE Fruit (Id INT PRIMARY KEY, Name NVARCHAR(20))", cn)
+            cn.Open() : cmd.ExecuteNonQuery()
+        End Using
+        ConnectionJobTests.Shop("CREATE VIEW FruitNames AS SELECT Id, Name FROM Fruit")
+        Using a As New DialogAnswerer
+            OpenComposer(m)
+            Dim node = Function(db As String, name As String) Composer.SQLObjectTree.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = db).Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = name)
+            Dim texts = Function(n As TreeNode) n.Nodes.Cast(Of TreeNode).Select(Function(x) x.Text).OrderBy(Function(x) x).ToArray()
+            Dim shopFruit = node(Catalogue(), "Fruit"), otherFruit = node(other, "Fruit")
+            ' The column's own size: NVARCHAR(20) holds 40 bytes. A view lists each column once.
+            Assert.Contains("SIZE=40", texts(shopFruit.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Name")))
+            Assert.Equal({"Id", "Name"}, texts(node(Catalogue(), "FruitNames")))
+            Composer.ToggleCheckboxes.PerformClick()
+            For Each c As TreeNode In shopFruit.Nodes.Cast(Of TreeNode).Concat(otherFruit.Nodes.Cast(Of TreeNode)) : c.Checked = True : Next
+            Composer.ComposerBox.Text = ""
+            Composer.ItemCreateDelete.PerformClick()
+            Assert.Contains("DELETE FROM " & Catalogue() & ".dbo.Fruit", Composer.ComposerBox.Text)
+            Assert.Contains("DELETE FROM " & other & ".dbo.Fruit", Composer.ComposerBox.Text)
+            Composer.ComposerBox.Text = ""
+            Composer.ItemDropColumn.PerformClick()
+            For Each db In {Catalogue(), other}
+                Assert.Equal(2, System.Text.RegularExpressions.Regex.Matches(Composer.ComposerBox.Text, "ALTER TABLE " & db & "\.dbo\.Fruit DROP COLUMN").Count)
+            Next
+            ' With text selected, the statements take its place.
+            Composer.ComposerBox.Text = "old text"
+            Composer.ComposerBox.SelectAll()
+            Composer.ItemDropTable.PerformClick()
+            Assert.DoesNotContain("old text", Composer.ComposerBox.Text)
+            Assert.Contains("DROP TABLE " & other & ".dbo.Fruit;", Composer.ComposerBox.Text)
+            ' A database is dropped from master, not from itself.
+            For Each c As TreeNode In shopFruit.Nodes.Cast(Of TreeNode).Concat(otherFruit.Nodes.Cast(Of TreeNode)) : c.Checked = False : Next
+            otherFruit.Parent.Checked = True
+            Composer.ComposerBox.Text = ""
+            Composer.ItemDropDatabase.PerformClick()
+            Assert.Equal("USE master" & vbLf & "DROP DATABASE " & other & ";", Composer.ComposerBox.Text.Trim())
+            ' A plain-text script file opens as it is.
+            Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "composer-" & Guid.NewGuid.ToString("N") & ".sql")
+            IO.File.WriteAllText(file, "SELECT Name FROM Fruit")
+            a.Answer = Function(f) DocumentJobTests.TypeFileName(f, file)
+            Composer.ToolStripButton1.PerformClick()
+            Assert.Equal("SELECT Name FROM Fruit", Composer.ComposerBox.Text.Trim())
+            Composer.Close()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ObjectTreeShowsTheOracleCatalogue()
         Dim m = Main()
         Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "dmo-ora-" & Guid.NewGuid.ToString("N"))

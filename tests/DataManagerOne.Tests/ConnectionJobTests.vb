@@ -283,7 +283,19 @@ Public Class ConnectionJobTests
         ' No environment chosen.
         seen = NewConnection(m, "NoEnv", 0, ShopCs, -1)
         Assert.Contains(seen, Function(s) s.StartsWith(m.AppDb.GetText(1, 5080) & "|"))
-        Assert.Equal(0, CInt(TestDatabase.Scalar("SELECT COUNT(*) FROM ConnectionSet WHERE ConnectionName IN ('Broken', 'NoOra', 'NoEnv')")))
+        ' An old OLE DB string while SQL Server is chosen: its error is shown.
+        seen = NewConnection(m, "OldOle", 0, "Provider=SQLOLEDB.1;Data Source=nowhere;")
+        Assert.Contains(seen, Function(s) s.StartsWith("String Error:"))
+        ' A provider changed after a passed test needs a new test before saving.
+        seen = InDialog(m, Sub(r)
+                               r.txtConnectionName.Text = "Switched" : r.listConnectionEnvironment.SelectedIndex = 4
+                               r.listConnectionProvider.SelectedIndex = 0 : r.boxConnectionString.Text = ShopCs
+                               r.btnTestConnection.PerformClick()
+                               r.listConnectionProvider.SelectedIndex = 3
+                               r.SaveConnection.PerformClick()
+                           End Sub)
+        Assert.Contains(seen, Function(s) s.StartsWith(m.AppDb.GetText(1, 5082) & "|"))
+        Assert.Equal(0, CInt(TestDatabase.Scalar("SELECT COUNT(*) FROM ConnectionSet WHERE ConnectionName IN ('Broken', 'NoOra', 'NoEnv', 'OldOle', 'Switched')")))
         Assert.Null(ConnectionButton(m, "Broken"))
     End Sub
 

@@ -143,6 +143,11 @@ Public Class DocumentJobTests
             Assert.Equal({"Second_Part"}, Names(m.ScriptsOnForm.Items))
             Assert.Equal(1, m.ScriptCollection.Strings.Count)
             Assert.Equal(0, CInt(TestDatabase.Scalar("SELECT COUNT(*) FROM ScriptDefinition WHERE DokId = @p0 AND SnippetName = @p1", dokId, first)))
+            ' A snippet whose bookmark is gone is renamed without removing another snippet's bookmark.
+            Dim third = AddSnippet(m, "SELECT 3")
+            m.SqlScript.Document.RemoveBookmark(m.SqlScript.Document.Bookmarks(third))
+            TypeSnippetName(m, "Third Part")
+            Assert.NotNull(m.SqlScript.Document.Bookmarks("Second_Part"))
         End Using
     End Sub
 
@@ -249,7 +254,7 @@ Public Class DocumentJobTests
     End Function
 
     ''' <summary>Answers a file dialog: types the file name and presses its Open button.</summary>
-    Private Shared Function TypeFileName(f As Form, file As String) As Boolean
+    Friend Shared Function TypeFileName(f As Form, file As String) As Boolean
         Return Later(f, Sub()
                             Dim all = Descendants(f).ToList()
                             all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file

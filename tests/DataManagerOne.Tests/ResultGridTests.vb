@@ -140,6 +140,17 @@ Public Class ResultGridTests
             Assert.Equal(5, CInt(Shop("SELECT Qty FROM Fruit WHERE Id = 1")))
             Assert.Empty(a.Seen)
         End Using
+        ' Two statements without a relation run as one query, and an edit is written back as well.
+        Show(m, tab, 0)
+        tab.SqlScriptText.Text = "SELECT Id, Name, Qty FROM Fruit ORDER BY Id" & vbCrLf & vbCrLf & "SELECT Id FROM Fruit"
+        tab.RunExecuteSql.PerformClick()
+        dgv = Show(m, tab, 1)
+        Using a As New DialogAnswerer
+            dgv(qty, 1).Value = 12
+            Application.DoEvents()
+            Assert.Equal(12, CInt(Shop("SELECT Qty FROM Fruit WHERE Id = 2")))
+            Assert.Empty(a.Seen)
+        End Using
         Shop("UPDATE Fruit SET Qty = 7 WHERE Id = 2")
     End Sub
 
@@ -252,5 +263,39 @@ Public Class ResultGridTests
         Dim log = CType(bad.GridControl1.DataSource, DataView)
         Assert.Contains(log.Cast(Of DataRowView), Function(r) CStr(r("LogText")).Contains("Colour") AndAlso CInt(r("ExecutionResultSuccess")) = 0)
         Assert.DoesNotContain(log.Cast(Of DataRowView), Function(r) CStr(r("LogText")).Contains("Colour") AndAlso CInt(r("ExecutionResultSuccess")) = 1)
+    End Sub
+
+    <Fact>
+    Public Sub RelationScriptShowsOrdersWithTheirLinesAndRunsAgain()
+        Dim m = Main(), seen As New List(Of String)
+        Shop("CREATE TABLE Orders (Id INT PRIMARY KEY, Name NVARCHAR(20))") : Shop("INSERT INTO Orders VALUES (1, 'A')") : Shop("INSERT INTO Orders VALUES (2, 'B')")
+        Shop("CREATE TABLE Lines (Id INT PRIMARY KEY, OrderId INT, Qty INT)") : Shop("INSERT INTO Lines VALUES (1, 1, 3)") : Shop("INSERT INTO Lines VALUES (2, 2, 4)")
+        NewScript(m, "SELECT Id, Name FROM Orders", seen)
+        Using a As New DialogAnswerer With {.Answer = AddressOf ConnectionJobTests.Yes}
+            m.AddResult.PerformClick()
+        End Using
+        Dim tab = Run(m, seen)
+        ' The definition page runs two statements and a relation between them, twice.
+        Show(m, tab, 0)
+        tab.SqlScriptText.Text = "SELECT Id, Name FROM Orders" & vbCrLf & vbCrLf & "SELECT Id, OrderId, Qty FROM Lines" & vbCrLf & vbCrLf & "relation {Orders.Id} {Lines.OrderId}"
+        For i = 1 To 2
+            tab.RunExecuteSql.PerformClick()
+            Assert.True(tab.IsSuccessful, String.Join(" / ", tab.ErrorLog.ToArray()))
+            Dim orders = CType(tab.GridControl1.DataSource, DataTable)
+            Assert.Equal("Orders", orders.TableName)
+            Assert.Equal("Lines", Assert.Single(orders.ChildRelations.Cast(Of DataRelation)).ChildTable.TableName)
+        Next
+        ' An order's name edited in the grid is written back.
+        Using a As New DialogAnswerer
+            Show(m, tab, 1)(1, 1).Value = "Bee"
+            Application.DoEvents()
+            Assert.Equal("Bee", CStr(Shop("SELECT Name FROM Orders WHERE Id = 2")))
+            Assert.Empty(a.Seen)
+        End Using
+        ' Another query shows its own columns only.
+        Show(m, tab, 0)
+        tab.SqlScriptText.Text = "SELECT Qty FROM Lines"
+        tab.RunExecuteSql.PerformClick()
+        Assert.Equal({"Qty"}, CType(tab.GridControl1.DataSource, DataTable).Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName).ToArray())
     End Sub
 End Class

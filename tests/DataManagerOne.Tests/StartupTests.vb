@@ -119,5 +119,43 @@ Public Class StartupTests
         Assert.False(main.CheckDbConnection(good.Replace("Initial Catalog=", "Initial Catalog=Missing")))
         Assert.False(main.CheckDbConnection("Data Source=127.0.0.1,1;Connect Timeout=2;Encrypt=False"))
         DataManagerOne.My.MyProject.Forms.MainForm = Nothing
+        ' A start against it shows the message with the string and goes no further.
+        Dim dead = "Data Source=127.0.0.1,1;Connect Timeout=1;Encrypt=False"
+        DataManagerOne.My.MySettings.Default("TellanoConnectionString1") = dead
+        Try
+            Using a As New DialogAnswerer
+                main = TestProgram.Start(1, fresh:=False, answers:=a)
+                Assert.Contains(a.Seen, Function(s) s.Contains(dead))
+                Assert.True(main.IsDisposed)
+            End Using
+        Finally
+            DataManagerOne.My.MySettings.Default("TellanoConnectionString1") = good
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SnippetAndFormFontsAreKeptAndTakenFromTheirEditorAndDialogs()
+        DataManagerOne.My.MySettings.Default.SnippetFont = New Drawing.Font("DejaVu Serif", 10, Drawing.FontStyle.Bold)
+        Dim main = TestProgram.Start(1)
+        Dim stored = Function() DataManagerOne.My.MySettings.Default.SnippetFont
+        Assert.Equal({"DejaVu Serif", "10"}, {stored().Name, CStr(stored().Size)})
+        ' A family typed into the editor keeps the stored size and style.
+        main.DefaultSnippetFont.EditValue = "DejaVu Sans"
+        Assert.Equal({"DejaVu Sans", "10", "True"}, {stored().Name, CStr(stored().Size), CStr(stored().Bold)})
+        ' A font confirmed in the dialog is stored whole, for snippets and for forms.
+        Using a As New DialogAnswerer With {.Answer = Function(f)
+                                                          f.DialogResult = DialogResult.OK
+                                                          Return True
+                                                      End Function}
+            main.DefaultSnippetFontDialog.Font = New Drawing.Font("DejaVu Sans Mono", 14)
+            main.DefaultSnippetFont.PerformClick()
+            Assert.Equal({"DejaVu Sans Mono", "14"}, {stored().Name, CStr(stored().Size)})
+            Assert.Equal("DejaVu Sans Mono", main.DefaultSnippetFont.EditValue)
+            main.DefaultFormFontDialog.Font = New Drawing.Font("DejaVu Sans", 16)
+            main.DefaultFormFont.PerformClick()
+            Assert.Equal(16, DataManagerOne.My.MySettings.Default.FormFont.Size)
+        End Using
+        main.ExitApplicationNow = True
+        main.Close()
     End Sub
 End Class
