@@ -270,7 +270,7 @@ Public Class ResultGridTests
         Dim m = Main(), seen As New List(Of String)
         Shop("CREATE TABLE Orders (Id INT PRIMARY KEY, Name NVARCHAR(20))") : Shop("INSERT INTO Orders VALUES (1, 'A')") : Shop("INSERT INTO Orders VALUES (2, 'B')")
         Shop("CREATE TABLE Lines (Id INT PRIMARY KEY, OrderId INT, Qty INT)") : Shop("INSERT INTO Lines VALUES (1, 1, 3)") : Shop("INSERT INTO Lines VALUES (2, 2, 4)")
-        NewScript(m, "SELECT Id, Name FROM Orders", seen)
+        NewScript(m, "SELECT Qty FROM Lines", seen)
         Using a As New DialogAnswerer With {.Answer = AddressOf ConnectionJobTests.Yes}
             m.AddResult.PerformClick()
         End Using
