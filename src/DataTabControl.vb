@@ -604,9 +604,9 @@ Public Class DataTabControl
     Public Sub DoUpdate()
         Dim pf As New PoorMansTSqlFormatterLib.SqlFormattingManager
         Try
-            ' Errors are collected per run. NoErrors is not reset here and stays False after any
-            ' earlier failure.
+            ' Errors are collected per run, and NoErrors starts each run as True.
             SqlErrorList.Clear()
+            NoErrors = True
             If _ConnectionType = DataTabControl.DbMode.IsOleDb Then
                 Dim ObjectId As Integer = 0
                 ' Relation mode needs at least two statements and at least one relation
@@ -935,8 +935,8 @@ Public Class DataTabControl
 
             End If
             ' For a non-query script, the grid source is whatever was bound before, possibly
-            ' Nothing.
-            _ResultTable = CType(GridControl1.DataSource, System.Data.DataTable)
+            ' Nothing or the log's DataView, which gives Nothing.
+            _ResultTable = TryCast(GridControl1.DataSource, System.Data.DataTable)
         Catch ex As Exception
             LogSqlExecution(_ConnectionType.ToString, ex.Message, 0)
             ' LogSqlExecution with code 0 has just added to SqlErrorList, so this normally sets
@@ -1524,6 +1524,8 @@ Public Class DataTabControl
     Private Sub AddChartTypeItems()
 
         Try
+            ' Each run fills the list afresh, so positions stay those that ChartType_Click maps.
+            ChartType.Items.Clear()
             'Adding Chart Generator Select Items
             ChartType.Items.Add(ViewType.Area.ToString)
             ChartType.Items.Add(ViewType.Area3D)
@@ -1769,7 +1771,7 @@ Public Class DataTabControl
     End Function
     Private Sub CaptureChart_Click(sender As System.Object, e As System.EventArgs) Handles CaptureChart.Click
 
-        GetChartImage(ChartControl1, Drawing.Imaging.ImageFormat.MemoryBmp)
+        GetChartImage(ChartControl1, Drawing.Imaging.ImageFormat.Bmp)
 
 
     End Sub
@@ -1815,7 +1817,10 @@ Public Class DataTabControl
         Try
             ' Export the image to a memory stream.
             ChartControl1.ExportToImage(ImageStream, System.Drawing.Imaging.ImageFormat.Bmp)
-            cImage = System.Drawing.Bitmap.FromStream(ImageStream)
+            ' A copy of the decoded image, so it no longer needs the stream that is closed below.
+            Using streamImage As Image = System.Drawing.Bitmap.FromStream(ImageStream)
+                cImage = New System.Drawing.Bitmap(streamImage)
+            End Using
             _ChartImage = cImage
 
         Catch ex As Exception

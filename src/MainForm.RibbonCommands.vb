@@ -410,6 +410,8 @@ ComposerCloseFailed:
                 End If
             Next shape
         End If
+        ' No shape bears the selected snippet's name: there is no snippet to run.
+        If MyShape.Name <> _CurrentExecutedSnippet Then Exit Sub
 
         ' Only plain text is taken from the shape; formatting is ignored when executing.
         sqlCode = MyShape.TextBox.Document.GetText(MyShape.TextBox.Document.Range).ToString

@@ -138,6 +138,8 @@ Partial Public Class MainForm
         If formXml <> "" Then
             addFormVariables.SetForm(formXml)
         End If
+        ' The snippet the designer opened for, read again by SaveFormToDb when it closes.
+        addFormVariables.Tag = ScriptsOnForm.SelectedValue
         AddHandler addFormVariables.FormClosing, AddressOf SaveFormToDb
 
     End Sub
@@ -145,10 +147,9 @@ Partial Public Class MainForm
     Private Sub SaveFormToDb(sender As Object, e As EventArgs)
 
         Dim openedform As Form1 = CType(sender, Form1)
-        ' This reads the selected snippet at the time the designer closes, not when it opened. The
-        ' selection has to stay on the same snippet while the designer is open, or the XML is
-        ' saved under another name.
-        AppDb.SetFormBySnippetName(CurrentDocument.DokId, ScriptsOnForm.SelectedValue.ToString(), openedform.GetForm())
+        ' The XML is saved under the snippet that was selected when the designer opened, even if
+        ' another snippet is selected while it is open.
+        AppDb.SetFormBySnippetName(CurrentDocument.DokId, openedform.Tag.ToString(), openedform.GetForm())
 
     End Sub
 
@@ -200,7 +201,7 @@ Partial Public Class MainForm
 
     Private Sub ResetRunStatus_Click(sender As Object, e As EventArgs) Handles ResetRunStatus.Click
         ' Yes resets every snippet. No falls through to a second prompt about the selected snippet
-        ' only.
+        ' only, when a snippet is selected.
         If MsgBox(AppDb.GetText(MainLanguage, 5042), MsgBoxStyle.YesNo, AppDb.GetText(MainLanguage, 5043)) = MsgBoxResult.Yes Then
             If SqlCommandRunStatus.Count > 0 Then
                 For i = 0 To SqlCommandRunStatus.Count - 1
@@ -212,10 +213,9 @@ Partial Public Class MainForm
                     SqlCommandHasError(i) = False
                 Next
             End If
-        Else
+        ElseIf ScriptsOnForm.SelectedIndex >= 0 Then
 
             If MsgBox(Replace(AppDb.GetText(MainLanguage, 5044), "{Replace}", ScriptsOnForm.SelectedValue), MsgBoxStyle.YesNo, ScriptsOnForm.SelectedValue & " " & AppDb.GetText(MainLanguage, 5045)) = MsgBoxResult.Yes Then
-                ' This requires a selected item. SelectedIndex is -1 otherwise.
                 SqlCommandRunStatus(ScriptsOnForm.SelectedIndex) = False
                 SqlCommandHasError(ScriptsOnForm.SelectedIndex) = False
 

@@ -153,6 +153,9 @@ Partial Public Class SQLComposer
                 SQLObjectTree.Nodes(DB.Index).ImageIndex = 0
                 SQLObjectTree.Nodes(DB.Index).Checked = False
                 'Adding the databases to the Treeview Ends Here
+                ' A database that can't be read (offline, no access) keeps its node with what was read
+                ' of it, and the Catch below goes on with the next database.
+                Try
 
                 'Adding Tables below the Databases in the Trees ecclipse Starts Here
                 tableList.Clear()
@@ -571,6 +574,10 @@ Partial Public Class SQLComposer
                     ' Cleared once per view so the next view starts from an empty column list.
                     columnList.Clear()
                 Next
+                Catch dbEx As Exception
+                    ' Rows of a query that failed part-way would otherwise go to the next database.
+                    columnList.Clear()
+                End Try
             Next
             ' Rows only; the table is local and goes out of scope when the method returns.
             databaselist.Clear()
@@ -590,7 +597,7 @@ Partial Public Class SQLComposer
             End Select
 
         Catch ex As Exception
-            ' Any failure, whether opening the connection or running a query, ends the build here.
+            ' A failure opening the connection or listing the databases ends the build here.
             ' Nodes added before the failure stay in the tree.
             MsgBox(ex.Message.ToString)
         End Try

@@ -46,6 +46,10 @@ Public Class ChartTests
         AssertConfigured(tab)
         tab.CheckShowLabels.Checked = False
         Assert.Equal(DefaultBoolean.False, Assert.Single(tab.ChartControl1.Series).LabelsVisibility)
+        ' A rerun from the definition page lists each chart type once.
+        ResultGridTests.Show(m, tab, 0)
+        tab.RunExecuteSql.PerformClick()
+        Assert.Equal(57, tab.ChartType.ItemCount)
     End Sub
 
     <Fact>

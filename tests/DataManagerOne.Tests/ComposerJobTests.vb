@@ -39,10 +39,18 @@ Public Class ComposerJobTests
         For i = CInt(TestDatabase.Scalar("SELECT COUNT(*) FROM sys.databases")) To 11
             TestDatabase.Scalar("CREATE DATABASE Extra" & Guid.NewGuid.ToString("N").Substring(0, 8))
         Next
+        ' A database listed first that can't be read is shown without tables; the others follow.
+        Dim unreadable = IO.Path.Combine(TestDatabase._folder, "A0Unreadable" & Guid.NewGuid.ToString("N").Substring(0, 8) & ".sqlite")
+        IO.File.WriteAllText(unreadable, New String("x"c, 4096))
         Using a As New DialogAnswerer
-            OpenComposer(m)
+            Try
+                OpenComposer(m)
+            Finally
+                IO.File.Delete(unreadable)
+            End Try
             Assert.Empty(a.Seen)
-            Assert.Equal(CInt(TestDatabase.Scalar("SELECT COUNT(*) FROM sys.databases")), Composer.SQLObjectTree.Nodes.Count)
+            Assert.Equal(CInt(TestDatabase.Scalar("SELECT COUNT(*) FROM sys.databases")) + 1, Composer.SQLObjectTree.Nodes.Count)
+            Assert.Empty(Composer.SQLObjectTree.Nodes(0).Nodes)
             Dim db = Composer.SQLObjectTree.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = Catalogue())
             Dim fruit = db.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Fruit")
             Assert.Equal({"Id", "Name"}, fruit.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).OrderBy(Function(s) s).ToArray())
@@ -172,6 +180,19 @@ Public Class ComposerJobTests
         End Using
         Assert.Equal({"Pear"}, ConnectionJobTests.Column(ConnectionJobTests.Result(m).DataTable, "Name"))
         Assert.Empty(Application.OpenForms.OfType(Of Form1))
+        ' A designer keeps to its snippet while another one is selected.
+        Dim first = CStr(m.ScriptsOnForm.SelectedValue)
+        Using New DialogAnswerer
+            m.AddMark.PerformClick()
+            Composer.ComposerBox.Text = "SELECT Name FROM Fruit WHERE Qty = @qty"
+            Composer.Close()
+        End Using
+        Dim second = CStr(m.ScriptsOnForm.SelectedValue)
+        m.AddVariableForm.PerformClick()
+        m.ScriptsOnForm.SelectedIndex = 0
+        Application.OpenForms.OfType(Of Form1).Single().Close()
+        Assert.Contains("@id", m.AppDb.GetFormBySnippetName(m.CurrentDocument.DokId, first))
+        Assert.Contains("@qty", m.AppDb.GetFormBySnippetName(m.CurrentDocument.DokId, second))
     End Sub
 
     <Fact>

@@ -215,6 +215,24 @@ Public Class DocumentJobTests
             Assert.Contains("Quince", ShapeText(m, "Table_" & name))
             Assert.Equal("SELECT Name, Qty FROM Fruit ORDER BY Name", ShapeText(m, name).Trim())
             Assert.False(answers.Seen.Any(Function(x) x.Contains("Exception")), String.Join(vbLf, answers.Seen))
+            ' A snippet whose text box is gone: the single step runs no other snippet in its place.
+            m.ResetStatusToolStripMenuItem.PerformClick()
+            Dim gone = AddSnippet(m, "SELECT 2")
+            m.SqlScript.Document.Delete(m.SqlScript.Document.GetShapes(m.SqlScript.Document.Range).Cast(Of DevExpress.XtraRichEdit.API.Native.Shape).Single(Function(x) x.Name = gone).Range)
+            Dim tabs = m.XtraTabControl1.TabPages.Count
+            answers.Seen.Clear()
+            m.ExecuteSingleSQL.PerformClick()
+            Application.DoEvents()
+            Assert.Equal(tabs, m.XtraTabControl1.TabPages.Count)
+            Assert.Empty(answers.Seen)
+            ' With no snippet selected, No to resetting all asks nothing more.
+            m.ScriptsOnForm.SelectedIndex = -1
+            answers.Answer = Function(f)
+                                 If f.GetType().Name = "MessageBoxForm" Then f.DialogResult = If(answers.Seen.Count = 1, DialogResult.No, DialogResult.Yes)
+                                 Return True
+                             End Function
+            m.ResetRunStatus.PerformClick()
+            Assert.Single(answers.Seen)
         End Using
     End Sub
 

@@ -159,6 +159,9 @@ Public Class ResultGridTests
         Dim m = Main(), seen As New List(Of String)
         Const Sql = "UPDATE Fruit SET Qty = Qty WHERE Id = 3"
         NewScript(m, Sql, seen)
+        Using a As New DialogAnswerer With {.Answer = AddressOf ConnectionJobTests.Yes}
+            m.AddResult.PerformClick()
+        End Using
         Dim tab = Run(m, seen)
         ' A statement without result: the log records stand in the grids.
         Assert.Null(tab.DataTable)
@@ -172,6 +175,15 @@ Public Class ResultGridTests
         lg.CurrentCell = lg(textCol, log.Count - 1)
         Application.DoEvents()
         Assert.Equal(Sql, tab.DetailTextView.Text)
+        ' Reruns with the log in the grid: a failing statement, then a good one that counts as a success again.
+        For Each again In {"UPDATE Fruit SET Colour = 1", Sql}
+            tab.SqlScriptText.Text = again
+            Using New DialogAnswerer
+                tab.RunExecuteSql.PerformClick()
+            End Using
+            Assert.Equal(again = Sql, tab.IsSuccessful)
+        Next
+        Assert.Empty(tab.ErrorLog)
     End Sub
 
     <Fact>

@@ -5,7 +5,7 @@
 ''' </summary>
 Public Module TestDatabase
     Private _server As SqlServerStandIn.TdsServer
-    Private _folder As String
+    Friend _folder As String
 
     Public ReadOnly Property Schema As String
         Get
